@@ -1,0 +1,4 @@
+Partial Class ucBudgets
+    Inherits DevExpress.XtraEditors.XtraUserControl
+
+End Class
