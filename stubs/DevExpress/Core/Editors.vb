@@ -1,0 +1,826 @@
+' Stands in for the editors of DevExpress.XtraEditors of the DevExpress WinForms suite. Each editor is the nearest
+' WinForms control with EditValue (bindable, raises EditValueChanged, Text kept in step) and Properties.
+Imports System.ComponentModel
+Imports DevExpress.XtraEditors.Controls
+Imports DevExpress.XtraEditors.Repository
+
+Namespace DevExpress.Utils.Menu
+
+    ''' <summary>What gives editors their context menus (the ribbon does).</summary>
+    Public Interface IDXMenuManager
+    End Interface
+
+End Namespace
+
+Namespace DevExpress.XtraEditors
+
+    ''' <summary>What gives editors a shared look (the layout control does).</summary>
+    Public Interface IStyleController
+    End Interface
+
+    Public Class XtraForm
+        Inherits Form
+    End Class
+
+    Public Class XtraUserControl
+        Inherits UserControl
+    End Class
+
+    ''' <summary>Helpers the editors share.</summary>
+    Friend Module EditHelper
+        Private _tips As ToolTip
+
+        Friend Function IsNull(ByVal v As Object) As Boolean
+            Return v Is Nothing OrElse IsDBNull(v)
+        End Function
+
+        Friend Function SameValue(ByVal a As Object, ByVal b As Object) As Boolean
+            If IsNull(a) AndAlso IsNull(b) Then Return IsDBNull(a) = IsDBNull(b)
+            If IsNull(a) OrElse IsNull(b) Then Return False
+            Return a.Equals(b)
+        End Function
+
+        Friend Sub SetTip(ByVal c As Control, ByVal tip As DevExpress.Utils.SuperToolTip)
+            If _tips Is Nothing Then _tips = New ToolTip
+            _tips.SetToolTip(c, If(tip Is Nothing, "", tip.ToString()))
+        End Sub
+
+        Friend Function ToDecimal(ByVal v As Object) As Decimal
+            If IsNull(v) Then Return 0D
+            Dim d As Decimal
+            If Decimal.TryParse(v.ToString(), d) Then Return d
+            Return 0D
+        End Function
+    End Module
+
+    ''' <summary>The base of the text editors: a TextBox whose EditValue follows its Text.</summary>
+    Public Class BaseEdit
+        Inherits TextBox
+
+        Private _editValue As Object
+        Private _syncing As Boolean
+        Private _properties As RepositoryItem
+        Private _superTip As DevExpress.Utils.SuperToolTip
+
+        Public Event EditValueChanged As EventHandler
+
+        Public Sub New()
+            _properties = CreateRepositoryItem()
+            AddHandler _properties.Changed, Sub() ApplyProperties()
+        End Sub
+
+        Protected Overridable Function CreateRepositoryItem() As RepositoryItem
+            Return New RepositoryItem
+        End Function
+
+        <DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)>
+        Public ReadOnly Property Properties As RepositoryItem
+            Get
+                Return _properties
+            End Get
+        End Property
+
+        <Bindable(True)>
+        Public Property EditValue As Object
+            Get
+                Return _editValue
+            End Get
+            Set(value As Object)
+                If SameValue(_editValue, value) Then Return
+                _editValue = value
+                _syncing = True
+                Try
+                    MyBase.Text = FormatEditValue(value)
+                Finally
+                    _syncing = False
+                End Try
+                OnEditValueChanged(EventArgs.Empty)
+            End Set
+        End Property
+
+        Public Property MenuManager As DevExpress.Utils.Menu.IDXMenuManager
+        Public Property StyleController As IStyleController
+
+        Public Property SuperTip As DevExpress.Utils.SuperToolTip
+            Get
+                Return _superTip
+            End Get
+            Set(value As DevExpress.Utils.SuperToolTip)
+                _superTip = value
+                SetTip(Me, value)
+            End Set
+        End Property
+
+        ''' <summary>The text shown for a value.</summary>
+        Protected Overridable Function FormatEditValue(ByVal value As Object) As String
+            If IsNull(value) Then Return ""
+            Return value.ToString()
+        End Function
+
+        ''' <summary>The value the typed text stands for.</summary>
+        Protected Overridable Function ParseEditValue(ByVal text As String, ByVal current As Object) As Object
+            If text = "" AndAlso IsNull(current) Then Return current
+            Return text
+        End Function
+
+        Protected Overrides Sub OnTextChanged(e As EventArgs)
+            If Not _syncing Then
+                Dim v = ParseEditValue(MyBase.Text, _editValue)
+                If Not SameValue(_editValue, v) Then
+                    _editValue = v
+                    OnEditValueChanged(EventArgs.Empty)
+                End If
+            End If
+            MyBase.OnTextChanged(e)
+        End Sub
+
+        Protected Overridable Sub OnEditValueChanged(ByVal e As EventArgs)
+            RaiseEvent EditValueChanged(Me, e)
+        End Sub
+
+        ''' <summary>Shows the settings of Properties on the control.</summary>
+        Protected Overridable Sub ApplyProperties()
+            MyBase.ReadOnly = _properties.ReadOnly
+            _properties.Appearance.ApplyTo(Me)
+            If _properties.Appearance.Options.UseTextOptions Then TextAlign = _properties.Appearance.TextOptions.ToHorizontalAlignment()
+            If _properties.BorderStyle = BorderStyles.NoBorder Then BorderStyle = System.Windows.Forms.BorderStyle.None
+        End Sub
+
+        Public Shadows Property [ReadOnly] As Boolean
+            Get
+                Return _properties.ReadOnly
+            End Get
+            Set(value As Boolean)
+                _properties.ReadOnly = value
+            End Set
+        End Property
+    End Class
+
+    Public Class TextEdit
+        Inherits BaseEdit
+
+        Protected Overrides Function CreateRepositoryItem() As RepositoryItem
+            Return New RepositoryItemTextEdit
+        End Function
+
+        <DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)>
+        Public Shadows ReadOnly Property Properties As RepositoryItemTextEdit
+            Get
+                Return CType(MyBase.Properties, RepositoryItemTextEdit)
+            End Get
+        End Property
+
+        Protected Overrides Function FormatEditValue(ByVal value As Object) As String
+            If IsNull(value) Then Return ""
+            Return Properties.DisplayFormat.GetDisplayText(value)
+        End Function
+    End Class
+
+    Public Class MemoEdit
+        Inherits TextEdit
+
+        Public Sub New()
+            Multiline = True
+            AcceptsReturn = True
+            ScrollBars = System.Windows.Forms.ScrollBars.Vertical
+        End Sub
+
+        Protected Overrides Function CreateRepositoryItem() As RepositoryItem
+            Return New RepositoryItemMemoEdit
+        End Function
+
+        <DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)>
+        Public Shadows ReadOnly Property Properties As RepositoryItemMemoEdit
+            Get
+                Return CType(MyBase.Properties, RepositoryItemMemoEdit)
+            End Get
+        End Property
+
+        Public Property UseOptimizedRendering As Boolean
+    End Class
+
+    ''' <summary>A text box with the buttons of Properties.Buttons at its right; a click raises ButtonClick.</summary>
+    Public Class ButtonEdit
+        Inherits TextEdit
+
+        Private ReadOnly _panel As New FlowLayoutPanel With {.Dock = DockStyle.Right, .AutoSize = True, .AutoSizeMode = AutoSizeMode.GrowAndShrink,
+                                                             .WrapContents = False, .Margin = Padding.Empty, .Padding = Padding.Empty}
+
+        Public Event ButtonClick As ButtonPressedEventHandler
+
+        Public Sub New()
+            Controls.Add(_panel)
+        End Sub
+
+        Protected Overrides Function CreateRepositoryItem() As RepositoryItem
+            Return New RepositoryItemButtonEdit
+        End Function
+
+        <DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)>
+        Public Shadows ReadOnly Property Properties As RepositoryItemButtonEdit
+            Get
+                Return CType(MyBase.Properties, RepositoryItemButtonEdit)
+            End Get
+        End Property
+
+        ''' <summary>Whether the editor shows its buttons.</summary>
+        Protected Overridable ReadOnly Property ShowButtons As Boolean
+            Get
+                Return True
+            End Get
+        End Property
+
+        Protected Overrides Sub ApplyProperties()
+            MyBase.ApplyProperties()
+            If Properties.TextEditStyle <> TextEditStyles.Standard Then MyBase.ReadOnly = True
+            _panel.Controls.Clear()
+            If Not ShowButtons Then Return
+            For Each b In Properties.Buttons
+                If Not b.Visible Then Continue For
+                Dim eb = b
+                Dim btn As New Button With {.Text = b.DisplayText(), .Enabled = b.Enabled, .Width = If(b.Width > 0, b.Width, 18),
+                                            .Margin = Padding.Empty, .Padding = Padding.Empty, .FlatStyle = FlatStyle.Flat, .TabStop = False,
+                                            .Image = b.Image, .Cursor = Cursors.Default}
+                btn.FlatAppearance.BorderSize = 0
+                AddHandler btn.Click, Sub() PerformButtonClick(eb)
+                _panel.Controls.Add(btn)
+            Next
+        End Sub
+
+        Protected Overrides Sub OnSizeChanged(e As EventArgs)
+            MyBase.OnSizeChanged(e)
+            For Each c As Control In _panel.Controls
+                c.Height = Math.Max(ClientSize.Height, 10)
+            Next
+        End Sub
+
+        ''' <summary>Runs what a click on the button does.</summary>
+        Protected Overridable Sub PerformButtonClick(ByVal button As EditorButton)
+            OnButtonClick(New ButtonPressedEventArgs(button))
+        End Sub
+
+        Protected Overridable Sub OnButtonClick(ByVal e As ButtonPressedEventArgs)
+            RaiseEvent ButtonClick(Me, e)
+        End Sub
+    End Class
+
+    ''' <summary>A numeric editor: EditValue is a Decimal parsed from the text.</summary>
+    Public Class CalcEdit
+        Inherits ButtonEdit
+
+        Public Sub New()
+            TextAlign = HorizontalAlignment.Right
+        End Sub
+
+        Protected Overrides Function CreateRepositoryItem() As RepositoryItem
+            Return New RepositoryItemCalcEdit
+        End Function
+
+        <DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)>
+        Public Shadows ReadOnly Property Properties As RepositoryItemCalcEdit
+            Get
+                Return CType(MyBase.Properties, RepositoryItemCalcEdit)
+            End Get
+        End Property
+
+        Protected Overrides ReadOnly Property ShowButtons As Boolean
+            Get
+                Return False
+            End Get
+        End Property
+
+        Public Property Value As Decimal
+            Get
+                Return ToDecimal(EditValue)
+            End Get
+            Set(value As Decimal)
+                EditValue = value
+            End Set
+        End Property
+
+        Protected Overrides Function ParseEditValue(ByVal text As String, ByVal current As Object) As Object
+            If text.Trim() = "" Then Return If(IsNull(current), current, CObj(0D))
+            Dim d As Decimal
+            If Decimal.TryParse(text, d) Then Return d
+            Return current
+        End Function
+    End Class
+
+    ''' <summary>A colour editor: EditValue is a Color, the button opens a colour dialog.</summary>
+    Public Class ColorEdit
+        Inherits ButtonEdit
+
+        Protected Overrides Function CreateRepositoryItem() As RepositoryItem
+            Return New RepositoryItemColorEdit
+        End Function
+
+        <DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)>
+        Public Shadows ReadOnly Property Properties As RepositoryItemColorEdit
+            Get
+                Return CType(MyBase.Properties, RepositoryItemColorEdit)
+            End Get
+        End Property
+
+        Public Property Color As Color
+            Get
+                Return ToColor(EditValue)
+            End Get
+            Set(value As Color)
+                EditValue = value
+            End Set
+        End Property
+
+        Private Shared Function ToColor(ByVal v As Object) As Color
+            If IsNull(v) Then Return Color.Empty
+            If TypeOf v Is Color Then Return CType(v, Color)
+            If TypeOf v Is Integer Then Return Color.FromArgb(CInt(v))
+            Dim n As Integer
+            If Integer.TryParse(v.ToString(), n) Then Return Color.FromArgb(n)
+            Return Color.FromName(v.ToString())
+        End Function
+
+        Protected Overrides Function FormatEditValue(ByVal value As Object) As String
+            If IsNull(value) Then Return ""
+            Dim c = ToColor(value)
+            If c.IsEmpty Then Return ""
+            If Properties.ColorText = ColorText.Integer Then Return c.ToArgb().ToString()
+            If c.IsNamedColor Then Return c.Name
+            Return c.R & ", " & c.G & ", " & c.B
+        End Function
+
+        Protected Overrides Function ParseEditValue(ByVal text As String, ByVal current As Object) As Object
+            Return current
+        End Function
+
+        Protected Overrides Sub OnEditValueChanged(e As EventArgs)
+            Dim c = ToColor(EditValue)
+            If Not c.IsEmpty Then
+                BackColor = c
+                ForeColor = If(c.GetBrightness() < 0.5, Color.White, Color.Black)
+            End If
+            MyBase.OnEditValueChanged(e)
+        End Sub
+
+        Protected Overrides Sub PerformButtonClick(ByVal button As EditorButton)
+            If Not Properties.ReadOnly Then
+                Using dlg As New ColorDialog With {.Color = Color}
+                    If dlg.ShowDialog(Me) = DialogResult.OK Then EditValue = dlg.Color
+                End Using
+            End If
+            MyBase.PerformButtonClick(button)
+        End Sub
+    End Class
+
+    ''' <summary>A NumericUpDown: EditValue is its Decimal value (Nothing/DBNull until a value is set).</summary>
+    Public Class SpinEdit
+        Inherits NumericUpDown
+
+        Private _editValue As Object
+        Private _syncing As Boolean
+        Private ReadOnly _properties As New RepositoryItemSpinEdit
+        Private _superTip As DevExpress.Utils.SuperToolTip
+
+        Public Event EditValueChanged As EventHandler
+
+        Public Sub New()
+            AddHandler _properties.Changed, Sub() ApplyProperties()
+            ApplyProperties()
+        End Sub
+
+        <DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)>
+        Public ReadOnly Property Properties As RepositoryItemSpinEdit
+            Get
+                Return _properties
+            End Get
+        End Property
+
+        Public Property MenuManager As DevExpress.Utils.Menu.IDXMenuManager
+        Public Property StyleController As IStyleController
+
+        Public Property SuperTip As DevExpress.Utils.SuperToolTip
+            Get
+                Return _superTip
+            End Get
+            Set(value As DevExpress.Utils.SuperToolTip)
+                _superTip = value
+                SetTip(Me, value)
+            End Set
+        End Property
+
+        <Bindable(True)>
+        Public Property EditValue As Object
+            Get
+                Return _editValue
+            End Get
+            Set(value As Object)
+                If SameValue(_editValue, value) Then Return
+                _editValue = value
+                _syncing = True
+                Try
+                    Dim d = ToDecimal(value)
+                    If d < Minimum Then Minimum = d
+                    If d > Maximum Then Maximum = d
+                    MyBase.Value = d
+                    If IsNull(value) Then MyBase.Text = _properties.NullText
+                Finally
+                    _syncing = False
+                End Try
+                RaiseEvent EditValueChanged(Me, EventArgs.Empty)
+            End Set
+        End Property
+
+        Public Shadows Property Value As Decimal
+            Get
+                Return MyBase.Value
+            End Get
+            Set(value As Decimal)
+                EditValue = value
+            End Set
+        End Property
+
+        Protected Overrides Sub OnValueChanged(e As EventArgs)
+            MyBase.OnValueChanged(e)
+            If Not _syncing AndAlso Not SameValue(_editValue, MyBase.Value) Then
+                _editValue = MyBase.Value
+                RaiseEvent EditValueChanged(Me, EventArgs.Empty)
+            End If
+        End Sub
+
+        Private Sub ApplyProperties()
+            _syncing = True
+            Try
+                If _properties.MinValue = 0D AndAlso _properties.MaxValue = 0D Then
+                    Minimum = Decimal.MinValue
+                    Maximum = Decimal.MaxValue
+                Else
+                    Minimum = _properties.MinValue
+                    Maximum = Math.Max(_properties.MinValue, _properties.MaxValue)
+                End If
+                Increment = _properties.Increment
+                DecimalPlaces = If(_properties.IsFloatValue, 2, 0)
+                MyBase.ReadOnly = _properties.ReadOnly
+                _properties.Appearance.ApplyTo(Me)
+            Finally
+                _syncing = False
+            End Try
+        End Sub
+    End Class
+
+    ''' <summary>A DateTimePicker: EditValue is its date, or Nothing/DBNull when it shows blank.</summary>
+    Public Class DateEdit
+        Inherits DateTimePicker
+
+        Private _editValue As Object
+        Private _syncing As Boolean
+        Private ReadOnly _properties As New RepositoryItemDateEdit
+        Private _superTip As DevExpress.Utils.SuperToolTip
+
+        Public Event EditValueChanged As EventHandler
+        Public Event Closed As ClosedEventHandler
+
+        Public Sub New()
+            Format = DateTimePickerFormat.Custom
+            CustomFormat = " "
+            AddHandler _properties.Changed, Sub() Enabled = Enabled
+        End Sub
+
+        <DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)>
+        Public ReadOnly Property Properties As RepositoryItemDateEdit
+            Get
+                Return _properties
+            End Get
+        End Property
+
+        Public Property MenuManager As DevExpress.Utils.Menu.IDXMenuManager
+        Public Property StyleController As IStyleController
+
+        Public Property SuperTip As DevExpress.Utils.SuperToolTip
+            Get
+                Return _superTip
+            End Get
+            Set(value As DevExpress.Utils.SuperToolTip)
+                _superTip = value
+                SetTip(Me, value)
+            End Set
+        End Property
+
+        <Bindable(True)>
+        Public Property EditValue As Object
+            Get
+                Return _editValue
+            End Get
+            Set(value As Object)
+                If TypeOf value Is String Then
+                    If Trim(CStr(value)) = "" Then
+                        value = Nothing
+                    ElseIf IsDate(value) Then
+                        value = CDate(value)
+                    End If
+                End If
+                If SameValue(_editValue, value) Then Return
+                _editValue = value
+                _syncing = True
+                Try
+                    If TypeOf value Is Date Then
+                        Dim d = CDate(value)
+                        If d < MinDate Then d = MinDate
+                        If d > MaxDate Then d = MaxDate
+                        MyBase.Value = d
+                        CustomFormat = Nothing
+                        Format = DateTimePickerFormat.Short
+                    Else
+                        Format = DateTimePickerFormat.Custom
+                        CustomFormat = " "
+                    End If
+                Finally
+                    _syncing = False
+                End Try
+                OnEditValueChanged(EventArgs.Empty)
+            End Set
+        End Property
+
+        Public Shadows Property DateTime As Date
+            Get
+                If TypeOf _editValue Is Date Then Return CDate(_editValue)
+                Return Date.MinValue
+            End Get
+            Set(value As Date)
+                EditValue = value
+            End Set
+        End Property
+
+        ''' <summary>The shown date as text ("" when blank); setting it sets EditValue.</summary>
+        Public Overrides Property Text As String
+            Get
+                If Not TypeOf _editValue Is Date Then Return ""
+                Return CDate(_editValue).ToShortDateString()
+            End Get
+            Set(value As String)
+                EditValue = value
+            End Set
+        End Property
+
+        Protected Overridable Sub OnEditValueChanged(ByVal e As EventArgs)
+            RaiseEvent EditValueChanged(Me, e)
+            OnTextChanged(EventArgs.Empty)
+        End Sub
+
+        Protected Overrides Sub OnValueChanged(e As EventArgs)
+            MyBase.OnValueChanged(e)
+            If _syncing OrElse _properties.ReadOnly Then Return
+            Dim v As Date = MyBase.Value
+            If Not TypeOf _editValue Is Date Then v = v.Date
+            EditValue = v
+        End Sub
+
+        Protected Overrides Sub OnCloseUp(eventargs As EventArgs)
+            MyBase.OnCloseUp(eventargs)
+            RaiseEvent Closed(Me, New ClosedEventArgs(PopupCloseMode.Normal))
+        End Sub
+
+        Protected Overrides Sub OnKeyDown(e As KeyEventArgs)
+            If (e.KeyCode = Keys.Delete OrElse e.KeyCode = Keys.Back) AndAlso Not _properties.ReadOnly Then
+                EditValue = Nothing
+                e.Handled = True
+            End If
+            MyBase.OnKeyDown(e)
+        End Sub
+    End Class
+
+    ''' <summary>A ComboBox listing Properties.Items; EditValue is its text (DisableTextEditor blocks typing).</summary>
+    Public Class ComboBoxEdit
+        Inherits ComboBox
+
+        Private _editValue As Object
+        Private _syncing As Boolean
+        Private _properties As RepositoryItemComboBox
+        Private _superTip As DevExpress.Utils.SuperToolTip
+
+        Public Event EditValueChanged As EventHandler
+        Public Event Closed As ClosedEventHandler
+
+        Public Sub New()
+            _properties = CreateRepositoryItem()
+            AddHandler _properties.Changed, Sub() ApplyProperties()
+        End Sub
+
+        Protected Overridable Function CreateRepositoryItem() As RepositoryItemComboBox
+            Return New RepositoryItemComboBox
+        End Function
+
+        <DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)>
+        Public ReadOnly Property Properties As RepositoryItemComboBox
+            Get
+                Return _properties
+            End Get
+        End Property
+
+        Public Property MenuManager As DevExpress.Utils.Menu.IDXMenuManager
+        Public Property StyleController As IStyleController
+
+        Public Property SuperTip As DevExpress.Utils.SuperToolTip
+            Get
+                Return _superTip
+            End Get
+            Set(value As DevExpress.Utils.SuperToolTip)
+                _superTip = value
+                SetTip(Me, value)
+            End Set
+        End Property
+
+        <Bindable(True)>
+        Public Property EditValue As Object
+            Get
+                Return _editValue
+            End Get
+            Set(value As Object)
+                If SameValue(_editValue, value) Then Return
+                _editValue = value
+                _syncing = True
+                Try
+                    ShowEditValue(value)
+                Finally
+                    _syncing = False
+                End Try
+                OnEditValueChanged(EventArgs.Empty)
+            End Set
+        End Property
+
+        ''' <summary>Selects the item for the value, or shows its text.</summary>
+        Protected Overridable Sub ShowEditValue(ByVal value As Object)
+            Dim s = If(IsNull(value), "", value.ToString())
+            Dim i = FindStringExact(s)
+            If i >= 0 Then
+                SelectedIndex = i
+            Else
+                SelectedIndex = -1
+                MyBase.Text = s
+            End If
+        End Sub
+
+        ''' <summary>The value the shown item or text stands for.</summary>
+        Protected Overridable Function CurrentValue() As Object
+            If MyBase.Text = "" AndAlso IsNull(_editValue) Then Return _editValue
+            Return MyBase.Text
+        End Function
+
+        Private Sub TakeValue()
+            If _syncing Then Return
+            Dim v = CurrentValue()
+            If Not SameValue(_editValue, v) Then
+                _editValue = v
+                OnEditValueChanged(EventArgs.Empty)
+            End If
+        End Sub
+
+        Protected Overridable Sub OnEditValueChanged(ByVal e As EventArgs)
+            RaiseEvent EditValueChanged(Me, e)
+        End Sub
+
+        Protected Overrides Sub OnTextChanged(e As EventArgs)
+            TakeValue()
+            MyBase.OnTextChanged(e)
+        End Sub
+
+        Protected Overrides Sub OnSelectedIndexChanged(e As EventArgs)
+            TakeValue()
+            MyBase.OnSelectedIndexChanged(e)
+        End Sub
+
+        Protected Overrides Sub OnDropDownClosed(e As EventArgs)
+            MyBase.OnDropDownClosed(e)
+            RaiseEvent Closed(Me, New ClosedEventArgs(PopupCloseMode.Normal))
+        End Sub
+
+        Protected Overrides Sub OnKeyPress(e As KeyPressEventArgs)
+            If _properties.ReadOnly OrElse _properties.TextEditStyle <> TextEditStyles.Standard Then e.Handled = True
+            MyBase.OnKeyPress(e)
+        End Sub
+
+        Protected Overridable Sub ApplyProperties()
+            Dim keep = MyBase.Text
+            _syncing = True
+            Try
+                BeginUpdate()
+                Items.Clear()
+                For Each i In _properties.Items
+                    Items.Add(i)
+                Next
+                Sorted = _properties.Sorted
+                EndUpdate()
+                If Not IsNull(_editValue) Then ShowEditValue(_editValue) Else MyBase.Text = keep
+            Finally
+                _syncing = False
+            End Try
+            Enabled = Enabled
+            _properties.Appearance.ApplyTo(Me)
+        End Sub
+    End Class
+
+    ''' <summary>A combo box of ImageComboBoxItem: shows Description, EditValue is the chosen item's Value.</summary>
+    Public Class ImageComboBoxEdit
+        Inherits ComboBoxEdit
+
+        Protected Overrides Function CreateRepositoryItem() As RepositoryItemComboBox
+            Return New RepositoryItemImageComboBox
+        End Function
+
+        <DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)>
+        Public Shadows ReadOnly Property Properties As RepositoryItemImageComboBox
+            Get
+                Return CType(MyBase.Properties, RepositoryItemImageComboBox)
+            End Get
+        End Property
+
+        Protected Overrides Sub ShowEditValue(ByVal value As Object)
+            Dim item = Properties.Items.GetItem(value)
+            SelectedIndex = If(item Is Nothing, -1, Items.IndexOf(item))
+        End Sub
+
+        Protected Overrides Function CurrentValue() As Object
+            Dim item = TryCast(SelectedItem, ImageComboBoxItem)
+            If item Is Nothing Then Return Nothing
+            Return item.Value
+        End Function
+
+        Protected Overrides Sub OnKeyPress(e As KeyPressEventArgs)
+            e.Handled = True
+            MyBase.OnKeyPress(e)
+        End Sub
+    End Class
+
+    ''' <summary>A CheckBox: EditValue is its Checked state; Properties.Caption is its text.</summary>
+    Public Class CheckEdit
+        Inherits CheckBox
+
+        Private _editValue As Object = False
+        Private _syncing As Boolean
+        Private ReadOnly _properties As New RepositoryItemCheckEdit
+        Private _superTip As DevExpress.Utils.SuperToolTip
+
+        Public Event EditValueChanged As EventHandler
+
+        Public Sub New()
+            AddHandler _properties.Changed, Sub() ApplyProperties()
+            ApplyProperties()
+        End Sub
+
+        <DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)>
+        Public ReadOnly Property Properties As RepositoryItemCheckEdit
+            Get
+                Return _properties
+            End Get
+        End Property
+
+        Public Property MenuManager As DevExpress.Utils.Menu.IDXMenuManager
+        Public Property StyleController As IStyleController
+
+        Public Property SuperTip As DevExpress.Utils.SuperToolTip
+            Get
+                Return _superTip
+            End Get
+            Set(value As DevExpress.Utils.SuperToolTip)
+                _superTip = value
+                SetTip(Me, value)
+            End Set
+        End Property
+
+        <Bindable(True)>
+        Public Property EditValue As Object
+            Get
+                Return _editValue
+            End Get
+            Set(value As Object)
+                If SameValue(_editValue, value) Then Return
+                _editValue = value
+                _syncing = True
+                Try
+                    Checked = Not IsNull(value) AndAlso CBool(value)
+                Finally
+                    _syncing = False
+                End Try
+                RaiseEvent EditValueChanged(Me, EventArgs.Empty)
+            End Set
+        End Property
+
+        Protected Overrides Sub OnCheckedChanged(e As EventArgs)
+            If Not _syncing AndAlso Not SameValue(_editValue, Checked) Then
+                _editValue = Checked
+                RaiseEvent EditValueChanged(Me, EventArgs.Empty)
+            End If
+            MyBase.OnCheckedChanged(e)
+        End Sub
+
+        Protected Overrides Sub OnClick(e As EventArgs)
+            If _properties.ReadOnly Then Return
+            MyBase.OnClick(e)
+        End Sub
+
+        Private Sub ApplyProperties()
+            Text = _properties.Caption
+            AutoCheck = Not _properties.ReadOnly
+            _properties.Appearance.ApplyTo(Me)
+        End Sub
+    End Class
+
+End Namespace
