@@ -4,6 +4,7 @@
 #   ./run.sh                 the scheduler (ZalleVo)
 #   ./run.sh printwo <id>    PrintWO, previewing work order <id>
 #   ./run.sh db              only the database
+#   ./run.sh reseed          only the database, with both databases created and seeded anew
 set -e
 ROOT="$(cd "$(dirname "$0")" && pwd)"
 DBDIR="${ZALLEVO_DBDIR:-$ROOT/.db}"
@@ -23,10 +24,11 @@ start_db() {
       --sql-mode=NO_ENGINE_SUBSTITUTION --lower-case-table-names=1 --character-set-server=utf8mb4 >/dev/null 2>&1 &)
     for i in $(seq 1 60); do $SQL -e "select 1" >/dev/null 2>&1 && break; sleep 0.5; done
   fi
+  [ "$1" = reseed ] && $SQL -e "DROP DATABASE IF EXISTS mcwork; DROP DATABASE IF EXISTS mcmain"
   if ! $SQL -e "use mcwork" >/dev/null 2>&1; then
     $SQL -e "CREATE USER IF NOT EXISTS 'zallevo'@'127.0.0.1' IDENTIFIED BY 'zallevo';
              CREATE USER IF NOT EXISTS 'zallevo'@'localhost' IDENTIFIED BY 'zallevo';
-             CREATE DATABASE mcmain; CREATE DATABASE mcwork;
+             CREATE DATABASE IF NOT EXISTS mcmain; CREATE DATABASE IF NOT EXISTS mcwork;
              GRANT ALL ON mcmain.* TO 'zallevo'@'127.0.0.1'; GRANT ALL ON mcwork.* TO 'zallevo'@'127.0.0.1';
              GRANT ALL ON mcmain.* TO 'zallevo'@'localhost'; GRANT ALL ON mcwork.* TO 'zallevo'@'localhost';"
     for f in "$ROOT"/db/main*.sql; do [ -f "$f" ] && $SQL mcmain < "$f"; done
@@ -34,10 +36,10 @@ start_db() {
   fi
 }
 
-start_db
+start_db "$1"
 export MONO_IOMAP=all
 case "$1" in
-  db) ;;
+  db|reseed) ;;
   printwo) shift; exec mono "$ROOT/002_PrintWO/src/bin/Debug/PrintWO.exe" "$@" ;;
   *) exec mono "$ROOT/001_ZalleVo/src/bin/Debug/ZalleVo.exe" "$@" ;;
 esac

@@ -1,8 +1,8 @@
 #!/bin/bash
-# Builds everything and runs all tests under a virtual display: ./test.sh
+# Builds everything and runs all tests under a virtual display, on freshly seeded databases: ./test.sh
 set -e
 cd "$(dirname "$0")"
-./run.sh db
+./run.sh reseed
 dotnet build ZalleVo.sln -nologo -v q -clp:ErrorsOnly
 PKGS="$(dotnet nuget locals global-packages -l | sed 's/^global-packages: //')"
 export MONO_IOMAP=all

@@ -6,7 +6,7 @@ Imports C1.C1Preview
 Imports System.Drawing
 Imports System.Drawing.Printing
 Imports System.Drawing.Imaging
-Imports System.Data.OleDb
+Imports Stubs.OleDb
 Imports System.Drawing.Printing.PrinterSettings
 Imports SSTPreview
 Imports C1.C1Preview.Layout
@@ -217,8 +217,8 @@ Partial Friend Module c1WOReports
         report.Body.Children.Add(RendArea)
         myReader.Close()
         MyConnect.Close()
-        Dim viewer As sstPreview = New sstPreview()
-        viewer.ShowDocument(report, sstPreview.pntAction.View, "")
+        Dim viewer As SSTPreview.sstPreview = New SSTPreview.sstPreview()
+        viewer.ShowDocument(report, SSTPreview.sstPreview.pntAction.View, "")
         viewer = Nothing
         img1.Dispose()
     End Sub
@@ -378,8 +378,8 @@ Partial Friend Module c1WOReports
         RendArea.Children.Add(rTbl)
         ' add the render area to the report
         report.Body.Children.Add(RendArea)
-        Dim viewer As sstPreview = New sstPreview()
-        viewer.ShowDocument(report, sstPreview.pntAction.View, "")
+        Dim viewer As SSTPreview.sstPreview = New SSTPreview.sstPreview()
+        viewer.ShowDocument(report, SSTPreview.sstPreview.pntAction.View, "")
         viewer = Nothing
         myReader.Close()
         MyConnect.Close()

@@ -1,4 +1,4 @@
-Imports System.Data.OleDb
+Imports Stubs.OleDb
 Imports C1.C1Preview
 
 Partial Friend Module c1WOReports

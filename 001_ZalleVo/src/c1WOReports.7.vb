@@ -2,7 +2,7 @@ Imports System.Drawing.Printing
 Imports C1.C1Preview
 Imports C1.C1Preview.Export
 
-Imports System.Data.OleDb
+Imports Stubs.OleDb
 Imports System.Drawing
 Imports System.Windows.Forms
 

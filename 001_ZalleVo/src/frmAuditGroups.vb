@@ -1,4 +1,4 @@
-Imports System.Data.OleDb
+Imports Stubs.OleDb
 
 Public Class frmAuditGroups
 

@@ -1,5 +1,5 @@
 Imports System.Data
-Imports System.Data.OleDb
+Imports Stubs.OleDb
 
 ''' <summary>
 ''' Audit dialog: one WOAudits answer row per question of the chosen group for the current work
@@ -130,10 +130,10 @@ Public Class frmAuditPerform
             strQuery = "SELECT AuditID, ItemID, WorkID, Initial FROM WOAudits " & _
                                     "WHERE WorkID = ?"
             'create the data connection
-            objConnect = New System.Data.OleDb.OleDbConnection _
+            objConnect = New Stubs.OleDb.OleDbConnection _
             (strConnect)
             'create the data adapter
-            dadMain = New Data.OleDb.OleDbDataAdapter
+            dadMain = New Stubs.OleDb.OleDbDataAdapter
             'sel cmd
             dadMain.SelectCommand = New OleDbCommand _
             (strQuery, objConnect)

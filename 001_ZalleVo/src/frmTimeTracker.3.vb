@@ -1,5 +1,5 @@
 #Region "Imports"
-Imports System.Data.OleDb
+Imports Stubs.OleDb
 Imports DevExpress.XtraEditors
 Imports DevExpress.XtraEditors.Controls
 Imports DevExpress.XtraCharts

@@ -4,7 +4,7 @@ Imports DevExpress.XtraEditors
 Imports DevExpress.XtraTab.ViewInfo
 Imports DevExpress.XtraTab
 Imports DevExpress.XtraEditors.Controls
-Imports System.Data.OleDb
+Imports Stubs.OleDb
 
 Partial Public Class frmTimeTracker
     Inherits DevExpress.XtraEditors.XtraForm

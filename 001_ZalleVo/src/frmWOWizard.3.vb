@@ -6,7 +6,7 @@ Imports DevExpress.Utils
 Imports DevExpress.XtraGrid.Views
 Imports DevExpress.XtraGrid.Views.Base
 Imports DevExpress.XtraEditors
-Imports System.Data.OleDb
+Imports Stubs.OleDb
 Imports DevExpress.XtraEditors.Repository
 Imports DevExpress.XtraScheduler
 Imports DevExpress.XtraBars

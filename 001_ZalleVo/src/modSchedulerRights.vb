@@ -24,6 +24,11 @@ Module modSchedulerRights
     Public gblnGeneratedBy As Boolean
     Public gblnIsSchedulerEditing As Boolean = False
     Public gblnShowWaitForm_MultiThreading As Boolean = False
+    Public Rt_Edit, Rt_New, Rt_Delete, Rt_Print, Rt_Reports, Rt_Grid, Rt_Setup, Rt_Planner, Rt_Calendar, Rt_Budgets, Rt_Docs, Rt_Filter, Rt_Admin As Boolean
+
+    Public Sub NotAllowed()
+        MessageBox.Show("You do not have rights for this action." & vbCrLf & "     Please see your administrator for access.", "Not Allowed", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+    End Sub
 
     Public Sub MainStartup()
 
@@ -108,6 +113,19 @@ Appexit:
                 gblnAuditRights = .Fields("Chk39").Value
                 gblnEmployeeReportCharts = .Fields("Chk42").Value
                 gblnGeneratedBy = .Fields("Chk28").Value
+                Rt_Edit = .Fields("Rt_Edit").Value
+                Rt_New = .Fields("Rt_New").Value
+                Rt_Delete = .Fields("Rt_Delete").Value
+                Rt_Print = .Fields("Rt_Print").Value
+                Rt_Reports = .Fields("Rt_Reports").Value
+                Rt_Grid = .Fields("Rt_Grid").Value
+                Rt_Setup = .Fields("Rt_Setup").Value
+                Rt_Planner = .Fields("Rt_Planner").Value
+                Rt_Calendar = .Fields("Rt_Calendar").Value
+                Rt_Budgets = .Fields("Rt_Budgets").Value
+                Rt_Docs = .Fields("Rt_Docs").Value
+                Rt_Filter = .Fields("Rt_Filter").Value
+                Rt_Admin = .Fields("Rt_Admin").Value
 
 
             End With

@@ -1,4 +1,4 @@
-Imports System.Data.OleDb
+Imports Stubs.OleDb
 
 Module modWOGenerate
     Const setGenTimeLimit As Short = 13 ' In minutes
@@ -621,10 +621,10 @@ L0:
         updateSQLStr = "UPDATE WorkOrders SET StartDate = @StartDate, EndDate = @EndDate WHERE UniqueID = @ID;"
         Using wConnect As OleDbConnection = New OleDbConnection(connWork)
             Dim wCommand As OleDbCommand = New OleDbCommand(updateSQLStr, wConnect)
-            wCommand.Parameters.Add("@ID", OleDbType.Integer)
-            wCommand.Parameters("@ID").Value = TaskID
             wCommand.Parameters.AddWithValue("@StartDate", stDate)
             wCommand.Parameters.AddWithValue("@EndDate", newEndDate)
+            wCommand.Parameters.Add("@ID", OleDbType.Integer)
+            wCommand.Parameters("@ID").Value = TaskID
             wConnect.Open()
 
             Dim numChangedRows As Integer = wCommand.ExecuteNonQuery()
@@ -1735,7 +1735,7 @@ L0:
 
         If FromRec < 0 Then Exit Function
 
-        strColumns = "AttachID, Link, AttType, ParentID, Description"
+        strColumns = "AttachID, Link, AttType, ParentID, Description, Module"
         selStr = "SELECT " & strColumns & " FROM Attachments WHERE ParentID = " & FromRec.ToString
         cmdText = "SELECT " & strColumns & " FROM Attachments WHERE ParentID = " & NewRec.ToString
         drWOParts = WOData.WODataReader(selStr)

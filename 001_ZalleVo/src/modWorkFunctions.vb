@@ -1065,7 +1065,7 @@ Module modWorkFunctions
     ''' Turns a minute count into text: 45 gives "0 hrs 45 mins" and 1500 gives "1 days 1 hrs 0
     ''' mins". Values below 1 return "".
     ''' </summary>
-    Private Function TimeToString(ByVal intTime As Integer) As String
+    Public Function TimeToString(ByVal intTime As Integer) As String
         Dim tDay As Integer, tHr As Integer, tRemainder As Integer
         TimeToString = ""
         If intTime < 1 Then Exit Function

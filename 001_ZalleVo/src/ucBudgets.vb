@@ -1,6 +1,6 @@
 Option Strict Off
 
-Imports System.Data.OleDb
+Imports Stubs.OleDb
 
 Partial Public Class ucBudgets
     Inherits DevExpress.XtraEditors.XtraUserControl

@@ -1,5 +1,5 @@
 Imports System.IO
-Imports System.Data.OleDb
+Imports Stubs.OleDb
 Imports System.IO.IsolatedStorage
 Imports DevExpress.XtraGrid.Views
 Imports DevExpress.Data

@@ -323,7 +323,7 @@ Partial Public Class ucScheduler
         Dim StrSQL As String = "SELECT * FROM PM_Groups WHERE GroupID = ?"
         Dim StrCon As String = My.Settings.MCWorkConnectionString
 
-        Dim NewCon As New System.Data.OleDb.OleDbConnection(StrCon)
+        Dim NewCon As New Stubs.OleDb.OleDbConnection(StrCon)
 
         Try
             NewCon.Open()
@@ -333,9 +333,9 @@ Partial Public Class ucScheduler
             Exit Sub
         End Try
 
-        Dim Command As New System.Data.OleDb.OleDbCommand(StrSQL, NewCon)
+        Dim Command As New Stubs.OleDb.OleDbCommand(StrSQL, NewCon)
         Command.Parameters.AddWithValue("GroupID", RecUid)
-        Dim Ds As System.Data.OleDb.OleDbDataReader
+        Dim Ds As Stubs.OleDb.OleDbDataReader
 
         ' ExecuteReader runs outside the Try, so a query failure is not caught by the handler
         ' below.

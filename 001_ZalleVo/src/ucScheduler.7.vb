@@ -1,4 +1,4 @@
-Imports System.Data.OleDb
+Imports Stubs.OleDb
 Imports DevExpress.XtraScheduler
 Imports DevExpress.XtraScheduler.Drawing
 Imports DevExpress.XtraScheduler.Services

@@ -1,4 +1,4 @@
-Imports System.Data.SqlClient
+Imports System.Data.Odbc
 Imports SSTPreview.sstPreview
 Imports C1.C1Preview
 Imports SSTPreview
@@ -34,7 +34,7 @@ Module modPrintWO
     ''' </summary>
     Public Sub Main()
         Dim TaskStr As String = Command().ToString
-        Dim TaskID As New Guid(TaskStr)
+        Dim TaskID As Integer = Integer.Parse(TaskStr)
         PrintWorkOrder(TaskID, True, False)
     End Sub
 
@@ -44,10 +44,10 @@ Module modPrintWO
     ''' connection cannot be opened, and callers rely on the following HasRows call throwing into
     ''' their Catch. Blank SQL only raises a message box and is still executed.
     ''' </summary>
-    Private Function rptOpenReportReader(ByVal rptSql As String, Optional ByVal HideFeedback As Boolean = False) As SqlDataReader
+    Private Function rptOpenReportReader(ByVal rptSql As String, Optional ByVal HideFeedback As Boolean = False) As OdbcDataReader
 
         Dim msg As String = "Bad Report SQL statement. Could not create report." & vbCrLf & vbCrLf & rptSql
-        Dim sqlRdr As SqlDataReader = Nothing
+        Dim sqlRdr As OdbcDataReader = Nothing
 
         Dim cnString As String
 
@@ -55,7 +55,7 @@ Module modPrintWO
 
         cnString = My.Settings.MCWorkConnectionString
 
-        Dim cnMain As New SqlConnection(cnString)
+        Dim cnMain As New OdbcConnection(cnString)
 
         Try
             cnMain.Open()
@@ -64,8 +64,8 @@ Module modPrintWO
             Exit Function
         End Try
 
-        Dim cmdMain As New SqlCommand(rptSql, cnMain)
-        Dim rdr As SqlDataReader = cmdMain.ExecuteReader
+        Dim cmdMain As New OdbcCommand(rptSql, cnMain)
+        Dim rdr As OdbcDataReader = cmdMain.ExecuteReader
 
         ' The no-rows message appears only when HideFeedback is False. The reader is returned
         ' either way, so the caller decides whether to stop. Optional sections pass True so an
@@ -86,10 +86,10 @@ Module modPrintWO
     ''' Same as rptOpenReportReader but on the main database (equipment, properties, asset links),
     ''' and the no-rows message cannot be suppressed.
     ''' </summary>
-    Private Function rptOpenMainReader(ByVal rptSql As String) As SqlDataReader
+    Private Function rptOpenMainReader(ByVal rptSql As String) As OdbcDataReader
 
         Dim msg As String = "Bad Report SQL statement. Could not create report." & vbCrLf & vbCrLf & rptSql
-        Dim sqlRdr As SqlDataReader = Nothing
+        Dim sqlRdr As OdbcDataReader = Nothing
 
         Dim cnString As String
 
@@ -97,7 +97,7 @@ Module modPrintWO
 
         cnString = My.Settings.MCMainConnectionString
 
-        Dim cnMain As New SqlConnection(cnString)
+        Dim cnMain As New OdbcConnection(cnString)
 
         Try
             cnMain.Open()
@@ -106,8 +106,8 @@ Module modPrintWO
             Exit Function
         End Try
 
-        Dim cmdMain As New SqlCommand(rptSql, cnMain)
-        Dim rdr As SqlDataReader = cmdMain.ExecuteReader
+        Dim cmdMain As New OdbcCommand(rptSql, cnMain)
+        Dim rdr As OdbcDataReader = cmdMain.ExecuteReader
 
         ' This fires for every empty query through this function, including a work order with no
         ' WOAssets rows in PrintPMAssets.
@@ -170,15 +170,15 @@ Module modPrintWO
     ''' <summary>
     ''' A Guid.Empty or a work order that is not found returns without showing anything.
     ''' </summary>
-    Public Sub PrintWorkOrder(ByVal TaskGuid As Guid, Optional ByVal showPreview As Boolean = True, Optional ByVal qwkPrint As Boolean = False)
+    Public Sub PrintWorkOrder(ByVal TaskGuid As Integer, Optional ByVal showPreview As Boolean = True, Optional ByVal qwkPrint As Boolean = False)
 
-        If TaskGuid = Guid.Empty Then Exit Sub
+        If TaskGuid = 0 Then Exit Sub
 
-        Dim Sql As String = "SELECT * FROM WorkOrders WHERE UniqueID = '" & TaskGuid.ToString & "'"
+        Dim Sql As String = "SELECT * FROM WorkOrders WHERE UniqueID = " & TaskGuid.ToString
 
         GetTaskTypes()
 
-        Dim rdr As SqlDataReader
+        Dim rdr As OdbcDataReader
         Try
             rdr = rptOpenReportReader(Sql)   'open the datareader
             If Not rdr.HasRows Then
@@ -225,17 +225,17 @@ Module modPrintWO
     ''' Returns False for Guid.Empty, a failed connection, no matching row, or a failed export.
     ''' Returns True even when building raised an error, which is only shown in a message.
     ''' </summary>
-    Public Function ExportWorkOrder(ByVal TaskGuid As Guid, ByVal strFileName As String) As Boolean
+    Public Function ExportWorkOrder(ByVal TaskGuid As Integer, ByVal strFileName As String) As Boolean
 
         Dim rtnStatus As Boolean = False
 
-        If TaskGuid = Guid.Empty Then Exit Function
+        If TaskGuid = 0 Then Exit Function
 
-        Dim Sql As String = "SELECT * FROM WorkOrders WHERE UniqueID = '" & TaskGuid.ToString & "'"
+        Dim Sql As String = "SELECT * FROM WorkOrders WHERE UniqueID = " & TaskGuid.ToString
 
         Dim cnString As String = My.Settings.MCWorkConnectionString
 
-        Dim cnMain As New SqlConnection(cnString)
+        Dim cnMain As New OdbcConnection(cnString)
 
         Try
             cnMain.Open()
@@ -244,8 +244,8 @@ Module modPrintWO
             Exit Function
         End Try
 
-        Dim cmd As New SqlCommand(Sql, cnMain)
-        Dim rdr As SqlDataReader = cmd.ExecuteReader
+        Dim cmd As New OdbcCommand(Sql, cnMain)
+        Dim rdr As OdbcDataReader = cmd.ExecuteReader
 
         Try
             If Not rdr.HasRows Then
@@ -282,7 +282,7 @@ Module modPrintWO
     ''' building continues with the next statement. As a result, PrintWorkOrder's Catch rarely sees
     ''' errors from building the document.
     ''' </summary>
-    Private Sub PrintWO(ByVal doc As C1PrintDocument, ByVal rdr As SqlDataReader)
+    Private Sub PrintWO(ByVal doc As C1PrintDocument, ByVal rdr As OdbcDataReader)
 
         On Error Resume Next
 
@@ -354,7 +354,7 @@ Module modPrintWO
     ''' order number spanning columns 5-6. A logo that cannot be loaded only shows an information
     ''' message, and the header prints without it.
     ''' </summary>
-    Private Sub WorkOrderHeader(ByVal doc As C1PrintDocument, ByVal rdr As SqlDataReader)
+    Private Sub WorkOrderHeader(ByVal doc As C1PrintDocument, ByVal rdr As OdbcDataReader)
 
         Dim ra As New RenderArea
         Dim imgAlign As New ImageAlign
@@ -423,7 +423,7 @@ Module modPrintWO
     ''' Six-column grid used by most sections: a label in column 0, a value spanning 1-2, a label in
     ''' 3, and a value spanning 4-5.
     ''' </summary>
-    Private Sub WorkOrderScheduling(ByVal doc As C1PrintDocument, ByVal rdr As SqlDataReader)
+    Private Sub WorkOrderScheduling(ByVal doc As C1PrintDocument, ByVal rdr As OdbcDataReader)
 
         Dim ra As New RenderArea
         Dim tbl As New RenderTable
@@ -518,7 +518,7 @@ Module modPrintWO
     ''' before the first append, so no assignments returns a single space. A null Assign1 with
     ''' Assign2 present gives text that starts with " - ".
     ''' </summary>
-    Private Function WorkAssignments(ByVal rdr As SqlDataReader) As String
+    Private Function WorkAssignments(ByVal rdr As OdbcDataReader) As String
 
         Dim retStr As String = " "
 
@@ -535,17 +535,17 @@ Module modPrintWO
     ''' AssetID fails the Guid conversion, and the rest of the list is dropped after the error
     ''' message.
     ''' </summary>
-    Private Sub PrintPMAssets(ByVal doc As C1PrintDocument, ByVal TaskGuid As Guid, ByVal PrimGuid As Guid)
+    Private Sub PrintPMAssets(ByVal doc As C1PrintDocument, ByVal TaskGuid As Integer, ByVal PrimGuid As Integer)
 
-        If TaskGuid = Guid.Empty Then Exit Sub
+        If TaskGuid = 0 Then Exit Sub
 
-        Dim Sql As String = "SELECT * FROM WOAssets WHERE WorkID = '" & TaskGuid.ToString & "' ORDER BY AssetName"
+        Dim Sql As String = "SELECT * FROM WOAssets WHERE WorkID = " & TaskGuid.ToString & " ORDER BY AssetName"
 
         Dim ra As New RenderArea
         Dim rt As New RenderRichText
         Dim InstructTxt As String = ""
 
-        Dim rdr As SqlDataReader
+        Dim rdr As OdbcDataReader
         Try
             rdr = rptOpenMainReader(Sql)   'open the datareader
             If Not rdr.HasRows Then
@@ -560,7 +560,7 @@ Module modPrintWO
             While rdr.Read
                 ' WorkOrderAssets opens its own reader on a new connection, so this reader stays
                 ' open while it runs.
-                If CType(rdr.Item("AssetID"), Guid) <> PrimGuid Then WorkOrderAssets(doc, False, rdr.Item("AssetID"))
+                If CType(rdr.Item("AssetID"), Integer) <> PrimGuid Then WorkOrderAssets(doc, False, rdr.Item("AssetID"))
             End While
 
             doc.Body.Children.Add(ra)
@@ -577,15 +577,15 @@ Module modPrintWO
     ''' The property is read only for the primary asset, so linked assets never print a property
     ''' section.
     ''' </summary>
-    Private Sub WorkOrderAssets(ByVal doc As C1PrintDocument, ByVal IsPrimary As Boolean, ByVal AssetGuid As Guid)
+    Private Sub WorkOrderAssets(ByVal doc As C1PrintDocument, ByVal IsPrimary As Boolean, ByVal AssetGuid As Integer)
 
-        If AssetGuid = Guid.Empty Then Exit Sub
+        If AssetGuid = 0 Then Exit Sub
 
         Dim ra As New RenderArea
 
-        Dim Sql As String = "SELECT * FROM Equipment WHERE EquipID = '" & AssetGuid.ToString & "'"
+        Dim Sql As String = "SELECT * FROM Equipment WHERE EquipID = " & AssetGuid.ToString
 
-        Dim rdr As SqlDataReader
+        Dim rdr As OdbcDataReader
         Try
             rdr = rptOpenMainReader(Sql)   'open the datareader
             If Not rdr.HasRows Then
@@ -603,7 +603,7 @@ Module modPrintWO
         AssetLoc = ""
         AssetBld = ""
         AssetRm = ""
-        Dim PropGuid As Guid = Guid.Empty
+        Dim PropGuid As Integer = 0
 
         Try
             rdr.Read()
@@ -674,20 +674,20 @@ Module modPrintWO
 
         ' The property section prints once, after the primary asset, when a PropertyID exists and
         ' the option for the current order type is on.
-        If Not PropGuid = Guid.Empty And IsPrimary Then
+        If Not PropGuid = 0 And IsPrimary Then
             If (IsPM And GetElementValue(setPMOpts, pntProperty)) _
             Or (Not IsPM And GetElementValue(setWOOpts, pntProperty)) Then WOAssetProperty(doc, PropGuid)
         End If
 
     End Sub
 
-    Private Sub WOAssetProperty(ByVal doc As C1PrintDocument, ByVal PropGuid As Guid)
+    Private Sub WOAssetProperty(ByVal doc As C1PrintDocument, ByVal PropGuid As Integer)
 
-        If PropGuid = Guid.Empty Then Exit Sub
+        If PropGuid = 0 Then Exit Sub
 
-        Dim Sql As String = "SELECT * FROM Properties WHERE UniqueID = '" & PropGuid.ToString & "'"
+        Dim Sql As String = "SELECT * FROM Properties WHERE UniqueID = " & PropGuid.ToString
 
-        Dim rdr As SqlDataReader
+        Dim rdr As OdbcDataReader
         Try
             rdr = rptOpenMainReader(Sql)   'open the datareader
             If Not rdr.HasRows Then
@@ -830,7 +830,7 @@ Module modPrintWO
     ''' Returns before the heading when there is no SafetyID, so no empty section appears.
     ''' GetInstructions' text is loaded as rich text.
     ''' </summary>
-    Private Sub SafetyInstructions(ByVal doc As C1PrintDocument, ByVal rdr As SqlDataReader)
+    Private Sub SafetyInstructions(ByVal doc As C1PrintDocument, ByVal rdr As OdbcDataReader)
 
         Dim ra As New RenderArea
 
@@ -852,17 +852,17 @@ Module modPrintWO
     ''' HideFeedback is True so a PM with no instructions prints nothing. The heading is added only
     ''' after rows are confirmed. Instructions print in Sequence order, then Title.
     ''' </summary>
-    Private Sub PMInstructions(ByVal doc As C1PrintDocument, ByVal TaskGuid As Guid)
+    Private Sub PMInstructions(ByVal doc As C1PrintDocument, ByVal TaskGuid As Integer)
 
-        If TaskGuid = Guid.Empty Then Exit Sub
+        If TaskGuid = 0 Then Exit Sub
 
-        Dim Sql As String = "SELECT * FROM WOInstructions WHERE WorkID = '" & TaskGuid.ToString & "' ORDER BY Sequence, Title"
+        Dim Sql As String = "SELECT * FROM WOInstructions WHERE WorkID = " & TaskGuid.ToString & " ORDER BY Sequence, Title"
 
         Dim ra As New RenderArea
         Dim rt As New RenderRichText
         Dim InstructTxt As String = ""
 
-        Dim rdr As SqlDataReader
+        Dim rdr As OdbcDataReader
         Try
             rdr = rptOpenReportReader(Sql, True)   'open the datareader
             If Not rdr.HasRows Then
@@ -895,7 +895,7 @@ Module modPrintWO
 
     End Sub
 
-    Private Sub StandardInstructions(ByVal doc As C1PrintDocument, ByVal rdr As SqlDataReader)
+    Private Sub StandardInstructions(ByVal doc As C1PrintDocument, ByVal rdr As OdbcDataReader)
 
         If IsDBNull(rdr.Item("Comments1")) Then Exit Sub
 
@@ -929,7 +929,7 @@ Module modPrintWO
     ''' Nothing prints when Delays is null. PrintWO calls this only for completed orders, and
     ''' rptWODetails always calls it.
     ''' </summary>
-    Private Sub CompletionandDelays(ByVal doc As C1PrintDocument, ByVal rdr As SqlDataReader)
+    Private Sub CompletionandDelays(ByVal doc As C1PrintDocument, ByVal rdr As OdbcDataReader)
 
         If IsDBNull(rdr.Item("Delays")) Then Exit Sub
 
@@ -948,16 +948,16 @@ Module modPrintWO
 
     End Sub
 
-    Private Sub WorkOrderMaterials(ByVal doc As C1PrintDocument, ByVal TaskGuid As Guid, Optional ByVal HideBorder As Boolean = False)
+    Private Sub WorkOrderMaterials(ByVal doc As C1PrintDocument, ByVal TaskGuid As Integer, Optional ByVal HideBorder As Boolean = False)
 
-        If TaskGuid = Guid.Empty Then Exit Sub
+        If TaskGuid = 0 Then Exit Sub
 
-        Dim Sql As String = "SELECT * FROM WOParts WHERE WorkID = '" & TaskGuid.ToString & "'"
+        Dim Sql As String = "SELECT * FROM WOParts WHERE WorkID = " & TaskGuid.ToString
 
         Dim ra As New RenderArea
         Dim tbl As New RenderTable
 
-        Dim rdr As SqlDataReader
+        Dim rdr As OdbcDataReader
         Try
             rdr = rptOpenReportReader(Sql, True)   'open the datareader
             If Not rdr.HasRows Then
@@ -1122,7 +1122,7 @@ Module modPrintWO
     ''' Shows the stored cost columns as they are, including the stored CostTotal, which is not
     ''' recalculated from the other five. A null column leaves its cell blank.
     ''' </summary>
-    Private Sub WorkOrderCosts(ByVal doc As C1PrintDocument, ByVal rdr As SqlDataReader)
+    Private Sub WorkOrderCosts(ByVal doc As C1PrintDocument, ByVal rdr As OdbcDataReader)
 
         Dim ra As New RenderArea
         Dim tbl As New RenderTable
@@ -1171,7 +1171,7 @@ Module modPrintWO
     ''' pntDetails selects the details title; False selects the estimated-costs title. There is no
     ''' logo or company text in this header.
     ''' </summary>
-    Private Sub WODetailsHeader(ByVal doc As C1PrintDocument, ByVal rdr As SqlDataReader, ByVal pntDetails As Boolean)
+    Private Sub WODetailsHeader(ByVal doc As C1PrintDocument, ByVal rdr As OdbcDataReader, ByVal pntDetails As Boolean)
 
         Dim ra As New RenderArea
         Dim imgAlign As New ImageAlign
@@ -1229,13 +1229,13 @@ Module modPrintWO
     ''' Sections print in call order: header, scheduling, completion, labor, materials, costs,
     ''' notes. Labor and materials tables print without grid lines.
     ''' </summary>
-    Public Sub rptWODetails(ByVal TaskGuid As Guid)
+    Public Sub rptWODetails(ByVal TaskGuid As Integer)
 
-        If TaskGuid = Guid.Empty Then Exit Sub
+        If TaskGuid = 0 Then Exit Sub
 
-        Dim Sql As String = "SELECT * FROM WorkOrders WHERE UniqueID = '" & TaskGuid.ToString & "'"
+        Dim Sql As String = "SELECT * FROM WorkOrders WHERE UniqueID = " & TaskGuid.ToString
 
-        Dim rdr As SqlDataReader
+        Dim rdr As OdbcDataReader
         Try
             rdr = rptOpenReportReader(Sql, False)   'open the datareader
             If Not rdr.HasRows Then
@@ -1277,19 +1277,21 @@ Module modPrintWO
         End Try
 
         rdr.Close() 'Need to close this reader or it will not let us open a new one
+        Dim obj As New SSTPreview.sstPreview
+        Dim rslts As Boolean = obj.ShowDocument(doc, SSTPreview.sstPreview.pntAction.preview, "")
 
     End Sub
 
-    Private Sub WorkOrderLabor(ByVal doc As C1PrintDocument, ByVal TaskGuid As Guid, Optional ByVal HideBorder As Boolean = False)
+    Private Sub WorkOrderLabor(ByVal doc As C1PrintDocument, ByVal TaskGuid As Integer, Optional ByVal HideBorder As Boolean = False)
 
-        If TaskGuid = Guid.Empty Then Exit Sub
+        If TaskGuid = 0 Then Exit Sub
 
-        Dim Sql As String = "SELECT * FROM WOLabor WHERE WorkID = '" & TaskGuid.ToString & "'"
+        Dim Sql As String = "SELECT * FROM WOLabor WHERE WorkID = " & TaskGuid.ToString
 
         Dim ra As New RenderArea
         Dim tbl As New RenderTable
 
-        Dim rdr As SqlDataReader
+        Dim rdr As OdbcDataReader
         Try
             rdr = rptOpenReportReader(Sql, True)   'open the datareader
             If Not rdr.HasRows Then
@@ -1366,7 +1368,7 @@ Module modPrintWO
     ''' strKey is the table row index. Each value cell spans columns 4-5 or 1-2, as in the
     ''' scheduling grid.
     ''' </summary>
-    Private Sub WorkOrderCompletion(ByVal doc As C1PrintDocument, ByVal rdr As SqlDataReader)
+    Private Sub WorkOrderCompletion(ByVal doc As C1PrintDocument, ByVal rdr As OdbcDataReader)
 
         Dim ra As New RenderArea
 
@@ -1462,16 +1464,16 @@ Module modPrintWO
     ''' Sums HoursWorked over the work order's labor rows, skipping nulls, e.g. 1.5 + 2.25 = 3.75.
     ''' Guid.Empty returns 0.
     ''' </summary>
-    Private Function RptActualManHours(ByVal WorkGuid As Guid) As Double
+    Private Function RptActualManHours(ByVal WorkGuid As Integer) As Double
 
-        If WorkGuid = Guid.Empty Then Exit Function
+        If WorkGuid = 0 Then Exit Function
 
         Dim HoursWorked As Double = 0.0
 
         Dim sql As String
-        sql = "SELECT * FROM WOLabor WHERE WorkID = '" & WorkGuid.ToString & "'"
+        sql = "SELECT * FROM WOLabor WHERE WorkID = " & WorkGuid.ToString
 
-        Dim wdr As SqlDataReader = WODataReader(sql)
+        Dim wdr As OdbcDataReader = WODataReader(sql)
 
         Dim runTotal As Double = 0.0
         If wdr.HasRows Then
@@ -1488,20 +1490,20 @@ Module modPrintWO
 
     End Function
 
-    Private Sub WorkOrderEstimatedLabor(ByVal doc As C1PrintDocument, ByVal TaskGuid As Guid, _
+    Private Sub WorkOrderEstimatedLabor(ByVal doc As C1PrintDocument, ByVal TaskGuid As Integer, _
     ByRef TotalLabor As Double, Optional ByVal HideBorder As Boolean = False)
 
         ' Reset before the empty-guid and no-rows exits, so the caller always gets 0 when no labor
         ' rows print.
         TotalLabor = 0.0
-        If TaskGuid = Guid.Empty Then Exit Sub
+        If TaskGuid = 0 Then Exit Sub
 
-        Dim Sql As String = "SELECT * FROM WOLabor WHERE WorkID = '" & TaskGuid.ToString & "'"
+        Dim Sql As String = "SELECT * FROM WOLabor WHERE WorkID = " & TaskGuid.ToString
 
         Dim ra As New RenderArea
         Dim tbl As New RenderTable
 
-        Dim rdr As SqlDataReader
+        Dim rdr As OdbcDataReader
         Try
             rdr = rptOpenReportReader(Sql, True)   'open the datareader
             If Not rdr.HasRows Then
@@ -1582,13 +1584,13 @@ Module modPrintWO
 
     End Sub
 
-    Public Sub rptWOEstimatedCosts(ByVal TaskGuid As Guid)
+    Public Sub rptWOEstimatedCosts(ByVal TaskGuid As Integer)
 
-        If TaskGuid = Guid.Empty Then Exit Sub
+        If TaskGuid = 0 Then Exit Sub
 
-        Dim Sql As String = "SELECT * FROM WorkOrders WHERE UniqueID = '" & TaskGuid.ToString & "'"
+        Dim Sql As String = "SELECT * FROM WorkOrders WHERE UniqueID = " & TaskGuid.ToString
 
-        Dim rdr As SqlDataReader
+        Dim rdr As OdbcDataReader
         Try
             rdr = rptOpenReportReader(Sql, False)   'open the datareader
             If Not rdr.HasRows Then
@@ -1630,6 +1632,8 @@ Module modPrintWO
         End Try
 
         rdr.Close() 'Need to close this reader or it will not let us open a new one
+        Dim obj As New SSTPreview.sstPreview
+        Dim rslts As Boolean = obj.ShowDocument(doc, SSTPreview.sstPreview.pntAction.preview, "")
 
     End Sub
 
@@ -1637,17 +1641,17 @@ Module modPrintWO
     ''' TotalParts is added to, never reset here, unlike WorkOrderEstimatedLabor. The caller must
     ''' pass 0, as rptWOEstimatedCosts does. On an early exit the value passed in is left unchanged.
     ''' </summary>
-    Private Sub WorkOrderEstimatedMaterials(ByVal doc As C1PrintDocument, ByVal TaskGuid As Guid,
+    Private Sub WorkOrderEstimatedMaterials(ByVal doc As C1PrintDocument, ByVal TaskGuid As Integer,
     ByRef TotalParts As Double, Optional ByVal HideBorder As Boolean = False)
 
-        If TaskGuid = Guid.Empty Then Exit Sub
+        If TaskGuid = 0 Then Exit Sub
 
-        Dim Sql As String = "SELECT * FROM WOParts WHERE WorkID = '" & TaskGuid.ToString & "'"
+        Dim Sql As String = "SELECT * FROM WOParts WHERE WorkID = " & TaskGuid.ToString
 
         Dim ra As New RenderArea
         Dim tbl As New RenderTable
 
-        Dim rdr As SqlDataReader
+        Dim rdr As OdbcDataReader
         Try
             rdr = rptOpenReportReader(Sql, True)   'open the datareader
             If Not rdr.HasRows Then
@@ -1730,7 +1734,7 @@ Module modPrintWO
     ''' taxes + other, skipping nulls. Example: 50.00 + 100.00 + 200.00 + 25.00 + null = 375.00,
     ''' with the Others cell left blank.
     ''' </summary>
-    Private Sub WorkOrderEstimatedCosts(ByVal doc As C1PrintDocument, ByVal rdr As SqlDataReader,
+    Private Sub WorkOrderEstimatedCosts(ByVal doc As C1PrintDocument, ByVal rdr As OdbcDataReader,
     ByVal TotalLabor As Double, ByVal TotalParts As Double)
 
         Dim ra As New RenderArea

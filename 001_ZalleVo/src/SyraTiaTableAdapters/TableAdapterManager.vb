@@ -1087,8 +1087,8 @@ Public Class TableAdapterManager
                 ' The shared connection and transaction are cast to the OLE DB types the adapters
                 ' use. Any other IDbConnection set on Connection makes this cast throw inside the
                 ' Try, which rolls the transaction back and rethrows.
-                Me._attachmentsTableAdapter.Connection = CType(workConnection, System.Data.OleDb.OleDbConnection)
-                Me._attachmentsTableAdapter.Transaction = CType(workTransaction, System.Data.OleDb.OleDbTransaction)
+                Me._attachmentsTableAdapter.Connection = CType(workConnection, Stubs.OleDb.OleDbConnection)
+                Me._attachmentsTableAdapter.Transaction = CType(workTransaction, Stubs.OleDb.OleDbTransaction)
                 ' Rows must keep their Added, Modified or Deleted state until the transaction
                 ' commits. If a later table fails and everything rolls back, the DataSet still
                 ' shows the pending changes and the save can be retried. Only adapters that had
@@ -1101,8 +1101,8 @@ Public Class TableAdapterManager
             End If
             If (Not (Me._auditGroupsTableAdapter) Is Nothing) Then
                 revertConnections.Add(Me._auditGroupsTableAdapter, Me._auditGroupsTableAdapter.Connection)
-                Me._auditGroupsTableAdapter.Connection = CType(workConnection, System.Data.OleDb.OleDbConnection)
-                Me._auditGroupsTableAdapter.Transaction = CType(workTransaction, System.Data.OleDb.OleDbTransaction)
+                Me._auditGroupsTableAdapter.Connection = CType(workConnection, Stubs.OleDb.OleDbConnection)
+                Me._auditGroupsTableAdapter.Transaction = CType(workTransaction, Stubs.OleDb.OleDbTransaction)
                 If Me._auditGroupsTableAdapter.Adapter.AcceptChangesDuringUpdate Then
                     Me._auditGroupsTableAdapter.Adapter.AcceptChangesDuringUpdate = False
                     adaptersWithAcceptChangesDuringUpdate.Add(Me._auditGroupsTableAdapter.Adapter)
@@ -1110,8 +1110,8 @@ Public Class TableAdapterManager
             End If
             If (Not (Me._auditItemsTableAdapter) Is Nothing) Then
                 revertConnections.Add(Me._auditItemsTableAdapter, Me._auditItemsTableAdapter.Connection)
-                Me._auditItemsTableAdapter.Connection = CType(workConnection, System.Data.OleDb.OleDbConnection)
-                Me._auditItemsTableAdapter.Transaction = CType(workTransaction, System.Data.OleDb.OleDbTransaction)
+                Me._auditItemsTableAdapter.Connection = CType(workConnection, Stubs.OleDb.OleDbConnection)
+                Me._auditItemsTableAdapter.Transaction = CType(workTransaction, Stubs.OleDb.OleDbTransaction)
                 If Me._auditItemsTableAdapter.Adapter.AcceptChangesDuringUpdate Then
                     Me._auditItemsTableAdapter.Adapter.AcceptChangesDuringUpdate = False
                     adaptersWithAcceptChangesDuringUpdate.Add(Me._auditItemsTableAdapter.Adapter)
@@ -1119,8 +1119,8 @@ Public Class TableAdapterManager
             End If
             If (Not (Me._foldersTableAdapter) Is Nothing) Then
                 revertConnections.Add(Me._foldersTableAdapter, Me._foldersTableAdapter.Connection)
-                Me._foldersTableAdapter.Connection = CType(workConnection, System.Data.OleDb.OleDbConnection)
-                Me._foldersTableAdapter.Transaction = CType(workTransaction, System.Data.OleDb.OleDbTransaction)
+                Me._foldersTableAdapter.Connection = CType(workConnection, Stubs.OleDb.OleDbConnection)
+                Me._foldersTableAdapter.Transaction = CType(workTransaction, Stubs.OleDb.OleDbTransaction)
                 If Me._foldersTableAdapter.Adapter.AcceptChangesDuringUpdate Then
                     Me._foldersTableAdapter.Adapter.AcceptChangesDuringUpdate = False
                     adaptersWithAcceptChangesDuringUpdate.Add(Me._foldersTableAdapter.Adapter)
@@ -1128,8 +1128,8 @@ Public Class TableAdapterManager
             End If
             If (Not (Me._instructionsTableAdapter) Is Nothing) Then
                 revertConnections.Add(Me._instructionsTableAdapter, Me._instructionsTableAdapter.Connection)
-                Me._instructionsTableAdapter.Connection = CType(workConnection, System.Data.OleDb.OleDbConnection)
-                Me._instructionsTableAdapter.Transaction = CType(workTransaction, System.Data.OleDb.OleDbTransaction)
+                Me._instructionsTableAdapter.Connection = CType(workConnection, Stubs.OleDb.OleDbConnection)
+                Me._instructionsTableAdapter.Transaction = CType(workTransaction, Stubs.OleDb.OleDbTransaction)
                 If Me._instructionsTableAdapter.Adapter.AcceptChangesDuringUpdate Then
                     Me._instructionsTableAdapter.Adapter.AcceptChangesDuringUpdate = False
                     adaptersWithAcceptChangesDuringUpdate.Add(Me._instructionsTableAdapter.Adapter)
@@ -1137,8 +1137,8 @@ Public Class TableAdapterManager
             End If
             If (Not (Me._pM_GroupsTableAdapter) Is Nothing) Then
                 revertConnections.Add(Me._pM_GroupsTableAdapter, Me._pM_GroupsTableAdapter.Connection)
-                Me._pM_GroupsTableAdapter.Connection = CType(workConnection, System.Data.OleDb.OleDbConnection)
-                Me._pM_GroupsTableAdapter.Transaction = CType(workTransaction, System.Data.OleDb.OleDbTransaction)
+                Me._pM_GroupsTableAdapter.Connection = CType(workConnection, Stubs.OleDb.OleDbConnection)
+                Me._pM_GroupsTableAdapter.Transaction = CType(workTransaction, Stubs.OleDb.OleDbTransaction)
                 If Me._pM_GroupsTableAdapter.Adapter.AcceptChangesDuringUpdate Then
                     Me._pM_GroupsTableAdapter.Adapter.AcceptChangesDuringUpdate = False
                     adaptersWithAcceptChangesDuringUpdate.Add(Me._pM_GroupsTableAdapter.Adapter)
@@ -1146,8 +1146,8 @@ Public Class TableAdapterManager
             End If
             If (Not (Me._repairCodesTableAdapter) Is Nothing) Then
                 revertConnections.Add(Me._repairCodesTableAdapter, Me._repairCodesTableAdapter.Connection)
-                Me._repairCodesTableAdapter.Connection = CType(workConnection, System.Data.OleDb.OleDbConnection)
-                Me._repairCodesTableAdapter.Transaction = CType(workTransaction, System.Data.OleDb.OleDbTransaction)
+                Me._repairCodesTableAdapter.Connection = CType(workConnection, Stubs.OleDb.OleDbConnection)
+                Me._repairCodesTableAdapter.Transaction = CType(workTransaction, Stubs.OleDb.OleDbTransaction)
                 If Me._repairCodesTableAdapter.Adapter.AcceptChangesDuringUpdate Then
                     Me._repairCodesTableAdapter.Adapter.AcceptChangesDuringUpdate = False
                     adaptersWithAcceptChangesDuringUpdate.Add(Me._repairCodesTableAdapter.Adapter)
@@ -1155,8 +1155,8 @@ Public Class TableAdapterManager
             End If
             If (Not (Me._timeTrackerTableAdapter) Is Nothing) Then
                 revertConnections.Add(Me._timeTrackerTableAdapter, Me._timeTrackerTableAdapter.Connection)
-                Me._timeTrackerTableAdapter.Connection = CType(workConnection, System.Data.OleDb.OleDbConnection)
-                Me._timeTrackerTableAdapter.Transaction = CType(workTransaction, System.Data.OleDb.OleDbTransaction)
+                Me._timeTrackerTableAdapter.Connection = CType(workConnection, Stubs.OleDb.OleDbConnection)
+                Me._timeTrackerTableAdapter.Transaction = CType(workTransaction, Stubs.OleDb.OleDbTransaction)
                 If Me._timeTrackerTableAdapter.Adapter.AcceptChangesDuringUpdate Then
                     Me._timeTrackerTableAdapter.Adapter.AcceptChangesDuringUpdate = False
                     adaptersWithAcceptChangesDuringUpdate.Add(Me._timeTrackerTableAdapter.Adapter)
@@ -1164,8 +1164,8 @@ Public Class TableAdapterManager
             End If
             If (Not (Me._wOAssetsTableAdapter) Is Nothing) Then
                 revertConnections.Add(Me._wOAssetsTableAdapter, Me._wOAssetsTableAdapter.Connection)
-                Me._wOAssetsTableAdapter.Connection = CType(workConnection, System.Data.OleDb.OleDbConnection)
-                Me._wOAssetsTableAdapter.Transaction = CType(workTransaction, System.Data.OleDb.OleDbTransaction)
+                Me._wOAssetsTableAdapter.Connection = CType(workConnection, Stubs.OleDb.OleDbConnection)
+                Me._wOAssetsTableAdapter.Transaction = CType(workTransaction, Stubs.OleDb.OleDbTransaction)
                 If Me._wOAssetsTableAdapter.Adapter.AcceptChangesDuringUpdate Then
                     Me._wOAssetsTableAdapter.Adapter.AcceptChangesDuringUpdate = False
                     adaptersWithAcceptChangesDuringUpdate.Add(Me._wOAssetsTableAdapter.Adapter)
@@ -1173,8 +1173,8 @@ Public Class TableAdapterManager
             End If
             If (Not (Me._wOAuditsTableAdapter) Is Nothing) Then
                 revertConnections.Add(Me._wOAuditsTableAdapter, Me._wOAuditsTableAdapter.Connection)
-                Me._wOAuditsTableAdapter.Connection = CType(workConnection, System.Data.OleDb.OleDbConnection)
-                Me._wOAuditsTableAdapter.Transaction = CType(workTransaction, System.Data.OleDb.OleDbTransaction)
+                Me._wOAuditsTableAdapter.Connection = CType(workConnection, Stubs.OleDb.OleDbConnection)
+                Me._wOAuditsTableAdapter.Transaction = CType(workTransaction, Stubs.OleDb.OleDbTransaction)
                 If Me._wOAuditsTableAdapter.Adapter.AcceptChangesDuringUpdate Then
                     Me._wOAuditsTableAdapter.Adapter.AcceptChangesDuringUpdate = False
                     adaptersWithAcceptChangesDuringUpdate.Add(Me._wOAuditsTableAdapter.Adapter)
@@ -1182,8 +1182,8 @@ Public Class TableAdapterManager
             End If
             If (Not (Me._wOInstructionsTableAdapter) Is Nothing) Then
                 revertConnections.Add(Me._wOInstructionsTableAdapter, Me._wOInstructionsTableAdapter.Connection)
-                Me._wOInstructionsTableAdapter.Connection = CType(workConnection, System.Data.OleDb.OleDbConnection)
-                Me._wOInstructionsTableAdapter.Transaction = CType(workTransaction, System.Data.OleDb.OleDbTransaction)
+                Me._wOInstructionsTableAdapter.Connection = CType(workConnection, Stubs.OleDb.OleDbConnection)
+                Me._wOInstructionsTableAdapter.Transaction = CType(workTransaction, Stubs.OleDb.OleDbTransaction)
                 If Me._wOInstructionsTableAdapter.Adapter.AcceptChangesDuringUpdate Then
                     Me._wOInstructionsTableAdapter.Adapter.AcceptChangesDuringUpdate = False
                     adaptersWithAcceptChangesDuringUpdate.Add(Me._wOInstructionsTableAdapter.Adapter)
@@ -1191,8 +1191,8 @@ Public Class TableAdapterManager
             End If
             If (Not (Me._wOLaborTableAdapter) Is Nothing) Then
                 revertConnections.Add(Me._wOLaborTableAdapter, Me._wOLaborTableAdapter.Connection)
-                Me._wOLaborTableAdapter.Connection = CType(workConnection, System.Data.OleDb.OleDbConnection)
-                Me._wOLaborTableAdapter.Transaction = CType(workTransaction, System.Data.OleDb.OleDbTransaction)
+                Me._wOLaborTableAdapter.Connection = CType(workConnection, Stubs.OleDb.OleDbConnection)
+                Me._wOLaborTableAdapter.Transaction = CType(workTransaction, Stubs.OleDb.OleDbTransaction)
                 If Me._wOLaborTableAdapter.Adapter.AcceptChangesDuringUpdate Then
                     Me._wOLaborTableAdapter.Adapter.AcceptChangesDuringUpdate = False
                     adaptersWithAcceptChangesDuringUpdate.Add(Me._wOLaborTableAdapter.Adapter)
@@ -1200,8 +1200,8 @@ Public Class TableAdapterManager
             End If
             If (Not (Me._wOPartsTableAdapter) Is Nothing) Then
                 revertConnections.Add(Me._wOPartsTableAdapter, Me._wOPartsTableAdapter.Connection)
-                Me._wOPartsTableAdapter.Connection = CType(workConnection, System.Data.OleDb.OleDbConnection)
-                Me._wOPartsTableAdapter.Transaction = CType(workTransaction, System.Data.OleDb.OleDbTransaction)
+                Me._wOPartsTableAdapter.Connection = CType(workConnection, Stubs.OleDb.OleDbConnection)
+                Me._wOPartsTableAdapter.Transaction = CType(workTransaction, Stubs.OleDb.OleDbTransaction)
                 If Me._wOPartsTableAdapter.Adapter.AcceptChangesDuringUpdate Then
                     Me._wOPartsTableAdapter.Adapter.AcceptChangesDuringUpdate = False
                     adaptersWithAcceptChangesDuringUpdate.Add(Me._wOPartsTableAdapter.Adapter)
@@ -1209,8 +1209,8 @@ Public Class TableAdapterManager
             End If
             If (Not (Me._wOProceduresTableAdapter) Is Nothing) Then
                 revertConnections.Add(Me._wOProceduresTableAdapter, Me._wOProceduresTableAdapter.Connection)
-                Me._wOProceduresTableAdapter.Connection = CType(workConnection, System.Data.OleDb.OleDbConnection)
-                Me._wOProceduresTableAdapter.Transaction = CType(workTransaction, System.Data.OleDb.OleDbTransaction)
+                Me._wOProceduresTableAdapter.Connection = CType(workConnection, Stubs.OleDb.OleDbConnection)
+                Me._wOProceduresTableAdapter.Transaction = CType(workTransaction, Stubs.OleDb.OleDbTransaction)
                 If Me._wOProceduresTableAdapter.Adapter.AcceptChangesDuringUpdate Then
                     Me._wOProceduresTableAdapter.Adapter.AcceptChangesDuringUpdate = False
                     adaptersWithAcceptChangesDuringUpdate.Add(Me._wOProceduresTableAdapter.Adapter)
@@ -1218,8 +1218,8 @@ Public Class TableAdapterManager
             End If
             If (Not (Me._wOQuickTableAdapter) Is Nothing) Then
                 revertConnections.Add(Me._wOQuickTableAdapter, Me._wOQuickTableAdapter.Connection)
-                Me._wOQuickTableAdapter.Connection = CType(workConnection, System.Data.OleDb.OleDbConnection)
-                Me._wOQuickTableAdapter.Transaction = CType(workTransaction, System.Data.OleDb.OleDbTransaction)
+                Me._wOQuickTableAdapter.Connection = CType(workConnection, Stubs.OleDb.OleDbConnection)
+                Me._wOQuickTableAdapter.Transaction = CType(workTransaction, Stubs.OleDb.OleDbTransaction)
                 If Me._wOQuickTableAdapter.Adapter.AcceptChangesDuringUpdate Then
                     Me._wOQuickTableAdapter.Adapter.AcceptChangesDuringUpdate = False
                     adaptersWithAcceptChangesDuringUpdate.Add(Me._wOQuickTableAdapter.Adapter)
@@ -1227,8 +1227,8 @@ Public Class TableAdapterManager
             End If
             If (Not (Me._workOrdersTableAdapter) Is Nothing) Then
                 revertConnections.Add(Me._workOrdersTableAdapter, Me._workOrdersTableAdapter.Connection)
-                Me._workOrdersTableAdapter.Connection = CType(workConnection, System.Data.OleDb.OleDbConnection)
-                Me._workOrdersTableAdapter.Transaction = CType(workTransaction, System.Data.OleDb.OleDbTransaction)
+                Me._workOrdersTableAdapter.Connection = CType(workConnection, Stubs.OleDb.OleDbConnection)
+                Me._workOrdersTableAdapter.Transaction = CType(workTransaction, Stubs.OleDb.OleDbTransaction)
                 If Me._workOrdersTableAdapter.Adapter.AcceptChangesDuringUpdate Then
                     Me._workOrdersTableAdapter.Adapter.AcceptChangesDuringUpdate = False
                     adaptersWithAcceptChangesDuringUpdate.Add(Me._workOrdersTableAdapter.Adapter)
@@ -1236,8 +1236,8 @@ Public Class TableAdapterManager
             End If
             If (Not (Me._wOSettingsTableAdapter) Is Nothing) Then
                 revertConnections.Add(Me._wOSettingsTableAdapter, Me._wOSettingsTableAdapter.Connection)
-                Me._wOSettingsTableAdapter.Connection = CType(workConnection, System.Data.OleDb.OleDbConnection)
-                Me._wOSettingsTableAdapter.Transaction = CType(workTransaction, System.Data.OleDb.OleDbTransaction)
+                Me._wOSettingsTableAdapter.Connection = CType(workConnection, Stubs.OleDb.OleDbConnection)
+                Me._wOSettingsTableAdapter.Transaction = CType(workTransaction, Stubs.OleDb.OleDbTransaction)
                 If Me._wOSettingsTableAdapter.Adapter.AcceptChangesDuringUpdate Then
                     Me._wOSettingsTableAdapter.Adapter.AcceptChangesDuringUpdate = False
                     adaptersWithAcceptChangesDuringUpdate.Add(Me._wOSettingsTableAdapter.Adapter)
@@ -1245,8 +1245,8 @@ Public Class TableAdapterManager
             End If
             If (Not (Me._wOVendorsTableAdapter) Is Nothing) Then
                 revertConnections.Add(Me._wOVendorsTableAdapter, Me._wOVendorsTableAdapter.Connection)
-                Me._wOVendorsTableAdapter.Connection = CType(workConnection, System.Data.OleDb.OleDbConnection)
-                Me._wOVendorsTableAdapter.Transaction = CType(workTransaction, System.Data.OleDb.OleDbTransaction)
+                Me._wOVendorsTableAdapter.Connection = CType(workConnection, Stubs.OleDb.OleDbConnection)
+                Me._wOVendorsTableAdapter.Transaction = CType(workTransaction, Stubs.OleDb.OleDbTransaction)
                 If Me._wOVendorsTableAdapter.Adapter.AcceptChangesDuringUpdate Then
                     Me._wOVendorsTableAdapter.Adapter.AcceptChangesDuringUpdate = False
                     adaptersWithAcceptChangesDuringUpdate.Add(Me._wOVendorsTableAdapter.Adapter)
@@ -1342,75 +1342,75 @@ Public Class TableAdapterManager
                 ' Each adapter gets back the connection it had before the save, and its
                 ' Transaction is cleared so that later calls on the adapter do not run inside the
                 ' finished transaction.
-                Me._attachmentsTableAdapter.Connection = CType(revertConnections(Me._attachmentsTableAdapter), System.Data.OleDb.OleDbConnection)
+                Me._attachmentsTableAdapter.Connection = CType(revertConnections(Me._attachmentsTableAdapter), Stubs.OleDb.OleDbConnection)
                 Me._attachmentsTableAdapter.Transaction = Nothing
             End If
             If (Not (Me._auditGroupsTableAdapter) Is Nothing) Then
-                Me._auditGroupsTableAdapter.Connection = CType(revertConnections(Me._auditGroupsTableAdapter), System.Data.OleDb.OleDbConnection)
+                Me._auditGroupsTableAdapter.Connection = CType(revertConnections(Me._auditGroupsTableAdapter), Stubs.OleDb.OleDbConnection)
                 Me._auditGroupsTableAdapter.Transaction = Nothing
             End If
             If (Not (Me._auditItemsTableAdapter) Is Nothing) Then
-                Me._auditItemsTableAdapter.Connection = CType(revertConnections(Me._auditItemsTableAdapter), System.Data.OleDb.OleDbConnection)
+                Me._auditItemsTableAdapter.Connection = CType(revertConnections(Me._auditItemsTableAdapter), Stubs.OleDb.OleDbConnection)
                 Me._auditItemsTableAdapter.Transaction = Nothing
             End If
             If (Not (Me._foldersTableAdapter) Is Nothing) Then
-                Me._foldersTableAdapter.Connection = CType(revertConnections(Me._foldersTableAdapter), System.Data.OleDb.OleDbConnection)
+                Me._foldersTableAdapter.Connection = CType(revertConnections(Me._foldersTableAdapter), Stubs.OleDb.OleDbConnection)
                 Me._foldersTableAdapter.Transaction = Nothing
             End If
             If (Not (Me._instructionsTableAdapter) Is Nothing) Then
-                Me._instructionsTableAdapter.Connection = CType(revertConnections(Me._instructionsTableAdapter), System.Data.OleDb.OleDbConnection)
+                Me._instructionsTableAdapter.Connection = CType(revertConnections(Me._instructionsTableAdapter), Stubs.OleDb.OleDbConnection)
                 Me._instructionsTableAdapter.Transaction = Nothing
             End If
             If (Not (Me._pM_GroupsTableAdapter) Is Nothing) Then
-                Me._pM_GroupsTableAdapter.Connection = CType(revertConnections(Me._pM_GroupsTableAdapter), System.Data.OleDb.OleDbConnection)
+                Me._pM_GroupsTableAdapter.Connection = CType(revertConnections(Me._pM_GroupsTableAdapter), Stubs.OleDb.OleDbConnection)
                 Me._pM_GroupsTableAdapter.Transaction = Nothing
             End If
             If (Not (Me._repairCodesTableAdapter) Is Nothing) Then
-                Me._repairCodesTableAdapter.Connection = CType(revertConnections(Me._repairCodesTableAdapter), System.Data.OleDb.OleDbConnection)
+                Me._repairCodesTableAdapter.Connection = CType(revertConnections(Me._repairCodesTableAdapter), Stubs.OleDb.OleDbConnection)
                 Me._repairCodesTableAdapter.Transaction = Nothing
             End If
             If (Not (Me._timeTrackerTableAdapter) Is Nothing) Then
-                Me._timeTrackerTableAdapter.Connection = CType(revertConnections(Me._timeTrackerTableAdapter), System.Data.OleDb.OleDbConnection)
+                Me._timeTrackerTableAdapter.Connection = CType(revertConnections(Me._timeTrackerTableAdapter), Stubs.OleDb.OleDbConnection)
                 Me._timeTrackerTableAdapter.Transaction = Nothing
             End If
             If (Not (Me._wOAssetsTableAdapter) Is Nothing) Then
-                Me._wOAssetsTableAdapter.Connection = CType(revertConnections(Me._wOAssetsTableAdapter), System.Data.OleDb.OleDbConnection)
+                Me._wOAssetsTableAdapter.Connection = CType(revertConnections(Me._wOAssetsTableAdapter), Stubs.OleDb.OleDbConnection)
                 Me._wOAssetsTableAdapter.Transaction = Nothing
             End If
             If (Not (Me._wOAuditsTableAdapter) Is Nothing) Then
-                Me._wOAuditsTableAdapter.Connection = CType(revertConnections(Me._wOAuditsTableAdapter), System.Data.OleDb.OleDbConnection)
+                Me._wOAuditsTableAdapter.Connection = CType(revertConnections(Me._wOAuditsTableAdapter), Stubs.OleDb.OleDbConnection)
                 Me._wOAuditsTableAdapter.Transaction = Nothing
             End If
             If (Not (Me._wOInstructionsTableAdapter) Is Nothing) Then
-                Me._wOInstructionsTableAdapter.Connection = CType(revertConnections(Me._wOInstructionsTableAdapter), System.Data.OleDb.OleDbConnection)
+                Me._wOInstructionsTableAdapter.Connection = CType(revertConnections(Me._wOInstructionsTableAdapter), Stubs.OleDb.OleDbConnection)
                 Me._wOInstructionsTableAdapter.Transaction = Nothing
             End If
             If (Not (Me._wOLaborTableAdapter) Is Nothing) Then
-                Me._wOLaborTableAdapter.Connection = CType(revertConnections(Me._wOLaborTableAdapter), System.Data.OleDb.OleDbConnection)
+                Me._wOLaborTableAdapter.Connection = CType(revertConnections(Me._wOLaborTableAdapter), Stubs.OleDb.OleDbConnection)
                 Me._wOLaborTableAdapter.Transaction = Nothing
             End If
             If (Not (Me._wOPartsTableAdapter) Is Nothing) Then
-                Me._wOPartsTableAdapter.Connection = CType(revertConnections(Me._wOPartsTableAdapter), System.Data.OleDb.OleDbConnection)
+                Me._wOPartsTableAdapter.Connection = CType(revertConnections(Me._wOPartsTableAdapter), Stubs.OleDb.OleDbConnection)
                 Me._wOPartsTableAdapter.Transaction = Nothing
             End If
             If (Not (Me._wOProceduresTableAdapter) Is Nothing) Then
-                Me._wOProceduresTableAdapter.Connection = CType(revertConnections(Me._wOProceduresTableAdapter), System.Data.OleDb.OleDbConnection)
+                Me._wOProceduresTableAdapter.Connection = CType(revertConnections(Me._wOProceduresTableAdapter), Stubs.OleDb.OleDbConnection)
                 Me._wOProceduresTableAdapter.Transaction = Nothing
             End If
             If (Not (Me._wOQuickTableAdapter) Is Nothing) Then
-                Me._wOQuickTableAdapter.Connection = CType(revertConnections(Me._wOQuickTableAdapter), System.Data.OleDb.OleDbConnection)
+                Me._wOQuickTableAdapter.Connection = CType(revertConnections(Me._wOQuickTableAdapter), Stubs.OleDb.OleDbConnection)
                 Me._wOQuickTableAdapter.Transaction = Nothing
             End If
             If (Not (Me._workOrdersTableAdapter) Is Nothing) Then
-                Me._workOrdersTableAdapter.Connection = CType(revertConnections(Me._workOrdersTableAdapter), System.Data.OleDb.OleDbConnection)
+                Me._workOrdersTableAdapter.Connection = CType(revertConnections(Me._workOrdersTableAdapter), Stubs.OleDb.OleDbConnection)
                 Me._workOrdersTableAdapter.Transaction = Nothing
             End If
             If (Not (Me._wOSettingsTableAdapter) Is Nothing) Then
-                Me._wOSettingsTableAdapter.Connection = CType(revertConnections(Me._wOSettingsTableAdapter), System.Data.OleDb.OleDbConnection)
+                Me._wOSettingsTableAdapter.Connection = CType(revertConnections(Me._wOSettingsTableAdapter), Stubs.OleDb.OleDbConnection)
                 Me._wOSettingsTableAdapter.Transaction = Nothing
             End If
             If (Not (Me._wOVendorsTableAdapter) Is Nothing) Then
-                Me._wOVendorsTableAdapter.Connection = CType(revertConnections(Me._wOVendorsTableAdapter), System.Data.OleDb.OleDbConnection)
+                Me._wOVendorsTableAdapter.Connection = CType(revertConnections(Me._wOVendorsTableAdapter), Stubs.OleDb.OleDbConnection)
                 Me._wOVendorsTableAdapter.Transaction = Nothing
             End If
             '

@@ -69,6 +69,13 @@ Namespace DevExpress.XtraEditors
 
     Public Class GroupControl
         Inherits GroupBox
+        Implements ISupportInitialize
+
+        Public Sub BeginInit() Implements ISupportInitialize.BeginInit
+        End Sub
+
+        Public Sub EndInit() Implements ISupportInitialize.EndInit
+        End Sub
 
         Private ReadOnly _appearance As New DevExpress.Utils.AppearanceObject
 
@@ -88,11 +95,25 @@ Namespace DevExpress.XtraEditors
 
     Public Class PanelControl
         Inherits Panel
+        Implements ISupportInitialize
+
+        Public Sub BeginInit() Implements ISupportInitialize.BeginInit
+        End Sub
+
+        Public Sub EndInit() Implements ISupportInitialize.EndInit
+        End Sub
     End Class
 
     ''' <summary>A SplitContainer: Horizontal puts the panels side by side, SplitterPosition is the first panel's size.</summary>
     Public Class SplitContainerControl
         Inherits SplitContainer
+        Implements ISupportInitialize
+
+        Public Shadows Sub BeginInit() Implements ISupportInitialize.BeginInit
+        End Sub
+
+        Public Shadows Sub EndInit() Implements ISupportInitialize.EndInit
+        End Sub
 
         Private _position As Integer = -1
 

@@ -28,7 +28,6 @@ Namespace DevExpress.XtraEditors.Mask
     Public Class MaskProperties
         Public Property MaskType As MaskType = MaskType.None
         Public Property EditMask As String = ""
-        Public Property UseMaskAsDisplayFormat As Boolean
     End Class
 
 End Namespace
@@ -103,21 +102,15 @@ Namespace DevExpress.XtraEditors.Controls
             Me.Width = width
             Me.Enabled = enabled
             Me.Visible = visible
-            Me.IsLeft = isLeft
             Me.Image = image
-            Me.ToolTip = toolTip
-            Me.Tag = tag
         End Sub
 
-        Public Property Kind As ButtonPredefines
-        Public Property Caption As String = ""
-        Public Property Width As Integer = -1
-        Public Property Enabled As Boolean = True
-        Public Property Visible As Boolean = True
-        Public Property IsLeft As Boolean
-        Public Property Image As Image
-        Public Property ToolTip As String = ""
-        Public Property Tag As Object
+        Public ReadOnly Property Kind As ButtonPredefines
+        Friend ReadOnly Caption As String = ""
+        Friend ReadOnly Width As Integer = -1
+        Friend ReadOnly Enabled As Boolean = True
+        Friend ReadOnly Visible As Boolean = True
+        Friend ReadOnly Image As Image
 
         ''' <summary>What the button shows when it has no caption.</summary>
         Friend Function DisplayText() As String
@@ -201,7 +194,7 @@ Namespace DevExpress.XtraEditors.Controls
         Inherits ComboBoxItemCollection
 
         ''' <summary>The first item whose Value equals the given value, or Nothing.</summary>
-        Public Function GetItem(ByVal value As Object) As ImageComboBoxItem
+        Friend Function GetItem(ByVal value As Object) As ImageComboBoxItem
             For Each o In Me
                 Dim i = TryCast(o, ImageComboBoxItem)
                 If i IsNot Nothing AndAlso Object.Equals(i.Value, value) Then Return i
@@ -223,21 +216,8 @@ Namespace DevExpress.XtraEditors.Controls
 
     Public Delegate Sub ButtonPressedEventHandler(ByVal sender As Object, ByVal e As ButtonPressedEventArgs)
 
-    Public Enum PopupCloseMode
-        Normal
-        Cancel
-        Immediate
-        CloseUpKey
-    End Enum
-
     Public Class ClosedEventArgs
         Inherits EventArgs
-
-        Public Sub New(ByVal closeMode As PopupCloseMode)
-            Me.CloseMode = closeMode
-        End Sub
-
-        Public ReadOnly Property CloseMode As PopupCloseMode
     End Class
 
     Public Delegate Sub ClosedEventHandler(ByVal sender As Object, ByVal e As ClosedEventArgs)

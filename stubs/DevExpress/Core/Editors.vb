@@ -170,10 +170,6 @@ Namespace DevExpress.XtraEditors
             End Get
         End Property
 
-        Protected Overrides Function FormatEditValue(ByVal value As Object) As String
-            If IsNull(value) Then Return ""
-            Return Properties.DisplayFormat.GetDisplayText(value)
-        End Function
     End Class
 
     Public Class MemoEdit
@@ -240,7 +236,7 @@ Namespace DevExpress.XtraEditors
                 Dim eb = b
                 Dim btn As New Button With {.Text = b.DisplayText(), .Enabled = b.Enabled, .Width = If(b.Width > 0, b.Width, 18),
                                             .Margin = Padding.Empty, .Padding = Padding.Empty, .FlatStyle = FlatStyle.Flat, .TabStop = False,
-                                            .Image = b.Image, .Cursor = Cursors.Default}
+                                            .Image = b.Image, .Cursor = Cursors.Default, .BackColor = SystemColors.Control}
                 btn.FlatAppearance.BorderSize = 0
                 AddHandler btn.Click, Sub() PerformButtonClick(eb)
                 _panel.Controls.Add(btn)
@@ -321,15 +317,6 @@ Namespace DevExpress.XtraEditors
             End Get
         End Property
 
-        Public Property Color As Color
-            Get
-                Return ToColor(EditValue)
-            End Get
-            Set(value As Color)
-                EditValue = value
-            End Set
-        End Property
-
         Private Shared Function ToColor(ByVal v As Object) As Color
             If IsNull(v) Then Return Color.Empty
             If TypeOf v Is Color Then Return CType(v, Color)
@@ -363,7 +350,7 @@ Namespace DevExpress.XtraEditors
 
         Protected Overrides Sub PerformButtonClick(ByVal button As EditorButton)
             If Not Properties.ReadOnly Then
-                Using dlg As New ColorDialog With {.Color = Color}
+                Using dlg As New ColorDialog With {.Color = ToColor(EditValue)}
                     If dlg.ShowDialog(Me) = DialogResult.OK Then EditValue = dlg.Color
                 End Using
             End If
@@ -378,7 +365,6 @@ Namespace DevExpress.XtraEditors
         Private _editValue As Object
         Private _syncing As Boolean
         Private ReadOnly _properties As New RepositoryItemSpinEdit
-        Private _superTip As DevExpress.Utils.SuperToolTip
 
         Public Event EditValueChanged As EventHandler
 
@@ -396,16 +382,6 @@ Namespace DevExpress.XtraEditors
 
         Public Property MenuManager As DevExpress.Utils.Menu.IDXMenuManager
         Public Property StyleController As IStyleController
-
-        Public Property SuperTip As DevExpress.Utils.SuperToolTip
-            Get
-                Return _superTip
-            End Get
-            Set(value As DevExpress.Utils.SuperToolTip)
-                _superTip = value
-                SetTip(Me, value)
-            End Set
-        End Property
 
         <Bindable(True)>
         Public Property EditValue As Object
@@ -481,7 +457,6 @@ Namespace DevExpress.XtraEditors
         Public Sub New()
             Format = DateTimePickerFormat.Custom
             CustomFormat = " "
-            AddHandler _properties.Changed, Sub() Enabled = Enabled
         End Sub
 
         <DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)>
@@ -491,7 +466,6 @@ Namespace DevExpress.XtraEditors
             End Get
         End Property
 
-        Public Property MenuManager As DevExpress.Utils.Menu.IDXMenuManager
         Public Property StyleController As IStyleController
 
         Public Property SuperTip As DevExpress.Utils.SuperToolTip
@@ -539,16 +513,6 @@ Namespace DevExpress.XtraEditors
             End Set
         End Property
 
-        Public Shadows Property DateTime As Date
-            Get
-                If TypeOf _editValue Is Date Then Return CDate(_editValue)
-                Return Date.MinValue
-            End Get
-            Set(value As Date)
-                EditValue = value
-            End Set
-        End Property
-
         ''' <summary>The shown date as text ("" when blank); setting it sets EditValue.</summary>
         Public Overrides Property Text As String
             Get
@@ -567,7 +531,16 @@ Namespace DevExpress.XtraEditors
 
         Protected Overrides Sub OnValueChanged(e As EventArgs)
             MyBase.OnValueChanged(e)
-            If _syncing OrElse _properties.ReadOnly Then Return
+            If _syncing Then Return
+            If _properties.ReadOnly Then
+                ' A read-only editor shows its value again.
+                If TypeOf _editValue Is Date Then
+                    _syncing = True
+                    MyBase.Value = CDate(_editValue)
+                    _syncing = False
+                End If
+                Return
+            End If
             Dim v As Date = MyBase.Value
             If Not TypeOf _editValue Is Date Then v = v.Date
             EditValue = v
@@ -575,7 +548,7 @@ Namespace DevExpress.XtraEditors
 
         Protected Overrides Sub OnCloseUp(eventargs As EventArgs)
             MyBase.OnCloseUp(eventargs)
-            RaiseEvent Closed(Me, New ClosedEventArgs(PopupCloseMode.Normal))
+            RaiseEvent Closed(Me, New ClosedEventArgs)
         End Sub
 
         Protected Overrides Sub OnKeyDown(e As KeyEventArgs)
@@ -689,7 +662,7 @@ Namespace DevExpress.XtraEditors
 
         Protected Overrides Sub OnDropDownClosed(e As EventArgs)
             MyBase.OnDropDownClosed(e)
-            RaiseEvent Closed(Me, New ClosedEventArgs(PopupCloseMode.Normal))
+            RaiseEvent Closed(Me, New ClosedEventArgs)
         End Sub
 
         Protected Overrides Sub OnKeyPress(e As KeyPressEventArgs)
@@ -756,7 +729,6 @@ Namespace DevExpress.XtraEditors
         Private _editValue As Object = False
         Private _syncing As Boolean
         Private ReadOnly _properties As New RepositoryItemCheckEdit
-        Private _superTip As DevExpress.Utils.SuperToolTip
 
         Public Event EditValueChanged As EventHandler
 
@@ -774,16 +746,6 @@ Namespace DevExpress.XtraEditors
 
         Public Property MenuManager As DevExpress.Utils.Menu.IDXMenuManager
         Public Property StyleController As IStyleController
-
-        Public Property SuperTip As DevExpress.Utils.SuperToolTip
-            Get
-                Return _superTip
-            End Get
-            Set(value As DevExpress.Utils.SuperToolTip)
-                _superTip = value
-                SetTip(Me, value)
-            End Set
-        End Property
 
         <Bindable(True)>
         Public Property EditValue As Object

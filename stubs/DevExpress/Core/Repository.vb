@@ -43,7 +43,7 @@ Namespace DevExpress.XtraEditors.Repository
         End Property
 
         ''' <summary>The text this item shows for a value (grid cells use it).</summary>
-        Public Overridable Function GetDisplayText(ByVal editValue As Object) As String
+        Friend Overridable Function GetDisplayText(ByVal editValue As Object) As String
             If editValue Is Nothing OrElse IsDBNull(editValue) Then Return ""
             Return editValue.ToString()
         End Function
@@ -65,11 +65,10 @@ Namespace DevExpress.XtraEditors.Repository
 
         Public ReadOnly Property Mask As New DevExpress.XtraEditors.Mask.MaskProperties
         Public Property NullText As String = ""
-        Public ReadOnly Property DisplayFormat As New DevExpress.Utils.FormatInfo
 
-        Public Overrides Function GetDisplayText(ByVal editValue As Object) As String
+        Friend Overrides Function GetDisplayText(ByVal editValue As Object) As String
             If editValue Is Nothing OrElse IsDBNull(editValue) Then Return NullText
-            Return DisplayFormat.GetDisplayText(editValue)
+            Return MyBase.GetDisplayText(editValue)
         End Function
     End Class
 
@@ -152,7 +151,7 @@ Namespace DevExpress.XtraEditors.Repository
         Public Property SmallImages As Object
         Public Property GlyphAlignment As DevExpress.Utils.HorzAlignment = DevExpress.Utils.HorzAlignment.Default
 
-        Public Overrides Function GetDisplayText(ByVal editValue As Object) As String
+        Friend Overrides Function GetDisplayText(ByVal editValue As Object) As String
             Dim i = Items.GetItem(editValue)
             If i IsNot Nothing Then Return i.Description
             Return MyBase.GetDisplayText(editValue)
@@ -187,7 +186,7 @@ Namespace DevExpress.XtraEditors.Repository
         Public Property DisplayMember As String = ""
         Public Property ValueMember As String = ""
 
-        Public Overrides Function GetDisplayText(ByVal editValue As Object) As String
+        Friend Overrides Function GetDisplayText(ByVal editValue As Object) As String
             If editValue Is Nothing OrElse IsDBNull(editValue) Then Return NullText
             Dim list = TryCast(ListBindingHelper.GetList(DataSource), IList)
             If list IsNot Nothing AndAlso ValueMember <> "" AndAlso DisplayMember <> "" Then
@@ -276,7 +275,7 @@ Namespace DevExpress.XtraEditors.Repository
         Public Property ProgressViewStyle As ProgressViewStyle = ProgressViewStyle.Broken
         Public Property ShowTitle As Boolean
 
-        Public Overrides Function GetDisplayText(ByVal editValue As Object) As String
+        Friend Overrides Function GetDisplayText(ByVal editValue As Object) As String
             If editValue Is Nothing OrElse IsDBNull(editValue) Then Return ""
             Return editValue.ToString() & "%"
         End Function

@@ -48,7 +48,7 @@ Namespace DevExpress.Utils
         Public Property FormatType As FormatType = FormatType.None
         Public Property FormatString As String = ""
 
-        Public Function GetDisplayText(ByVal value As Object) As String
+        Friend Function GetDisplayText(ByVal value As Object) As String
             If value Is Nothing OrElse IsDBNull(value) Then Return ""
             If FormatString <> "" AndAlso TypeOf value Is IFormattable Then
                 Dim f As String = FormatString
@@ -68,7 +68,6 @@ Namespace DevExpress.Utils
 
     Public Class TextOptions
         Public Property HAlignment As HorzAlignment = HorzAlignment.Default
-        Public Property VAlignment As VertAlignment = VertAlignment.Default
         Public Property WordWrap As WordWrap = WordWrap.Default
 
         ''' <summary>The alignment as WinForms content alignment (Near when not set).</summary>
@@ -91,17 +90,13 @@ Namespace DevExpress.Utils
 
     Public Class AppearanceOptions
         Public Property UseFont As Boolean
-        Public Property UseForeColor As Boolean
         Public Property UseBackColor As Boolean
         Public Property UseTextOptions As Boolean
-        Public Property UseBorderColor As Boolean
-        Public Property UseImage As Boolean
     End Class
 
     ''' <summary>Colours, font and text options of an element; a control applies them when it is shown.</summary>
     Public Class AppearanceObject
         Private _font As Font
-        Private _foreColor As Color = Color.Empty
         Private _backColor As Color = Color.Empty
 
         Public ReadOnly Property Options As New AppearanceOptions
@@ -121,17 +116,6 @@ Namespace DevExpress.Utils
             End Set
         End Property
 
-        Public Property ForeColor As Color
-            Get
-                Return _foreColor
-            End Get
-            Set(value As Color)
-                _foreColor = value
-                Options.UseForeColor = Not value.IsEmpty
-                RaiseEvent Changed(Me, EventArgs.Empty)
-            End Set
-        End Property
-
         Public Property BackColor As Color
             Get
                 Return _backColor
@@ -143,15 +127,13 @@ Namespace DevExpress.Utils
             End Set
         End Property
 
+        ''' <summary>The second colour of a gradient background; kept, backgrounds are plain.</summary>
         Public Property BackColor2 As Color = Color.Empty
-        Public Property BorderColor As Color = Color.Empty
-        Public Property Image As Image
 
         ''' <summary>Puts the font and colours that are set on the given control.</summary>
         Friend Sub ApplyTo(ByVal c As Control)
             If c Is Nothing Then Return
             If _font IsNot Nothing Then c.Font = _font
-            If Not _foreColor.IsEmpty Then c.ForeColor = _foreColor
             If Not _backColor.IsEmpty Then c.BackColor = _backColor
         End Sub
     End Class
@@ -163,7 +145,6 @@ Namespace DevExpress.Utils
     Public MustInherit Class BaseToolTipItem
         Public Property Text As String = ""
         Public Property LeftIndent As Integer
-        Public Property Image As Image
     End Class
 
     Public Class ToolTipItem
@@ -215,7 +196,7 @@ Namespace DevExpress.Utils
         End Sub
     End Class
 
-    ''' <summary>A list of images, as WinForms' ImageList keeps them.</summary>
+    ''' <summary>A list of images.</summary>
     Public Class ImageCollection
         Inherits Component
 
@@ -229,35 +210,9 @@ Namespace DevExpress.Utils
             If container IsNot Nothing Then container.Add(Me)
         End Sub
 
-        Public Property ImageSize As Size
-            Get
-                Return _list.ImageSize
-            End Get
-            Set(value As Size)
-                _list.ImageSize = value
-            End Set
-        End Property
-
-        Public Property ImageStream As Object
-            Get
-                Return _list.ImageStream
-            End Get
-            Set(value As Object)
-                Dim s = TryCast(value, ImageListStreamer)
-                If s IsNot Nothing Then _list.ImageStream = s
-            End Set
-        End Property
-
         Public ReadOnly Property Images As ImageList.ImageCollection
             Get
                 Return _list.Images
-            End Get
-        End Property
-
-        ''' <summary>The WinForms list behind it, for controls that show images.</summary>
-        Public ReadOnly Property ImageList As ImageList
-            Get
-                Return _list
             End Get
         End Property
 

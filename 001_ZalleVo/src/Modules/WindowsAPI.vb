@@ -1,0 +1,6 @@
+''' <summary>
+''' Windows API declarations named by c1WOReports.5.vb's Imports; nothing of it is used.
+''' </summary>
+Module WindowsAPI
+
+End Module

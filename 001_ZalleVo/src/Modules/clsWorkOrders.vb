@@ -1,0 +1,10 @@
+''' <summary>
+''' Named by frmWOWizard.3.vb's Imports (with its WOFields); every work-order dialog the code
+''' calls is smcWorkOrders.clsWorkOrders.
+''' </summary>
+Public Class clsWorkOrders
+
+    Public Class WOFields
+    End Class
+
+End Class

@@ -1,0 +1,6 @@
+''' <summary>
+''' Sub-process helpers, aliased as subs by c1WOReports.4.vb; nothing of it is used.
+''' </summary>
+Module modSubprocesses
+
+End Module

@@ -1,6 +1,0 @@
-Public Class Smoke
-    <Fact>
-    Public Sub Runs()
-        Assert.True(True)
-    End Sub
-End Class

@@ -1,0 +1,76 @@
+Imports System.Data.Odbc
+Imports System.Windows.Forms
+
+''' <summary>
+''' What the tests share: the seeded databases, and a watcher that answers the windows a job
+''' opens (dialogs and message boxes) while the test's own call runs.
+''' </summary>
+Friend Module TestSupport
+
+    Friend ReadOnly WorkConn As String = ZalleVo.My.Settings.MCWorkConnectionString
+    Friend ReadOnly MainConn As String = ZalleVo.My.Settings.MCMainConnectionString
+
+    Friend Function Scalar(conn As String, sql As String, ParamArray values() As Object) As Object
+        Using cn As New OdbcConnection(conn), cmd As New OdbcCommand(sql, cn)
+            For Each v In values
+                cmd.Parameters.AddWithValue("p", v)
+            Next
+            cn.Open()
+            Return cmd.ExecuteScalar()
+        End Using
+    End Function
+
+    ''' <summary>Forms seen by the watcher, by caption, in the order they opened.</summary>
+    Friend ReadOnly Seen As New List(Of String)
+
+    ''' <summary>
+    ''' While the returned object lives, every form that opens is passed to answer (Nothing closes it
+    ''' with Cancel), except the forms open when it started.
+    ''' </summary>
+    Friend Function Watch(Optional answer As Action(Of Form) = Nothing) As IDisposable
+        Return New Watcher(answer)
+    End Function
+
+    Private Class Watcher
+        Implements IDisposable
+        Private ReadOnly Timer As New Timer With {.Interval = 50}
+        Private ReadOnly Known As New HashSet(Of Form)
+
+        Public Sub New(answer As Action(Of Form))
+            Seen.Clear()
+            For Each f As Form In Application.OpenForms
+                Known.Add(f)
+            Next
+            AddHandler Timer.Tick,
+                Sub()
+                    For Each f In Application.OpenForms.Cast(Of Form).ToList()
+                        If Known.Contains(f) OrElse Not f.Visible Then Continue For
+                        Known.Add(f)
+                        Seen.Add(f.Text)
+                        If answer Is Nothing Then
+                            f.DialogResult = DialogResult.Cancel
+                            f.Close()
+                        Else
+                            answer(f)
+                        End If
+                    Next
+                End Sub
+            Timer.Start()
+        End Sub
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+            Timer.Stop()
+            Timer.Dispose()
+        End Sub
+    End Class
+
+    ''' <summary>Lets the form's events and timers run for a while.</summary>
+    Friend Sub Pump(Optional ms As Integer = 300)
+        Dim until = Date.Now.AddMilliseconds(ms)
+        While Date.Now < until
+            Application.DoEvents()
+            Threading.Thread.Sleep(10)
+        End While
+    End Sub
+
+End Module
