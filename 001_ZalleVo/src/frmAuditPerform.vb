@@ -1,4 +1,4 @@
-Imports System.Data
+Imports OleDb = Stubs.OleDb
 Imports Stubs.OleDb
 
 ''' <summary>

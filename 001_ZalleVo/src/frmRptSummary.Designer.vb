@@ -24,6 +24,7 @@ Partial Class frmRptSummary
         Me.LabelControl3 = New DevExpress.XtraEditors.LabelControl()
         Me.cboClassification = New DevExpress.XtraEditors.ComboBoxEdit()
         Me.grpDates = New DevExpress.XtraEditors.GroupControl()
+        Me.LabelControl7 = New DevExpress.XtraEditors.LabelControl()
         Me.cboDateTypes = New DevExpress.XtraEditors.ComboBoxEdit()
         Me.LabelControl4 = New DevExpress.XtraEditors.LabelControl()
         Me.dateStart = New DevExpress.XtraEditors.DateEdit()
@@ -114,6 +115,7 @@ Partial Class frmRptSummary
         '
         'grpDates
         '
+        Me.grpDates.Controls.Add(Me.LabelControl7)
         Me.grpDates.Controls.Add(Me.cboDateTypes)
         Me.grpDates.Controls.Add(Me.LabelControl4)
         Me.grpDates.Controls.Add(Me.dateStart)
@@ -125,6 +127,13 @@ Partial Class frmRptSummary
         Me.grpDates.Size = New System.Drawing.Size(290, 150)
         Me.grpDates.TabIndex = 1
         Me.grpDates.Text = "Dates"
+        '
+        'LabelControl7
+        '
+        Me.LabelControl7.Location = New System.Drawing.Point(10, 28)
+        Me.LabelControl7.Name = "LabelControl7"
+        Me.LabelControl7.Size = New System.Drawing.Size(85, 20)
+        Me.LabelControl7.Text = "Dates of:"
         '
         'cboDateTypes
         '
@@ -341,6 +350,7 @@ Partial Class frmRptSummary
     Friend WithEvents LabelControl3 As DevExpress.XtraEditors.LabelControl
     Friend WithEvents cboClassification As DevExpress.XtraEditors.ComboBoxEdit
     Friend WithEvents grpDates As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents LabelControl7 As DevExpress.XtraEditors.LabelControl
     Friend WithEvents cboDateTypes As DevExpress.XtraEditors.ComboBoxEdit
     Friend WithEvents LabelControl4 As DevExpress.XtraEditors.LabelControl
     Friend WithEvents dateStart As DevExpress.XtraEditors.DateEdit

@@ -395,7 +395,7 @@ Partial Public Class ucScheduler
     '///////////////////////////////////////////////////////////////////////////////////////////////////////////
     '// Attachments Data Control Events.
 
-    Private Sub bsWorkOrders_AddingNew(ByVal sender As Object, ByVal e As System.ComponentModel.AddingNewEventArgs)
+    Private Sub bsWorkOrders_AddingNew(ByVal sender As Object, ByVal e As System.ComponentModel.AddingNewEventArgs) Handles bsWorkOrders.AddingNew
         ' AddingWO marks that a work order is being added. NewWorkOrder clears it when it
         ' finishes.
         AddingWO = True
@@ -538,7 +538,7 @@ Partial Public Class ucScheduler
     '////////////////////////////////////////////////////////////////////////////////////////////
     '// Attachments Events
 
-    Private Sub bsWOAttach_AddingNew1(ByVal sender As Object, ByVal e As System.ComponentModel.AddingNewEventArgs)
+    Private Sub bsWOAttach_AddingNew1(ByVal sender As Object, ByVal e As System.ComponentModel.AddingNewEventArgs) Handles bsWOAttach.AddingNew
         AddingRecord = True
     End Sub
 
@@ -546,14 +546,14 @@ Partial Public Class ucScheduler
     ''' Adding an attachment takes two events. AddingNew sets AddingRecord, then the move onto the
     ''' new row opens the link dialog here.
     ''' </summary>
-    Private Sub bsWOAttach_PositionChanged1(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub bsWOAttach_PositionChanged1(ByVal sender As Object, ByVal e As EventArgs) Handles bsWOAttach.PositionChanged
 
         If AddingRecord = True Then
             AddWOAttachment()
         End If
     End Sub
 
-    Private Sub btnEditLink_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnEditLink_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEditLink.Click
 
         ' Editing a link needs edit rights. Opening a link does not.
         If Rt_Edit = False Then
@@ -582,7 +582,7 @@ Partial Public Class ucScheduler
         End If
     End Sub
 
-    Private Sub btnOpenLink_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnOpenLink_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOpenLink.Click
         If bsWOAttach.Count < 1 Then
             Exit Sub
         End If

@@ -150,7 +150,7 @@ Partial Public Class ucScheduler
 
     End Sub
 
-    Private Sub bsWOInstructions_AddingNew(sender As Object, e As AddingNewEventArgs)
+    Private Sub bsWOInstructions_AddingNew(sender As Object, e As AddingNewEventArgs) Handles bsWOInstructions.AddingNew
         If AddingRecord Then AddPMInstructions()
     End Sub
 

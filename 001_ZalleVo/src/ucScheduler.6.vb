@@ -196,7 +196,7 @@ Partial Public Class ucScheduler
     Private Sub btnInspectedBy_Click(sender As System.Object, e As System.EventArgs) Handles btnInspectedBy.Click
         AssignEmployee(6)
     End Sub
-    Private Sub bsWOAssets_AddingNew(sender As Object, e As System.ComponentModel.AddingNewEventArgs)
+    Private Sub bsWOAssets_AddingNew(sender As Object, e As System.ComponentModel.AddingNewEventArgs) Handles bsWOAssets.AddingNew
         AddingRecord = True
     End Sub
     ''' <summary>

@@ -219,7 +219,7 @@ MCError:
 
 #Region "Ribbon Events"
 
-    Private Sub rbBatchActions_ItemClick(sender As System.Object, e As DevExpress.XtraBars.ItemClickEventArgs)
+    Private Sub rbBatchActions_ItemClick(sender As System.Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles rbBatchActions.ItemClick
         If Not Rt_Edit Then NotAllowed() : Exit Sub
 
         Dim frmBatch As frmWOBatch = My.Forms.frmWOBatch
@@ -241,11 +241,11 @@ MCError:
         End If
     End Sub
 
-    Private Sub rbAddNew_ItemClick(sender As System.Object, e As DevExpress.XtraBars.ItemClickEventArgs)
+    Private Sub rbAddNew_ItemClick(sender As System.Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles rbAddNew.ItemClick
         dataActions("AddNew")
     End Sub
 
-    Private Sub rbSaveChanges_ItemClick(sender As System.Object, e As DevExpress.XtraBars.ItemClickEventArgs)
+    Private Sub rbSaveChanges_ItemClick(sender As System.Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles rbSaveChanges.ItemClick
         SaveAll()
     End Sub
 
@@ -276,15 +276,15 @@ MCError:
     Private Sub btnClearManager_Click(sender As System.Object, e As System.EventArgs)
     End Sub
 
-    Private Sub ckFilterRow_CheckedChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub ckFilterRow_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles ckFilterRow.CheckedChanged
         GridView4.OptionsView.ShowAutoFilterRow = ckFilterRow.Checked
     End Sub
 
-    Private Sub ckShowGrouping_CheckedChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub ckShowGrouping_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles ckShowGrouping.CheckedChanged
         GridView4.OptionsView.ShowGroupPanel = ckShowGrouping.Checked
     End Sub
 
-    Private Sub btnBarcode_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub btnBarcode_Click(sender As System.Object, e As System.EventArgs) Handles btnBarcode.Click
         ' Clearing the text raises TextChanged, which restores the default filter before focus
         ' returns to the box.
         txtBarcodeFind.Text = ""
@@ -323,7 +323,7 @@ MCError:
 
     End Sub
 
-    Private Sub rbSearch_ItemClick(sender As System.Object, e As DevExpress.XtraBars.ItemClickEventArgs)
+    Private Sub rbSearch_ItemClick(sender As System.Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles rbSearch.ItemClick
         'toggle quick search finder panel
         If GridView4.IsFindPanelVisible Then
             GridView4.HideFindPanel()
@@ -382,7 +382,7 @@ MCError:
 
 #Region "Email Tools"
 
-    Private Sub rbEmailSetup_ItemClick(sender As System.Object, e As DevExpress.XtraBars.ItemClickEventArgs)
+    Private Sub rbEmailSetup_ItemClick(sender As System.Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles rbEmailSetup.ItemClick
         'setup default email information
         Dim clsMail As New smcMail.clsMail
 
@@ -391,7 +391,7 @@ MCError:
         clsMail = Nothing
     End Sub
 
-    Private Sub btnEmailList_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub btnEmailList_Click(sender As System.Object, e As System.EventArgs) Handles btnEmailList.Click
         If Not Rt_Edit Then NotAllowed() : Exit Sub
 
         If bsWorkOrders.Count > 0 Then

@@ -90,7 +90,7 @@ Partial Public Class ucScheduler
             MessageBox.Show(ue.Message, "Save Instructions Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
-    Private Sub btnSetVendor_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub btnSetVendor_Click(sender As System.Object, e As System.EventArgs) Handles btnSetVendor.Click
         If Rt_Edit = False Then
             NotAllowed()
             Exit Sub
@@ -185,7 +185,7 @@ Partial Public Class ucScheduler
 
     End Sub
 
-    Private Sub gridLookup_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub gridLookup_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles gridLookup.DoubleClick
         TabControl.SelectedTabPageIndex = 1
     End Sub
     ''' <summary>
@@ -290,7 +290,7 @@ Partial Public Class ucScheduler
         MessageBox.Show("The default layout will be restored the next time the module is started. Be sure to save it after it loads.", "Restore Lookup Grid", MessageBoxButtons.OK, MessageBoxIcon.Information)
     End Sub
 
-    Private Sub gridLookup_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub gridLookup_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles gridLookup.MouseClick
         If e.Button = Windows.Forms.MouseButtons.Right Then
             gridPopup.ShowPopup(MousePosition)
         End If

@@ -37,6 +37,7 @@ Namespace DevExpress.XtraEditors.Repository
                 Return _readOnly
             End Get
             Set(value As Boolean)
+                If _readOnly = value Then Return
                 _readOnly = value
                 OnChanged()
             End Set
