@@ -33,33 +33,47 @@ Friend Module TestSupport
 
     Private Class Watcher
         Implements IDisposable
-        Private ReadOnly Timer As New Timer With {.Interval = 50}
+        Private ReadOnly Timer As Threading.Timer
         Private ReadOnly Known As New HashSet(Of Form)
 
         Public Sub New(answer As Action(Of Form))
-            Seen.Clear()
+            SyncLock Seen
+                Seen.Clear()
+            End SyncLock
             For Each f As Form In Application.OpenForms
                 Known.Add(f)
             Next
-            AddHandler Timer.Tick,
+            Timer = New Threading.Timer(
                 Sub()
-                    For Each f In Application.OpenForms.Cast(Of Form).ToList()
-                        If Known.Contains(f) OrElse Not f.Visible Then Continue For
-                        Known.Add(f)
-                        Seen.Add(f.Text)
-                        If answer Is Nothing Then
-                            f.DialogResult = DialogResult.Cancel
-                            f.Close()
-                        Else
-                            answer(f)
-                        End If
+                    Dim forms As List(Of Form)
+                    Try
+                        forms = Application.OpenForms.Cast(Of Form).ToList()
+                    Catch ex As InvalidOperationException
+                        Return
+                    End Try
+                    For Each f In forms
+                        If Not f.IsHandleCreated OrElse Not f.Visible Then Continue For
+                        SyncLock Known
+                            If Not Known.Add(f) Then Continue For
+                        End SyncLock
+                        Dim form = f
+                        form.BeginInvoke(New MethodInvoker(
+                            Sub()
+                                SyncLock Seen
+                                    Seen.Add(form.Text)
+                                End SyncLock
+                                If answer Is Nothing Then
+                                    form.DialogResult = DialogResult.Cancel
+                                    form.Close()
+                                Else
+                                    answer(form)
+                                End If
+                            End Sub))
                     Next
-                End Sub
-            Timer.Start()
+                End Sub, Nothing, 100, 100)
         End Sub
 
         Public Sub Dispose() Implements IDisposable.Dispose
-            Timer.Stop()
             Timer.Dispose()
         End Sub
     End Class

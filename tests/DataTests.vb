@@ -1,0 +1,54 @@
+Imports ZalleVo
+
+''' <summary>The work database read and written through the first commit's data code.</summary>
+Public Class DataTests
+    Implements IDisposable
+
+    Private ReadOnly Messages As IDisposable = Watch()
+
+    Public Sub New()
+        MainModule.GetMCSet()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Messages.Dispose()
+        Assert.Empty(Seen)
+    End Sub
+
+    <Fact>
+    Public Sub GetTaskTypes_ReadsTheSettingsRow()
+        modWorkFunctions.GetTaskTypes()
+        Assert.Equal("Planned Maintenance", modWorkFunctions.TaskType(0))
+        Assert.Equal(14, modWorkFunctions.setDaysInAdvance)
+    End Sub
+
+    <Fact>
+    Public Sub WONewCopy_InsertsTheCopyUnderItsNewKeyWithItsChildRows()
+        Dim newID = modWOGenerate.WONewCopy(True, Today.AddDays(40), Today.AddDays(41), 18)
+        Assert.True(newID > 28)
+        Assert.Equal(18, CInt(Scalar(WorkConn, "SELECT ParentID FROM WorkOrders WHERE UniqueID = ?", newID)))
+        Assert.Equal(7, CInt(Scalar(WorkConn, "SELECT Status FROM WorkOrders WHERE UniqueID = ?", newID)))
+        For Each child In {"WOParts", "WOLabor", "WOAssets", "WOInstructions"}
+            Assert.Equal(CInt(Scalar(WorkConn, "SELECT COUNT(*) FROM " & child & " WHERE WorkID = 18")),
+                         CInt(Scalar(WorkConn, "SELECT COUNT(*) FROM " & child & " WHERE WorkID = ?", newID)))
+        Next
+        Assert.Equal(2, CInt(Scalar(WorkConn, "SELECT COUNT(*) FROM Attachments WHERE ParentID = ?", newID)))
+    End Sub
+
+    <Fact>
+    Public Sub DeleteWorkOrder_RemovesTheOrderAndItsChildRows()
+        Dim newID = modWOGenerate.WONewCopy(True, Today.AddDays(50), Today.AddDays(51), 1)
+        Assert.True(WOData.DeleteWorkOrder(newID))
+        Assert.Equal(0, CInt(Scalar(WorkConn, "SELECT COUNT(*) FROM WorkOrders WHERE UniqueID = ?", newID)))
+        For Each child In {"WOParts", "WOLabor", "WOAssets", "WOInstructions"}
+            Assert.Equal(0, CInt(Scalar(WorkConn, "SELECT COUNT(*) FROM " & child & " WHERE WorkID = ?", newID)))
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub UpdateInstructions_SavesThroughTheCommandBuilder()
+        modWorkFunctions.UpdateInstructions(1, "Check the belts.")
+        Assert.Equal("Check the belts.", CStr(Scalar(WorkConn, "SELECT Instructions FROM Instructions WHERE InstructID = 1")))
+    End Sub
+
+End Class

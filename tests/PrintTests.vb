@@ -1,0 +1,39 @@
+Imports ZalleVo
+
+''' <summary>The reports and the work-order print, from the seeded work order 2612-1018.</summary>
+Public Class PrintTests
+
+    ''' <summary>Runs report and returns the text of the preview window it opens.</summary>
+    Private Shared Function PreviewText(report As Action) As String
+        Dim text As String = Nothing
+        Using Watch(Sub(f)
+                        Dim preview = TryCast(f, PrintWO.frmPrintPreview)
+                        If preview IsNot Nothing Then text = preview.txtPreview.Text
+                        f.Close()
+                    End Sub)
+            report()
+        End Using
+        Return text
+    End Function
+
+    <Fact>
+    Public Sub PrintWorkOrder_PDF_ExportsTheWorkOrder()
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "WorkOrder-test.pdf")
+        IO.File.Delete(file)
+        Call New smcPrintWO.printWO().PrintWorkOrder(WOData.MainConnect, WOData.WOConnect, 18, smcPrintWO.printWO.pntAction.PDF, file, True)
+        Dim pdf = IO.File.ReadAllText(file)
+        Assert.StartsWith("%PDF", pdf)
+        For Each expected In {"2612-1018", "Conveyor Line A drive motor overheating", "CNV-01", "LOCKOUT/TAGOUT", "Bearing 6205-2RS"}
+            Assert.Contains(expected, pdf)
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub WOInventoryReport_ShowsTheWorkOrdersParts()
+        MainModule.GetMCSet()
+        Dim text = PreviewText(Sub() c1WOReports.WOInventoryReport(18))
+        Assert.Contains("Bearing 6205-2RS", text)
+        Assert.Contains("V-belt A48", text)
+    End Sub
+
+End Class
