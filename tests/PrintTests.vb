@@ -6,11 +6,11 @@ Public Class PrintTests
     ''' <summary>Runs report and returns the text of the preview window it opens.</summary>
     Private Shared Function PreviewText(report As Action) As String
         Dim text As String = Nothing
-        Using Watch(Sub(f)
+        Using Watch(Function(f)
                         Dim preview = TryCast(f, PrintWO.frmPrintPreview)
                         If preview IsNot Nothing Then text = preview.txtPreview.Text
-                        f.Close()
-                    End Sub)
+                        Return False
+                    End Function)
             report()
         End Using
         Return text

@@ -24,10 +24,11 @@ Friend Module TestSupport
     Friend ReadOnly Seen As New List(Of String)
 
     ''' <summary>
-    ''' While the returned object lives, every form that opens is passed to answer (Nothing closes it
-    ''' with Cancel), except the forms open when it started.
+    ''' While the returned object lives, every form that opens is passed to answer and then closed
+    ''' with Cancel, unless answer returns True (it keeps the form); the forms open when it started
+    ''' are left alone.
     ''' </summary>
-    Friend Function Watch(Optional answer As Action(Of Form) = Nothing) As IDisposable
+    Friend Function Watch(Optional answer As Func(Of Form, Boolean) = Nothing) As IDisposable
         Return New Watcher(answer)
     End Function
 
@@ -36,7 +37,7 @@ Friend Module TestSupport
         Private ReadOnly Timer As Threading.Timer
         Private ReadOnly Known As New HashSet(Of Form)
 
-        Public Sub New(answer As Action(Of Form))
+        Public Sub New(answer As Func(Of Form, Boolean))
             SyncLock Seen
                 Seen.Clear()
             End SyncLock
@@ -62,11 +63,17 @@ Friend Module TestSupport
                                 SyncLock Seen
                                     Seen.Add(form.Text)
                                 End SyncLock
-                                If answer Is Nothing Then
+                                Dim keep = False
+                                Try
+                                    If answer IsNot Nothing Then keep = answer(form)
+                                Catch ex As Exception
+                                    SyncLock Seen
+                                        Seen.Add(ex.ToString())
+                                    End SyncLock
+                                End Try
+                                If Not keep AndAlso form.Visible Then
                                     form.DialogResult = DialogResult.Cancel
                                     form.Close()
-                                Else
-                                    answer(form)
                                 End If
                             End Sub))
                     Next

@@ -2,8 +2,8 @@ Imports System.Globalization
 
 ''' <summary>
 ''' Repair-code report criteria: one repair code or all of them, and a range of completion dates.
-''' On OK, Tag holds the report SQL: the work orders with their repair code's description as
-''' RepairName, sorted by it (CodesRpt starts a heading whenever RepairName changes).
+''' On OK, Tag holds the report SQL: the completed work orders with their repair code's description
+''' as RepairName, sorted by it (CodesRpt starts a heading whenever RepairName changes).
 ''' </summary>
 Public Class frmCodesReport
     ''' <summary>
@@ -46,10 +46,12 @@ Public Class frmCodesReport
         Dim mySQL As String = "SELECT WorkOrders.*, RepairCodes.Description AS RepairName FROM WorkOrders " & _
                               "LEFT JOIN RepairCodes ON WorkOrders.RepairCode = RepairCodes.RepairID "
 
+        ' The repairs done: completed work orders with a repair code.
+        mySQL &= "WHERE WorkOrders.Status = 9 "
         If cboRepairCode.SelectedIndex > 0 Then
-            mySQL &= "WHERE WorkOrders.RepairCode = " & CodeIDs(cboRepairCode.SelectedIndex - 1).ToString & " "
+            mySQL &= "AND WorkOrders.RepairCode = " & CodeIDs(cboRepairCode.SelectedIndex - 1).ToString & " "
         Else
-            mySQL &= "WHERE WorkOrders.RepairCode > 0 "
+            mySQL &= "AND WorkOrders.RepairCode > 0 "
         End If
 
         If ckUseAllDates.Checked = False Then

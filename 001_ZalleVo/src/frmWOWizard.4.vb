@@ -4,8 +4,19 @@ Partial Public Class frmWOWizard
     Inherits DevExpress.XtraEditors.XtraForm
 
     ''' <summary>
+    ''' Mono's BindingSource stays on no row (Position -1) when the rows are loaded into an already
+    ''' filtered source, as LoadandConnect does; the first row is made current as on .NET.
+    ''' </summary>
+    Private Sub frmWOWizard_FirstRow(sender As Object, e As EventArgs) Handles MyBase.Load
+        For Each bs As BindingSource In {bsWorkOrders, bsWOAssets, bsWOInstructions}
+            If bs.Count > 0 And bs.Position < 0 Then bs.Position = 0
+        Next
+    End Sub
+
+    ''' <summary>
     ''' Mono's BindingSource.AddNew leaves Current on the row that was current before; the row being
-    ''' added is made current here, as on .NET, so AddAsset and AddPMInstructions fill the new row.
+    ''' added is made current here, as on .NET, so AddWorkOrder, AddAsset and AddPMInstructions fill
+    ''' the new row.
     ''' </summary>
     Private Sub NewRowCurrent(sender As Object, e As System.ComponentModel.ListChangedEventArgs) Handles bsWorkOrders.ListChanged,
         bsWOAssets.ListChanged, bsWOInstructions.ListChanged

@@ -74,6 +74,8 @@ Partial Public Class ucScheduler
                 ' Every change since the last save or load is undone, the added rows included.
                 bsWorkOrders.CancelEdit()
                 SyraTia.WorkOrders.RejectChanges()
+                ' The bound editors are re-read, or their old text would be written back by the next save.
+                bsWorkOrders.ResetBindings(False)
                 ShowCurrentRecord()
 
             Case "Delete"

@@ -13,6 +13,7 @@ Namespace DevExpress.XtraEditors
 
         Public Sub New()
             AddHandler _appearance.Changed, Sub() _appearance.ApplyTo(Me)
+            ImageLocation = ImageLocation.Default
         End Sub
 
         Public ReadOnly Property Appearance As DevExpress.Utils.AppearanceObject
@@ -33,7 +34,7 @@ Namespace DevExpress.XtraEditors
             End Set
         End Property
 
-        ''' <summary>Where the image sits; MiddleLeft puts it before the text, TopCenter above it.</summary>
+        ''' <summary>Where the image sits; by default and MiddleLeft before the text, TopCenter above it.</summary>
         Public Property ImageLocation As ImageLocation
             Get
                 Return _imageLocation
@@ -41,7 +42,7 @@ Namespace DevExpress.XtraEditors
             Set(value As ImageLocation)
                 _imageLocation = value
                 Select Case value
-                    Case ImageLocation.MiddleLeft
+                    Case ImageLocation.MiddleLeft, ImageLocation.Default
                         ImageAlign = ContentAlignment.MiddleLeft
                         TextImageRelation = TextImageRelation.ImageBeforeText
                     Case ImageLocation.TopCenter

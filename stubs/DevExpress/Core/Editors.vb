@@ -135,12 +135,14 @@ Namespace DevExpress.XtraEditors
         End Sub
 
         Protected Overridable Sub OnEditValueChanged(ByVal e As EventArgs)
-            RaiseEvent EditValueChanged(Me, e)
+            If Not Properties.IsLoading Then RaiseEvent EditValueChanged(Me, e)
         End Sub
 
         ''' <summary>Shows the settings of Properties on the control.</summary>
         Protected Overridable Sub ApplyProperties()
             MyBase.ReadOnly = _properties.ReadOnly
+            ' A read-only editor keeps the look of an editable one.
+            If Not _properties.Appearance.Options.UseBackColor Then BackColor = SystemColors.Window
             _properties.Appearance.ApplyTo(Me)
             If _properties.Appearance.Options.UseTextOptions Then TextAlign = _properties.Appearance.TextOptions.ToHorizontalAlignment()
             If _properties.BorderStyle = BorderStyles.NoBorder Then BorderStyle = System.Windows.Forms.BorderStyle.None
@@ -340,12 +342,22 @@ Namespace DevExpress.XtraEditors
         End Function
 
         Protected Overrides Sub OnEditValueChanged(e As EventArgs)
+            ShowColor()
+            MyBase.OnEditValueChanged(e)
+        End Sub
+
+        Protected Overrides Sub ApplyProperties()
+            MyBase.ApplyProperties()
+            ShowColor()
+        End Sub
+
+        ''' <summary>Paints the box in the chosen colour.</summary>
+        Private Sub ShowColor()
             Dim c = ToColor(EditValue)
             If Not c.IsEmpty Then
                 BackColor = c
                 ForeColor = If(c.GetBrightness() < 0.5, Color.White, Color.Black)
             End If
-            MyBase.OnEditValueChanged(e)
         End Sub
 
         Protected Overrides Sub PerformButtonClick(ByVal button As EditorButton)
@@ -396,12 +408,13 @@ Namespace DevExpress.XtraEditors
                     Dim d = ToDecimal(value)
                     If d < Minimum Then Minimum = d
                     If d > Maximum Then Maximum = d
+                    ShowDecimals(d)
                     MyBase.Value = d
                     If IsNull(value) Then MyBase.Text = _properties.NullText
                 Finally
                     _syncing = False
                 End Try
-                RaiseEvent EditValueChanged(Me, EventArgs.Empty)
+                If Not Properties.IsLoading Then RaiseEvent EditValueChanged(Me, EventArgs.Empty)
             End Set
         End Property
 
@@ -418,8 +431,14 @@ Namespace DevExpress.XtraEditors
             MyBase.OnValueChanged(e)
             If Not _syncing AndAlso Not SameValue(_editValue, MyBase.Value) Then
                 _editValue = MyBase.Value
-                RaiseEvent EditValueChanged(Me, EventArgs.Empty)
+                If Not Properties.IsLoading Then RaiseEvent EditValueChanged(Me, EventArgs.Empty)
             End If
+        End Sub
+
+        ''' <summary>Shows as many decimals as the value or the increment has (none unless IsFloatValue).</summary>
+        Private Sub ShowDecimals(ByVal d As Decimal)
+            Dim places = Math.Max(Decimal.GetBits(d)(3) >> 16 And &HFF, Decimal.GetBits(_properties.Increment)(3) >> 16 And &HFF)
+            DecimalPlaces = If(_properties.IsFloatValue, Math.Min(places, 6), 0)
         End Sub
 
         Private Sub ApplyProperties()
@@ -433,7 +452,7 @@ Namespace DevExpress.XtraEditors
                     Maximum = Math.Max(_properties.MinValue, _properties.MaxValue)
                 End If
                 Increment = _properties.Increment
-                DecimalPlaces = If(_properties.IsFloatValue, 2, 0)
+                ShowDecimals(MyBase.Value)
                 MyBase.ReadOnly = _properties.ReadOnly
                 _properties.Appearance.ApplyTo(Me)
             Finally
@@ -525,7 +544,7 @@ Namespace DevExpress.XtraEditors
         End Property
 
         Protected Overridable Sub OnEditValueChanged(ByVal e As EventArgs)
-            RaiseEvent EditValueChanged(Me, e)
+            If Not Properties.IsLoading Then RaiseEvent EditValueChanged(Me, e)
             OnTextChanged(EventArgs.Empty)
         End Sub
 
@@ -647,7 +666,7 @@ Namespace DevExpress.XtraEditors
         End Sub
 
         Protected Overridable Sub OnEditValueChanged(ByVal e As EventArgs)
-            RaiseEvent EditValueChanged(Me, e)
+            If Not Properties.IsLoading Then RaiseEvent EditValueChanged(Me, e)
         End Sub
 
         Protected Overrides Sub OnTextChanged(e As EventArgs)
@@ -761,14 +780,14 @@ Namespace DevExpress.XtraEditors
                 Finally
                     _syncing = False
                 End Try
-                RaiseEvent EditValueChanged(Me, EventArgs.Empty)
+                If Not Properties.IsLoading Then RaiseEvent EditValueChanged(Me, EventArgs.Empty)
             End Set
         End Property
 
         Protected Overrides Sub OnCheckedChanged(e As EventArgs)
             If Not _syncing AndAlso Not SameValue(_editValue, Checked) Then
                 _editValue = Checked
-                RaiseEvent EditValueChanged(Me, EventArgs.Empty)
+                If Not Properties.IsLoading Then RaiseEvent EditValueChanged(Me, EventArgs.Empty)
             End If
             MyBase.OnCheckedChanged(e)
         End Sub

@@ -32,6 +32,8 @@ Namespace DevExpress.XtraGrid
                 .SelectionMode = DataGridViewSelectionMode.FullRowSelect
                 .MultiSelect = False
                 .RowHeadersWidth = 24
+                ' Columns share the grid's width in proportion to their widths.
+                .AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill
                 .BackgroundColor = SystemColors.Window
             End With
             Controls.Add(Grid)
@@ -110,7 +112,7 @@ Namespace DevExpress.XtraGrid
                     dgc.DataPropertyName = col.FieldName
                     dgc.Name = col.FieldName
                     dgc.HeaderText = col.GetCaption()
-                    dgc.Width = If(col.Width > 0, col.Width, 75)
+                    dgc.FillWeight = If(col.Width > 0, col.Width, 75)
                     dgc.ReadOnly = Not col.OptionsColumn.AllowEdit OrElse col.ColumnEdit IsNot Nothing
                     dgc.Tag = col
                     Grid.Columns.Add(dgc)

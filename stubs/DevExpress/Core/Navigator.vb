@@ -127,7 +127,7 @@ Namespace DevExpress.XtraEditors
             For Each b In _buttons.All
                 Dim nb = b
                 Dim btn As New Button With {.Text = b.Glyph, .FlatStyle = FlatStyle.Flat, .TabStop = False, .Margin = Padding.Empty,
-                                            .Padding = Padding.Empty, .Font = New Font(FontFamily.GenericSansSerif, 7.0F)}
+                                            .Padding = Padding.Empty, .Font = New Font(FontFamily.GenericSansSerif, 6.5F)}
                 btn.FlatAppearance.BorderSize = 0
                 AddHandler btn.Click, Sub() DoClick(nb)
                 AddHandler b.Changed, Sub() ArrangeButtons()
@@ -266,8 +266,9 @@ Namespace DevExpress.XtraEditors
         ''' <summary>Lays out the visible buttons from the left, with the record text before, between or after them.</summary>
         Private Sub ArrangeButtons()
             Dim h = Math.Max(ClientSize.Height, 10)
-            Dim w = h + 2
             Dim visible = _buttons.All.Where(Function(b) b.Visible).ToList()
+            ' Buttons are about square; narrower when they would not fit.
+            Dim w = Math.Max(10, Math.Min(h + 2, ClientSize.Width \ Math.Max(1, visible.Count)))
             Dim textWidth = If(_textLocation = NavigatorButtonsTextLocation.None, 0,
                                Math.Max(0, ClientSize.Width - visible.Count * w))
             _label.Visible = textWidth > 0

@@ -12,6 +12,7 @@ Namespace DevExpress.XtraEditors.Repository
         Implements ISupportInitialize
 
         Private _readOnly As Boolean
+        Private _loading As Boolean
         Private _appearance As DevExpress.Utils.AppearanceObject
 
         Friend Event Changed As EventHandler
@@ -53,10 +54,19 @@ Namespace DevExpress.XtraEditors.Repository
             RaiseEvent Changed(Me, EventArgs.Empty)
         End Sub
 
+        ''' <summary>True between BeginInit and EndInit: the editor raises no EditValueChanged then.</summary>
+        Friend ReadOnly Property IsLoading As Boolean
+            Get
+                Return _loading
+            End Get
+        End Property
+
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
+            _loading = True
         End Sub
 
         Public Sub EndInit() Implements ISupportInitialize.EndInit
+            _loading = False
             OnChanged()
         End Sub
     End Class
