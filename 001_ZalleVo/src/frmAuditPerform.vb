@@ -10,6 +10,7 @@ Public Class frmAuditPerform
     Dim AnsID As Integer
 
     Private Sub frmAuditPerform_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        AddHandler bsAnswers.ListChanged, AddressOf NewRowCurrent
         'populate dropdown
         cboResponse.Properties.Items.Add("Yes")
         cboResponse.Properties.Items.Add("No")

@@ -187,6 +187,7 @@ Public Class frmRepairCodes
     End Sub
 
     Private Sub frmReapirCodes_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        AddHandler bsRepairCodes.ListChanged, AddressOf NewRowCurrent
         Me.taRepairCodes.Fill(Me.SyraTia.RepairCodes)
     End Sub
 

@@ -163,6 +163,7 @@ Partial Public Class frmTimeTracker
     End Sub
 
     Private Sub frmTimeTracker_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        AddHandler bsTimeTracker.ListChanged, AddressOf NewRowCurrent
         ' Errors are suppressed, so a failed Fill still leaves the combos, clock and dates
         ' initialised.
         On Error Resume Next

@@ -24,6 +24,7 @@ Public Class frmWOParts
     End Sub
 
     Private Sub WOParts_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        AddHandler bsWOParts.ListChanged, AddressOf NewRowCurrent
         RefreshData()
 
     End Sub

@@ -20,11 +20,7 @@ Partial Public Class frmWOWizard
     ''' </summary>
     Private Sub NewRowCurrent(sender As Object, e As System.ComponentModel.ListChangedEventArgs) Handles bsWorkOrders.ListChanged,
         bsWOAssets.ListChanged, bsWOInstructions.ListChanged
-        If e.ListChangedType <> System.ComponentModel.ListChangedType.ItemAdded Then Exit Sub
-        Dim bs As BindingSource = sender
-        If e.NewIndex < 0 Or e.NewIndex >= bs.Count Then Exit Sub
-        Dim xDRV As DataRowView = TryCast(bs.List(e.NewIndex), DataRowView)
-        If xDRV IsNot Nothing AndAlso xDRV.IsNew AndAlso bs.Position <> e.NewIndex Then bs.Position = e.NewIndex
+        modEditControl.NewRowCurrent(sender, e)
     End Sub
 
     Private Sub cboTaskType_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cboTaskType.SelectedIndexChanged

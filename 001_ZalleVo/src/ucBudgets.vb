@@ -6,6 +6,7 @@ Partial Public Class ucBudgets
     Inherits DevExpress.XtraEditors.XtraUserControl
 
     Private Sub ucBudgets_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        AddHandler bsBudgets.ListChanged, AddressOf NewRowCurrent
 
         ' Loads budgets for every year, not just the selected one.
         taBudgets.Fill(Me.MCMainDataSet.Budgets)

@@ -125,11 +125,7 @@ Partial Public Class ucScheduler
     ''' </summary>
     Private Sub NewRowCurrent(sender As Object, e As System.ComponentModel.ListChangedEventArgs) Handles bsWorkOrders.ListChanged,
         bsWOAssets.ListChanged, bsWOAttach.ListChanged, bsWOInstructions.ListChanged, bsWOVendors.ListChanged
-        If e.ListChangedType <> System.ComponentModel.ListChangedType.ItemAdded Then Exit Sub
-        Dim bs As BindingSource = sender
-        If e.NewIndex < 0 Or e.NewIndex >= bs.Count Then Exit Sub
-        Dim rView As DataRowView = TryCast(bs.List(e.NewIndex), DataRowView)
-        If rView IsNot Nothing AndAlso rView.IsNew AndAlso bs.Position <> e.NewIndex Then bs.Position = e.NewIndex
+        modEditControl.NewRowCurrent(sender, e)
     End Sub
 
 #End Region

@@ -113,6 +113,11 @@ Namespace DevExpress.XtraCharts
                     g.Clear(Color.White)
                 End Using
                 bmp.Save(fileName, format)
+                ' Under MONO_IOMAP the file system maps a backslash path while GDI+ takes it as
+                ' written: the file is written both ways so Image.FromFile finds it.
+                Using fs = IO.File.Create(fileName)
+                    bmp.Save(fs, format)
+                End Using
             End Using
         End Sub
     End Class
