@@ -6,6 +6,9 @@ Public Class StartTests
     <Fact>
     Public Sub Run_ChecksRightsGeneratesAndShowsTheSeededWorkOrders()
         Dim shown As Integer = -1
+        For Each running In Application.OpenForms.OfType(Of frmScheduler).ToList()
+            running.Close()
+        Next
         Using Watch(Function(f)
                         If Not TypeOf f Is frmScheduler Then Return False
                         ' Waits for the end of Load, which shows the scheduler control.

@@ -95,3 +95,47 @@ Friend Module TestSupport
     End Sub
 
 End Module
+
+''' <summary>
+''' The scheduler window opened once by the start-up (MainStartup), kept open for the screen and
+''' ribbon tests.
+''' </summary>
+Friend Module Scheduler
+
+    Private Window As ZalleVo.frmScheduler
+
+    Friend Function Open() As ZalleVo.frmScheduler
+        If Window Is Nothing OrElse Window.IsDisposed Then
+            Using Watch(Function(f) TypeOf f Is ZalleVo.frmScheduler)
+                ZalleVo.modSchedulerRights.MainStartup()
+                Pump(500)
+            End Using
+            Window = Application.OpenForms.OfType(Of ZalleVo.frmScheduler).First()
+        End If
+        Return Window
+    End Function
+
+    Friend Function Main() As ZalleVo.ucScheduler
+        Dim f = Open()
+        f.NavBarControl1.ActiveGroup = f.NavBarControl1.Groups(0)
+        Return f.GroupControl1.Controls.OfType(Of ZalleVo.ucScheduler).Single()
+    End Function
+
+    ''' <summary>
+    ''' Runs click and returns the captions of the windows it opened; each is closed with Cancel,
+    ''' message boxes after pressing the button named by answers (by caption), if any.
+    ''' </summary>
+    Friend Function Opened(click As Action, ParamArray answers() As String) As List(Of String)
+        Using Watch(Function(f)
+                        For Each b In f.Controls.OfType(Of Button)()
+                            If answers.Contains(b.Text.Replace("&", "")) Then b.PerformClick() : Return True
+                        Next
+                        Return False
+                    End Function)
+            click()
+            Pump()
+        End Using
+        Return Seen.ToList()
+    End Function
+
+End Module
