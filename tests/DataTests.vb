@@ -46,6 +46,19 @@ Public Class DataTests
     End Sub
 
     <Fact>
+    Public Sub GenerateNewTasks_CopiesADueRecurringOrderAndReportsTheBadOnes()
+        modWorkFunctions.GetTaskTypes()
+        Dim due = modWOGenerate.WONewCopy(True, Today.AddDays(-3), Today.AddDays(-2), 1)
+        Dim task = CStr(Scalar(WorkConn, "SELECT TaskID FROM WorkOrders WHERE UniqueID = ?", due))
+        modWorkFunctions.GenErrors = ""
+        modWorkFunctions.GenNewWOs = ""
+        modWOGenerate.GenerateNewTasks(Now.AddDays(modWorkFunctions.setDaysInAdvance))
+        Assert.Contains("Task " & task & " generated Task", modWorkFunctions.GenNewWOs)
+        Assert.True(CBool(Scalar(WorkConn, "SELECT Generated FROM WorkOrders WHERE UniqueID = ?", due)))
+        Assert.Contains("BAD SETUP", modWorkFunctions.GenErrors)
+    End Sub
+
+    <Fact>
     Public Sub UpdateInstructions_SavesThroughTheCommandBuilder()
         modWorkFunctions.UpdateInstructions(1, "Check the belts.")
         Assert.Equal("Check the belts.", CStr(Scalar(WorkConn, "SELECT Instructions FROM Instructions WHERE InstructID = 1")))

@@ -29,6 +29,13 @@ Public Class PrintTests
     End Sub
 
     <Fact>
+    Public Sub PrintWOMain_PreviewsTheWorkOrder()
+        Dim text = PreviewText(Sub() PrintWO.modPrintWO.PrintWorkOrder(18, True, False))
+        Assert.Contains("Work Order 2612-1018", text)
+        Assert.Contains("Bearing 6205-2RS", text)
+    End Sub
+
+    <Fact>
     Public Sub WOInventoryReport_ShowsTheWorkOrdersParts()
         MainModule.GetMCSet()
         Dim text = PreviewText(Sub() c1WOReports.WOInventoryReport(18))

@@ -18,7 +18,14 @@ Public Class ScreenTests
             String.Join(" / ", Opened(Sub() uc.rbWOSetup.PerformClick())),
             String.Join(" / ", Opened(Sub() uc.rbGoToPMGroups.PerformClick())),
             String.Join(" / ", Opened(Sub() uc.rbTimeTracker.PerformClick())),
-            String.Join(" / ", Opened(Sub() uc.rbGenerateToday.PerformClick()))}
+            String.Join(" / ", Opened(Sub() uc.rbGenerateToday.PerformClick())),
+            String.Join(" / ", Opened(Sub() uc.rbOpenWizard.PerformClick())),
+            String.Join(" / ", Opened(Sub() uc.rbRptProjectManHours.PerformClick())),
+            String.Join(" / ", Opened(Sub()
+                                          uc.TabControl.SelectedTabPage = uc.pageOptions
+                                          uc.btnSelectAudit.PerformClick()
+                                      End Sub)),
+            String.Join(" / ", Opened(Sub() uc.btnRepairCode.PerformClick()))}
         Assert.Equal({
             "Work Order Labor",
             "Work Order Parts",
@@ -30,7 +37,11 @@ Public Class ScreenTests
             "Work Orders Settings",
             "PM Groups",
             "Time Tracker",
-            "Generated Work Orders"}, shown)
+            "Generated Work Orders",
+            "Work Order Wizard",
+            "Projected Man Hours Report",
+            "Work Order Audits",
+            "Repair Codes"}, shown)
     End Sub
 
     <Fact>
@@ -41,6 +52,9 @@ Public Class ScreenTests
         f.NavBarControl1.ActiveGroup = f.barOptions
         f.btnGoMechanics.PerformClick()
         Assert.IsType(Of ucEmployees)(f.GroupControl1.Controls(0))
+        Dim budgets As New ucBudgets
+        f.ShowControl(budgets, "Budget Work Sheet")
+        Assert.Equal({"Create New Budget"}, Opened(Sub() budgets.rbAddCategory.PerformClick()))
         f.NavBarControl1.ActiveGroup = f.barCalendar
         Assert.IsType(Of ucWOCalendar)(f.GroupControl1.Controls(0))
         Scheduler.Main()
