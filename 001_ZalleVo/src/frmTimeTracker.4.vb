@@ -322,7 +322,7 @@ ErrorHandler:
                 strORD = "RecDate, EmployeeName"
                 strGB = "RecDate"
             Case 2
-                strORD = "TaskID, Date"
+                strORD = "TaskID, RecDate"
                 strGB = "TaskID"
                 ' Grouping by task needs TaskID and the work order subject, so this case joins
                 ' WorkOrders on the work order UID.
@@ -342,7 +342,7 @@ ErrorHandler:
         If ckAllEmployees.Checked = False And Trim(rptEmployee.Text) <> "" Then strTCSQL &= "AND EmployeeUID = " & rptEmployee.Tag.ToString & " "
         ' Doubling single quotes keeps a project name containing an apostrophe from ending the SQL
         ' string literal.
-        If ckAllProjects.Checked = False And Trim(rptProjects.Text) <> "" Then strTCSQL &= "AND Project = '" & rptProjects.Text.Replace("'", "''") & "' "
+        If ckAllProjects.Checked = False And Trim(rptProjects.Text) <> "" Then strTCSQL &= "AND TimeTracker.Project = '" & rptProjects.Text.Replace("'", "''") & "' "
         If ckAllVendors.Checked = False And Trim(rptVendor.Text) <> "" Then strTCSQL &= "AND ContactCnt = " & rptVendor.Tag.ToString & " "
         If ckAllWorkOrders.Checked = False And Trim(rptWorkOrder.Text) <> "" Then strTCSQL &= "AND WOuid = " & rptWorkOrder.Tag.ToString & " "
 

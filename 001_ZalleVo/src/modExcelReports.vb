@@ -353,9 +353,9 @@ ShowErr:
                     count += 1
                 Else
                     iRow += 1
-                    baseRpt.DoCell(SS1, iRow, 0, AName, False, 10, 0, 0, 0, 3, 0)
-                    baseRpt.DoCell(SS1, iRow, 4, ARef, False, 10, 0, 0, 0, 1, 0)
-                    baseRpt.DoCell(SS1, iRow, 6, AMake, False, 10, 0, 0, 0, 2, 0)
+                    baseRpt.DoCell(SS1, iRow, 0, oldAName, False, 10, 0, 0, 0, 3, 0)
+                    baseRpt.DoCell(SS1, iRow, 4, oldARef, False, 10, 0, 0, 0, 1, 0)
+                    baseRpt.DoCell(SS1, iRow, 6, oldAMake, False, 10, 0, 0, 0, 2, 0)
                     baseRpt.DoCell(SS1, iRow, 9, lCount.ToString, False, 10, 0, 0, 0, 0, 0)
                     tcount = 1
                     count += 1

@@ -7,6 +7,7 @@ Partial Public Class ucBudgets
 
     Private Sub ucBudgets_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         AddHandler bsBudgets.ListChanged, AddressOf NewRowCurrent
+        PositionChangedAfterPush(bsBudgets, AddressOf bsBudgets_PositionChanged)
 
         ' Loads budgets for every year, not just the selected one.
         taBudgets.Fill(Me.MCMainDataSet.Budgets)

@@ -128,6 +128,36 @@ Partial Public Class ucScheduler
         modEditControl.NewRowCurrent(sender, e)
     End Sub
 
+    Private Sub WatchNewKeys(sender As Object, e As EventArgs) Handles MyBase.Load
+        AddHandler SyraTia.WorkOrders.ColumnChanging, AddressOf NewWorkOrderKeyChanging
+        AddHandler SyraTia.WorkOrders.ColumnChanged, AddressOf NewWorkOrderKeyChanged
+    End Sub
+
+    ''' <summary>
+    ''' A new work order counts under a provisional key until its first save gives it the database's
+    ''' key. Its child rows move to that key (and are saved with it), and so do Task_ID and the child
+    ''' lists when it is the current work order.
+    ''' </summary>
+    Private Sub NewWorkOrderKeyChanging(sender As Object, e As DataColumnChangeEventArgs)
+        If e.Column.ColumnName <> "UniqueID" OrElse e.Row.RowState <> DataRowState.Added OrElse IsDBNull(e.Row("UniqueID")) Then Exit Sub
+        For Each link As String In {"WOAssets.WorkID", "Attachments.ParentID", "WOInstructions.WorkID", "WOVendors.WorkUID"}
+            Dim part() As String = link.Split("."c)
+            For Each child As DataRow In SyraTia.Tables(part(0)).Select(part(1) & " = " & e.Row("UniqueID").ToString)
+                child(part(1)) = e.ProposedValue
+            Next
+        Next
+    End Sub
+
+    Private Sub NewWorkOrderKeyChanged(sender As Object, e As DataColumnChangeEventArgs)
+        If e.Column.ColumnName <> "UniqueID" OrElse e.Row.RowState <> DataRowState.Added OrElse bsWorkOrders.Count < 1 Then Exit Sub
+        If CType(bsWorkOrders.Current, DataRowView).Row IsNot e.Row Then Exit Sub
+        ' Refiltering moves the attachment list, which must not start a new attachment here.
+        Dim adding As Boolean = AddingRecord
+        AddingRecord = False
+        ShowCurrentRecord()
+        AddingRecord = adding
+    End Sub
+
 #End Region
 
 #Region "Filters"

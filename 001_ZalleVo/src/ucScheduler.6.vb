@@ -482,7 +482,7 @@ ExitHere:
             Dim strInput As String = InputBox(strMessage, "Auto Subject", strSubject)
 
             ' A blank or cancelled input box leaves the subject unchanged.
-            If Not Trim(strInput) = "" Then Me.txtSubject.Text = Mid(strSubject, 1, 100)
+            If Not Trim(strInput) = "" Then Me.txtSubject.Text = Mid(strInput, 1, 100)
         End If
     End Sub
 

@@ -651,7 +651,7 @@ MCError:
                 MessageBox.Show(Trim(VendorName) & " is already set as the primary Vendor.", "Set Primary Vendor", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Exit Sub
 
-            ElseIf Not Trim(vRow("VendorName")) = "" Then
+            ElseIf Not Trim(vRow("VendorName").ToString) = "" Then
                 Dim msg As String = Trim(vRow("VendorName")) & " is currently set as the primary Vendor. Do you want to replace it with " & Trim(VendorName) & "?"
                 Dim msgR As DialogResult
                 msgR = MessageBox.Show(msg, "Set Primary Vendor", MessageBoxButtons.YesNo, MessageBoxIcon.Question)

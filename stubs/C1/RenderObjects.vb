@@ -15,12 +15,21 @@ Namespace C1.C1Preview
 
     Public Class RenderArea
         Inherits RenderObject
-        Public ReadOnly Property Children As New List(Of RenderObject)
+        Public ReadOnly Property Children As New RenderObjectCollection
 
         Friend Overrides Sub AddLines(lines As List(Of String))
             For Each child As RenderObject In Children
                 child.AddLines(lines)
             Next
+        End Sub
+    End Class
+
+    ''' <summary>An object has one place in the document: adding it where it already is leaves it there.</summary>
+    Public Class RenderObjectCollection
+        Inherits ObjectModel.Collection(Of RenderObject)
+
+        Protected Overrides Sub InsertItem(index As Integer, item As RenderObject)
+            If Not Contains(item) Then MyBase.InsertItem(index, item)
         End Sub
     End Class
 

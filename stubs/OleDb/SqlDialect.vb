@@ -1,6 +1,7 @@
 ' Part of the stand-in for the OLE DB provider: turns the Access/Jet and SQL Server forms found in the given
 ' SQL into MariaDB's at execution, so that SQL stays as written: #date# literals, @name placeholders (bound by
-' position, like OLE DB), DELETE without FROM, COUNTER column DDL and a stored procedure called by name.
+' position, like OLE DB), DELETE without FROM, COUNTER column DDL, a stored procedure called by name, and dates
+' written into quotes with the current culture's format.
 Imports System.Data.Odbc
 Imports System.Globalization
 Imports System.Text
@@ -64,6 +65,9 @@ Namespace Stubs.OleDb
                     If j < 0 Then j = sql.Length - 1
                     Dim quoted = sql.Substring(i, j - i + 1)
                     If c <> "`"c Then quoted = quoted.Replace("\", "\\")
+                    Dim d As Date
+                    If c = "'"c AndAlso Comparison.IsMatch(sb.ToString()) AndAlso QuotedDate.IsMatch(quoted) AndAlso
+                            TryQuotedDate(quoted.Trim("'"c), d) Then quoted = "'" & d.ToString("yyyy-MM-dd HH:mm:ss", CultureInfo.InvariantCulture) & "'"
                     sb.Append(quoted)
                     i = j + 1
                 ElseIf c = "#"c Then
@@ -109,6 +113,15 @@ Namespace Stubs.OleDb
             If Date.TryParse(text, CultureInfo.InvariantCulture, styles, d) Then Return True
             If Date.TryParse(text, CultureInfo.CurrentCulture, styles, d) Then Return True
             Return Date.TryParse(Regex.Replace(text, "^(\d{1,2})\D(\d{1,2})\D(\d{2,4})", "$1/$2/$3"), CultureInfo.InvariantCulture, styles, d)
+        End Function
+
+        ' A date the code wrote with Date.ToString into quotes after a comparison, e.g. '12/31/2024 5:00:00 PM'.
+        Private ReadOnly Comparison As New Regex("[<>=]\s*$")
+        Private ReadOnly QuotedDate As New Regex("^'\d{1,4}[/.\-]\d{1,2}[/.\-]\d{1,4}(\s+\d{1,2}:\d{2}(:\d{2})?(\s*[AaPp]\.?[Mm]\.?)?)?'$")
+
+        Private Function TryQuotedDate(text As String, ByRef d As Date) As Boolean
+            Dim styles = DateTimeStyles.AllowWhiteSpaces
+            Return Date.TryParse(text, CultureInfo.CurrentCulture, styles, d) OrElse Date.TryParse(text, CultureInfo.InvariantCulture, styles, d)
         End Function
 
         Private Function IsPrimaryKey(connection As OleDbConnection, table As String, column As String) As Boolean

@@ -16,4 +16,18 @@ Module modEditControl
         If rView IsNot Nothing AndAlso rView.IsNew AndAlso bs.Position <> e.NewIndex Then bs.Position = e.NewIndex
     End Sub
 
+    ''' <summary>
+    ''' Mono raises a BindingSource's PositionChanged before the bound controls show the row, and on
+    ''' a Reset that brings rows into an empty list once more with Position -1 (Current then throws
+    ''' and the rest of the Reset is lost). Joined in place of a form's PositionChanged handler, this
+    ''' calls the handler after the bound controls show the row, as on .NET, and never at -1 while
+    ''' rows are there.
+    ''' </summary>
+    Public Sub PositionChangedAfterPush(bs As BindingSource, handler As EventHandler)
+        RemoveHandler bs.PositionChanged, handler
+        AddHandler bs.CurrencyManager.PositionChanged, Sub(sender, e)
+                                                           If bs.Position >= 0 Or bs.Count = 0 Then handler(bs, e)
+                                                       End Sub
+    End Sub
+
 End Module

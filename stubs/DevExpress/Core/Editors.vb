@@ -51,6 +51,40 @@ Namespace DevExpress.XtraEditors
             If Decimal.TryParse(v.ToString(), d) Then Return d
             Return 0D
         End Function
+
+        Private ReadOnly _shown As New HashSet(Of Control)
+
+        ''' <summary>
+        ''' .NET's BindingSource.EndEdit writes the value of every bound control to the data source;
+        ''' Mono's does not, it writes a binding only when its control is validated. So an editor whose
+        ''' value the code changed while it had not the focus is noted here, and once the code is done
+        ''' (the application is idle) each of its bindings whose source value differs is written.
+        ''' </summary>
+        Friend Sub WriteBound(ByVal c As Control)
+            If c.Focused OrElse c.DataBindings.Count = 0 Then Return
+            If _shown.Count = 0 Then AddHandler Application.Idle, AddressOf WriteShown
+            _shown.Add(c)
+        End Sub
+
+        Private Sub WriteShown(ByVal sender As Object, ByVal e As EventArgs)
+            RemoveHandler Application.Idle, AddressOf WriteShown
+            Dim shown = _shown.ToList()
+            _shown.Clear()
+            For Each c In shown
+                If c.IsDisposed Then Continue For
+                For Each b As Binding In c.DataBindings
+                    If Not b.IsBinding OrElse b.DataSourceUpdateMode = DataSourceUpdateMode.Never Then Continue For
+                    Dim m = b.BindingManagerBase
+                    If m.Count = 0 OrElse m.Position < 0 Then Continue For
+                    Dim field = m.GetItemProperties().Find(b.BindingMemberInfo.BindingField, True)
+                    Dim prop = TypeDescriptor.GetProperties(c).Find(b.PropertyName, True)
+                    If field Is Nothing OrElse prop Is Nothing Then Continue For
+                    Dim value = prop.GetValue(c), stored = field.GetValue(m.Current)
+                    If b.PropertyName = "SelectedIndex" AndAlso CInt(value) < 0 Then value = Nothing
+                    If If(IsNull(value), "", value.ToString()) <> If(IsNull(stored), "", stored.ToString()) Then b.WriteValue()
+                Next
+            Next
+        End Sub
     End Module
 
     ''' <summary>The base of the text editors: a TextBox whose EditValue follows its Text.</summary>
@@ -132,7 +166,19 @@ Namespace DevExpress.XtraEditors
                 End If
             End If
             MyBase.OnTextChanged(e)
+            WriteBound(Me)
         End Sub
+
+        ''' <summary>The forms bind Tag too; a value the code sets is written (see WriteBound).</summary>
+        Public Shadows Property Tag As Object
+            Get
+                Return MyBase.Tag
+            End Get
+            Set(value As Object)
+                MyBase.Tag = value
+                WriteBound(Me)
+            End Set
+        End Property
 
         Protected Overridable Sub OnEditValueChanged(ByVal e As EventArgs)
             If Not Properties.IsLoading Then RaiseEvent EditValueChanged(Me, e)
@@ -231,15 +277,15 @@ Namespace DevExpress.XtraEditors
         Protected Overrides Sub ApplyProperties()
             MyBase.ApplyProperties()
             If Properties.TextEditStyle <> TextEditStyles.Standard Then MyBase.ReadOnly = True
-            _panel.Controls.Clear()
+            For Each old In _panel.Controls.Cast(Of Control)().ToList()
+                old.Dispose()
+            Next
             If Not ShowButtons Then Return
             For Each b In Properties.Buttons
                 If Not b.Visible Then Continue For
                 Dim eb = b
-                Dim btn As New Button With {.Text = b.DisplayText(), .Enabled = b.Enabled, .Width = If(b.Width > 0, b.Width, 18),
-                                            .Margin = Padding.Empty, .Padding = Padding.Empty, .FlatStyle = FlatStyle.Flat, .TabStop = False,
-                                            .Image = b.Image, .Cursor = Cursors.Default, .BackColor = SystemColors.Control}
-                btn.FlatAppearance.BorderSize = 0
+                Dim btn As New EditorButtonGlyph With {.Text = b.DisplayText(), .Enabled = b.Enabled, .Width = If(b.Width > 0, b.Width, 18),
+                                                       .Height = Math.Max(ClientSize.Height, 10), .Margin = Padding.Empty, .Image = b.Image}
                 AddHandler btn.Click, Sub() PerformButtonClick(eb)
                 _panel.Controls.Add(btn)
             Next
@@ -259,6 +305,32 @@ Namespace DevExpress.XtraEditors
 
         Protected Overridable Sub OnButtonClick(ByVal e As ButtonPressedEventArgs)
             RaiseEvent ButtonClick(Me, e)
+        End Sub
+    End Class
+
+    ''' <summary>A button inside a button editor: draws its glyph or image centred, whatever its height.</summary>
+    Friend Class EditorButtonGlyph
+        Inherits Control
+
+        Friend Property Image As Image
+
+        Public Sub New()
+            SetStyle(ControlStyles.Selectable, False)
+            BackColor = SystemColors.Control
+            Cursor = Cursors.Default
+            Font = New Font(FontFamily.GenericSansSerif, 7.0F)
+        End Sub
+
+        Protected Overrides Sub OnPaint(e As PaintEventArgs)
+            MyBase.OnPaint(e)
+            Dim r = ClientRectangle
+            ControlPaint.DrawBorder(e.Graphics, r, SystemColors.ControlDark, ButtonBorderStyle.Solid)
+            If Image IsNot Nothing Then
+                e.Graphics.DrawImage(Image, (r.Width - Image.Width) \ 2, (r.Height - Image.Height) \ 2)
+            Else
+                TextRenderer.DrawText(e.Graphics, Text, Font, r, If(Enabled, SystemColors.ControlText, SystemColors.GrayText),
+                                      TextFormatFlags.HorizontalCenter Or TextFormatFlags.VerticalCenter Or TextFormatFlags.NoPadding)
+            End If
         End Sub
     End Class
 
@@ -672,12 +744,24 @@ Namespace DevExpress.XtraEditors
         Protected Overrides Sub OnTextChanged(e As EventArgs)
             TakeValue()
             MyBase.OnTextChanged(e)
+            WriteBound(Me)
         End Sub
 
         Protected Overrides Sub OnSelectedIndexChanged(e As EventArgs)
             TakeValue()
             MyBase.OnSelectedIndexChanged(e)
+            WriteBound(Me)
         End Sub
+
+        Public Shadows Property Tag As Object
+            Get
+                Return MyBase.Tag
+            End Get
+            Set(value As Object)
+                MyBase.Tag = value
+                WriteBound(Me)
+            End Set
+        End Property
 
         Protected Overrides Sub OnDropDownClosed(e As EventArgs)
             MyBase.OnDropDownClosed(e)

@@ -73,7 +73,7 @@ Namespace DevExpress.XtraEditors
             Last = Make(NavigatorButtonType.Last, ">|")
             Append = Make(NavigatorButtonType.Append, "+")
             Remove = Make(NavigatorButtonType.Remove, "-")
-            EndEdit = Make(NavigatorButtonType.EndEdit, "ok")
+            EndEdit = Make(NavigatorButtonType.EndEdit, "v")
             CancelEdit = Make(NavigatorButtonType.CancelEdit, "x")
         End Sub
 
