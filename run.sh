@@ -38,6 +38,8 @@ start_db() {
 
 start_db "$1"
 export MONO_IOMAP=all
+# The program writes US dates and money; without a language Mono takes the neutral culture.
+case "${LANG:-C}" in C|C.*|POSIX) export LANG=en_US.UTF-8 ;; esac
 case "$1" in
   db|reseed) ;;
   printwo) shift; exec mono "$ROOT/002_PrintWO/src/bin/Debug/PrintWO.exe" "$@" ;;

@@ -6,6 +6,7 @@ cd "$(dirname "$0")"
 dotnet build ZalleVo.sln -nologo -v q -clp:ErrorsOnly
 PKGS="$(dotnet nuget locals global-packages -l | sed 's/^global-packages: //')"
 export MONO_IOMAP=all
+case "${LANG:-C}" in C|C.*|POSIX) export LANG=en_US.UTF-8 ;; esac
 rm -f tests/bin/results.xml
 set +e
 xvfb-run -a mono "$PKGS/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe" tests/bin/Debug/ZalleVo.Tests.dll \

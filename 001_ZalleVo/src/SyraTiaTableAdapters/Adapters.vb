@@ -95,6 +95,13 @@ Public MustInherit Class TableAdapterBase(Of T As DataTable)
     ''' again without a new Fill.
     ''' </summary>
     Private Sub OnRowUpdated(sender As Object, e As OleDb.OleDbRowUpdatedEventArgs)
+        ' A deleted row that the code already removed from the database with its own DELETE is gone:
+        ' its delete is done, and later saves must not fail on it.
+        If e.StatementType = StatementType.Delete AndAlso e.Status = UpdateStatus.Continue AndAlso e.RecordsAffected = 0 Then
+            e.Status = UpdateStatus.SkipCurrentRow
+            e.Row.AcceptChanges()
+            Exit Sub
+        End If
         If e.StatementType <> StatementType.Insert OrElse e.Status <> UpdateStatus.Continue Then Exit Sub
         Dim key() As DataColumn = e.Row.Table.PrimaryKey
         If key.Length <> 1 OrElse Not key(0).AutoIncrement Then Exit Sub
