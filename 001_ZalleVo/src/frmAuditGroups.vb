@@ -59,6 +59,8 @@ Public Class frmAuditGroups
     ''' question filter on data that is already loaded.
     ''' </summary>
     Private Sub frmAuditGroups_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        AddHandler bsAuditGroups.ListChanged, AddressOf NewRowCurrent
+        AddHandler bsAuditQuestions.ListChanged, AddressOf NewRowCurrent
         Me.taAuditQuestions.Fill(Me.SyraTia.AuditItems)
         Me.taAuditGroups.Fill(Me.SyraTia.AuditGroups)
 

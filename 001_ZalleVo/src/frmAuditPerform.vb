@@ -71,6 +71,8 @@ Public Class frmAuditPerform
         Dim strFilter As String
         Dim intCount As Integer
         Dim intI As Integer
+        ' Mono also raises PositionChanged while no question is current (position -1).
+        If bsQuestions.Position < 0 Then Exit Sub
         '
         'we will be trying to read possibly from multiple WorkIDs, catch errors
         Try

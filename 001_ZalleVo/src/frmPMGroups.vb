@@ -20,6 +20,8 @@ Public Class frmPMGroups
     End Sub
 
     Private Sub frmPMGroups_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        AddHandler bsPMGroups.ListChanged, AddressOf NewRowCurrent
+        CheckStateBindings(Me)
         ' RecurFrequencies must hold at least 16 entries and WOStatus at least 12, or Load throws.
         For i As Int16 = 0 To 15
             cboFrequency.Properties.Items.Add(RecurFrequencies(i))

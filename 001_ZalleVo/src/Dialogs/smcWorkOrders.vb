@@ -119,7 +119,7 @@ Namespace Global.smcWorkOrders
         ''' <summary>
         ''' The instruction library: titles in grdList, the chosen text in rtfText. Sets InsUID,
         ''' InsTitle and InsText. In edit mode (b2) the text can be changed, InsText returns the
-        ''' edited text (as RTF) for the caller to save, and a new titled entry can be added (txtNew, btnAdd).
+        ''' edited text (as RTF) for the caller to save, and a new titled entry of the type can be added (txtNew, btnAdd).
         ''' </summary>
         Public Function ShowInstructions(ByVal strConn As String, ByVal insType As InsTypes, ByVal b1 As Boolean, ByVal b2 As Boolean) As Integer
             Dim dt As DataTable
@@ -150,7 +150,7 @@ Namespace Global.smcWorkOrders
                     AddHandler btnAdd.Click, Sub()
                                                  If Trim(txtNew.Text) = "" Then Exit Sub
                                                  Try
-                                                     smcDialog.Execute(strConn, "INSERT INTO Instructions (Title, Instructions) VALUES (?, ?)", Trim(txtNew.Text), "")
+                                                     smcDialog.Execute(strConn, "INSERT INTO Instructions (Title, Instructions, InsType) VALUES (?, ?, ?)", Trim(txtNew.Text), "", CInt(insType))
                                                      Dim newID As Object = smcDialog.GetTable(strConn, "SELECT MAX(InstructID) FROM Instructions WHERE Title = ?", Trim(txtNew.Text)).Rows(0)(0)
                                                      grd.DataSource = smcDialog.GetTable(strConn, sqlList)
                                                      dlg.SelectRow("InstructID", newID)

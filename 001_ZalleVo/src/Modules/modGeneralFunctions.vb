@@ -110,6 +110,10 @@ Namespace Global.MainModule
             For Each t As String In TimesOfDay(intStep)
                 cbo.Items.Add(t)
             Next
+            ' A drop-down list bound before it was filled shows its value only once read again.
+            For Each b As Binding In cbo.DataBindings
+                If b.IsBinding Then b.ReadValue()
+            Next
         End Sub
 
         Public Sub FillComboTimes(ByVal cbo As DevExpress.XtraEditors.ComboBoxEdit, ByVal intStep As Integer)

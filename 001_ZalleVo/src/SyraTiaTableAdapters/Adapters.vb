@@ -97,7 +97,7 @@ Public MustInherit Class TableAdapterBase(Of T As DataTable)
     Private Sub OnRowUpdated(sender As Object, e As OleDb.OleDbRowUpdatedEventArgs)
         ' A deleted row that the code already removed from the database with its own DELETE is gone:
         ' its delete is done, and later saves must not fail on it.
-        If e.StatementType = StatementType.Delete AndAlso e.Status = UpdateStatus.Continue AndAlso e.RecordsAffected = 0 Then
+        If e.StatementType = StatementType.Delete AndAlso e.RecordsAffected = 0 AndAlso TypeOf e.Errors Is DBConcurrencyException Then
             e.Status = UpdateStatus.SkipCurrentRow
             e.Row.AcceptChanges()
             Exit Sub

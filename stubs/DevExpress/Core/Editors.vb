@@ -75,7 +75,7 @@ Namespace DevExpress.XtraEditors
                 For Each b As Binding In c.DataBindings
                     If Not b.IsBinding OrElse b.DataSourceUpdateMode = DataSourceUpdateMode.Never Then Continue For
                     Dim m = b.BindingManagerBase
-                    If m.Count = 0 OrElse m.Position < 0 Then Continue For
+                    If m.Position < 0 OrElse m.Position >= m.Count Then Continue For
                     Dim field = m.GetItemProperties().Find(b.BindingMemberInfo.BindingField, True)
                     Dim prop = TypeDescriptor.GetProperties(c).Find(b.PropertyName, True)
                     If field Is Nothing OrElse prop Is Nothing Then Continue For
@@ -84,6 +84,22 @@ Namespace DevExpress.XtraEditors
                     If If(IsNull(value), "", value.ToString()) <> If(IsNull(stored), "", stored.ToString()) Then b.WriteValue()
                 Next
             Next
+        End Sub
+
+        ''' <summary>
+        ''' .NET's binding stores an empty text as the source's null in a column that is not text;
+        ''' Mono's fails to parse it and so fails the validation (the focus cannot leave the editor,
+        ''' the form cannot close). Joined to an editor's bindings, this does what .NET does.
+        ''' </summary>
+        Friend Sub ParseEmptyAsNull(ByVal c As Control)
+            AddHandler c.DataBindings.CollectionChanged, Sub(s, e)
+                                                             Dim b = TryCast(e.Element, Binding)
+                                                             If e.Action = CollectionChangeAction.Add AndAlso b IsNot Nothing Then AddHandler b.Parse, AddressOf EmptyAsNull
+                                                         End Sub
+        End Sub
+
+        Private Sub EmptyAsNull(ByVal sender As Object, ByVal e As ConvertEventArgs)
+            If TypeOf e.Value Is String AndAlso CStr(e.Value) = "" AndAlso e.DesiredType IsNot GetType(String) Then e.Value = DBNull.Value
         End Sub
     End Module
 
@@ -101,6 +117,7 @@ Namespace DevExpress.XtraEditors
         Public Sub New()
             _properties = CreateRepositoryItem()
             AddHandler _properties.Changed, Sub() ApplyProperties()
+            ParseEmptyAsNull(Me)
         End Sub
 
         Protected Overridable Function CreateRepositoryItem() As RepositoryItem
@@ -455,6 +472,7 @@ Namespace DevExpress.XtraEditors
         Public Sub New()
             AddHandler _properties.Changed, Sub() ApplyProperties()
             ApplyProperties()
+            ParseEmptyAsNull(Me)
         End Sub
 
         <DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)>

@@ -226,6 +226,9 @@ Namespace DevExpress.Spreadsheet
                 For Each c In XL.Cells(False)
                     If value Is Nothing OrElse IsDBNull(value) Then
                         c.Clear(XLClearOptions.Contents)
+                    ElseIf TypeOf value Is String Then
+                        ' Text stays text (ClosedXML's Value would read "7:00 AM" as a date).
+                        c.SetValue(CStr(value))
                     Else
                         c.Value = value
                     End If
