@@ -50,6 +50,7 @@ Public Class DataTests
         modWorkFunctions.GetTaskTypes()
         Dim due = modWOGenerate.WONewCopy(True, Today.AddDays(-3), Today.AddDays(-2), 1)
         Dim task = CStr(Scalar(WorkConn, "SELECT TaskID FROM WorkOrders WHERE UniqueID = ?", due))
+        Scalar(WorkConn, "UPDATE WorkOrders SET Subject = ? WHERE UniqueID = ?", "Compressor check " & task, due)
         modWorkFunctions.GenErrors = ""
         modWorkFunctions.GenNewWOs = ""
         modWOGenerate.GenerateNewTasks(Now.AddDays(modWorkFunctions.setDaysInAdvance))

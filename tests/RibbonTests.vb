@@ -6,6 +6,7 @@ Public Class RibbonTests
     <Fact>
     Public Sub Filters_ChangeTheWorkOrdersShown()
         Dim uc = Scheduler.Main()
+        Opened(Sub() uc.rbRefresh.PerformClick())
         Dim all = CInt(Scalar(WorkConn, "SELECT COUNT(*) FROM WorkOrders"))
         Opened(Sub() uc.rbShowAll.PerformClick())
         Assert.Equal(all, uc.bsWorkOrders.Count)
