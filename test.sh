@@ -9,7 +9,7 @@ export MONO_IOMAP=all
 case "${LANG:-C}" in C|C.*|POSIX) export LANG=en_US.UTF-8 ;; esac
 rm -f tests/bin/results.xml
 set +e
-xvfb-run -a mono "$PKGS/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe" tests/bin/Debug/ZalleVo.Tests.dll \
+timeout 1200 xvfb-run -a mono "$PKGS/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe" tests/bin/Debug/ZalleVo.Tests.dll \
   -noshadow -parallel none -xml tests/bin/results.xml
 set -e
 [ -f tests/bin/results.xml ] || { echo "0 passed, 1 failed"; exit 1; }

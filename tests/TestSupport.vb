@@ -20,6 +20,34 @@ Friend Module TestSupport
         End Using
     End Function
 
+    ''' <summary>
+    ''' Closes any window but the scheduler's still open ten seconds after it appeared, so that a
+    ''' window no test answers fails that test instead of stopping the run.
+    ''' </summary>
+    Private ReadOnly Backstop As New Threading.Timer(AddressOf CloseForgotten, Nothing, 1000, 1000)
+    Private ReadOnly Appeared As New Dictionary(Of Form, Date)
+
+    Private Sub CloseForgotten(state As Object)
+        Dim forms As List(Of Form)
+        Try
+            forms = Application.OpenForms.Cast(Of Form).ToList()
+        Catch ex As InvalidOperationException
+            Return
+        End Try
+        SyncLock Appeared
+            For Each f In forms
+                If TypeOf f Is ZalleVo.frmScheduler OrElse Not f.IsHandleCreated OrElse Not f.Visible Then Continue For
+                If Not Appeared.ContainsKey(f) Then
+                    Appeared(f) = Date.Now
+                ElseIf Date.Now - Appeared(f) > TimeSpan.FromSeconds(10) Then
+                    Appeared(f) = Date.MaxValue.AddDays(-1)
+                    Dim form = f
+                    form.BeginInvoke(New MethodInvoker(Sub() form.Close()))
+                End If
+            Next
+        End SyncLock
+    End Sub
+
     ''' <summary>Forms seen by the watcher, by caption, in the order they opened.</summary>
     Friend ReadOnly Seen As New List(Of String)
 

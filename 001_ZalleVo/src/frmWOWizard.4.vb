@@ -23,6 +23,15 @@ Partial Public Class frmWOWizard
         modEditControl.NewRowCurrent(sender, e)
     End Sub
 
+    ''' <summary>
+    ''' AssignEmployee puts the people into plain text boxes; their bound values reach the work
+    ''' order here (see modEditControl.WriteBoundValues).
+    ''' </summary>
+    Private Sub PersonChanged(sender As Object, e As EventArgs) Handles txtAssign1.TextChanged, txtAssign2.TextChanged,
+        txtAssign3.TextChanged, txtRequesterName.TextChanged, txtRequestMail.TextChanged
+        modEditControl.WriteBoundValues(sender, e)
+    End Sub
+
     Private Sub cboTaskType_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cboTaskType.SelectedIndexChanged
         If cboTaskType.SelectedIndex > -1 Then TaskTypeOptions(cboTaskType.SelectedIndex)
     End Sub

@@ -20,15 +20,35 @@ Module modEditControl
         If rView IsNot Nothing AndAlso rView.IsNew AndAlso bs.Count = 1 Then bs.CurrencyManager.Refresh()
     End Sub
 
+    ''' <summary>
+    ''' .NET's BindingSource.EndEdit writes the value of every bound control to the data source;
+    ''' Mono's does not, so a value the code puts into a plain bound control is lost. Joined to such
+    ''' a control's TextChanged, this writes each of its bindings whose source value differs, unless
+    ''' the user is typing in it (that is written when the control is validated).
+    ''' </summary>
+    Public Sub WriteBoundValues(sender As Object, e As EventArgs)
+        Dim c As Control = sender
+        If c.Focused Then Exit Sub
+        For Each b As Binding In c.DataBindings
+            Dim m As BindingManagerBase = b.BindingManagerBase
+            If Not b.IsBinding OrElse m.Position < 0 OrElse m.Position >= m.Count Then Continue For
+            Dim field = m.GetItemProperties().Find(b.BindingMemberInfo.BindingField, True)
+            Dim prop = System.ComponentModel.TypeDescriptor.GetProperties(c).Find(b.PropertyName, True)
+            If field Is Nothing OrElse prop Is Nothing Then Continue For
+            Dim value As Object = prop.GetValue(c), stored As Object = field.GetValue(m.Current)
+            If If(value Is Nothing OrElse IsDBNull(value), "", value.ToString) <> If(IsDBNull(stored), "", stored.ToString) Then b.WriteValue()
+        Next
+    End Sub
+
     Private ReadOnly PositionKept As New System.Runtime.CompilerServices.ConditionalWeakTable(Of BindingSource, DataView)
 
     ''' <summary>
     ''' Mono's CurrencyManager, when a reset of its list (a new filter, a fill) leaves its position
-    ''' past the last row, writes the bound controls from that position before anything moves it;
-    ''' that fails (the DataView swallows the error) and Current keeps failing. Nor does it move a
-    ''' position of -1 onto the rows a reset brings. .NET moves the position into the list, with
-    ''' PositionChanged. Once for each binding source and its DataView, this does so around the
-    ''' binding source's own handler of the view's changes.
+    ''' past the last row, or at -1 over rows, writes the bound controls and raises PositionChanged
+    ''' from that position before anything moves it; that fails (the DataView swallows the error)
+    ''' and Current keeps failing. .NET first moves the position into the list. Once for each
+    ''' binding source and its DataView, this puts that move ahead of the binding source's own
+    ''' handler of the view's changes.
     ''' </summary>
     Private Sub KeepPositionInList(bs As BindingSource)
         Dim dv As DataView = TryCast(bs.List, DataView)
@@ -40,19 +60,12 @@ Module modEditControl
         PositionKept.Remove(bs)
         PositionKept.Add(bs, dv)
         Dim bound As System.ComponentModel.ListChangedEventHandler = handlers.GetValue(dv)
-        Dim lastRow As Integer = 0
         handlers.SetValue(dv, Nothing)
         AddHandler dv.ListChanged, Sub(s, e)
-                                       lastRow = 0
-                                       If e.ListChangedType <> System.ComponentModel.ListChangedType.Reset OrElse bs.Position < dv.Count Then Exit Sub
-                                       ' At -1 the bound controls are left alone.
-                                       lastRow = dv.Count - 1
-                                       position.SetValue(bs.CurrencyManager, -1)
+                                       If e.ListChangedType <> System.ComponentModel.ListChangedType.Reset Then Exit Sub
+                                       If bs.Position >= dv.Count Or (bs.Position < 0 And dv.Count > 0) Then position.SetValue(bs.CurrencyManager, Math.Min(Math.Max(bs.Position, 0), dv.Count - 1))
                                    End Sub
         AddHandler dv.ListChanged, bound
-        AddHandler dv.ListChanged, Sub(s, e)
-                                       If e.ListChangedType = System.ComponentModel.ListChangedType.Reset AndAlso bs.Position < 0 AndAlso dv.Count > 0 Then bs.Position = lastRow
-                                   End Sub
     End Sub
 
     ''' <summary>

@@ -771,6 +771,16 @@ Namespace DevExpress.XtraEditors
             WriteBound(Me)
         End Sub
 
+        ''' <summary>An index outside the items selects nothing, as the editor does; it does not throw.</summary>
+        Public Shadows Property SelectedIndex As Integer
+            Get
+                Return MyBase.SelectedIndex
+            End Get
+            Set(value As Integer)
+                MyBase.SelectedIndex = If(value < -1 OrElse value >= Items.Count, -1, value)
+            End Set
+        End Property
+
         Public Shadows Property Tag As Object
             Get
                 Return MyBase.Tag
