@@ -36,6 +36,15 @@ Public Class PrintTests
     End Sub
 
     <Fact>
+    Public Sub DownTimeReport_ShowsItsChartAndTheCompletedOrders()
+        MainModule.GetMCSet()
+        Dim group = "Classification"
+        Dim text = PreviewText(Sub() c1WOReports.rptWODownTime("SELECT * FROM WorkOrders WHERE Status = 9 ORDER BY Classification", group))
+        Assert.Contains("[image]", text)
+        Assert.Contains(CStr(Scalar(WorkConn, "SELECT TaskID FROM WorkOrders WHERE Status = 9 ORDER BY UniqueID LIMIT 1")), text)
+    End Sub
+
+    <Fact>
     Public Sub WOInventoryReport_ShowsTheWorkOrdersParts()
         MainModule.GetMCSet()
         Dim text = PreviewText(Sub() c1WOReports.WOInventoryReport(18))

@@ -25,7 +25,7 @@ Public Class StartTests
                     End Function)
             Call New ZalleVo.My.MyApplication().Run({})
         End Using
-        Assert.True(Seen.Contains("Work Order Generation Report"), String.Join(vbLf, Seen))
+        Assert.True(Seen.Contains("SplashScreen1") AndAlso Seen.Contains("Work Order Generation Report"), String.Join(vbLf, Seen))
         Assert.True(modSchedulerRights.Rt_Edit)
         Assert.True(shown > 20, "work orders shown: " & shown)
     End Sub
