@@ -20,6 +20,16 @@ Namespace DevExpress.XtraEditors
 
     Public Class XtraForm
         Inherits Form
+
+        ''' <summary>
+        ''' Hiding a modal form ends its dialog and enables the other forms again on .NET; Mono
+        ''' enables them only when the form closes, so a hidden dialog without a result closes here
+        ''' with Cancel.
+        ''' </summary>
+        Protected Overrides Sub OnVisibleChanged(e As EventArgs)
+            MyBase.OnVisibleChanged(e)
+            If Modal AndAlso Not Visible AndAlso DialogResult = DialogResult.None Then DialogResult = DialogResult.Cancel
+        End Sub
     End Class
 
     Public Class XtraUserControl
