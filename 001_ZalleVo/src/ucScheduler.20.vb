@@ -278,12 +278,18 @@ Partial Public Class ucScheduler
     ''' Filters on one quick-list column with the entry picked from that list.
     ''' </summary>
     Private Sub FilterQuick(ByVal qType As smcWorkOrders.clsWorkOrders.QwkTypes, ByVal title As String, ByVal column As String)
-        Dim ObjLookup As New smcWorkOrders.clsWorkOrders
-        If ObjLookup.ShowQuick(WOData.WOConnect, qType, title, False, False) = DialogResult.OK Then
-            FilterWorkOrders(column & " = '" & Replace(ObjLookup.qwkText, "'", "''") & "'")
-        End If
-        ObjLookup = Nothing
+        Dim condition As String = QuickCondition(qType, title, column)
+        If condition <> "" Then FilterWorkOrders(condition)
     End Sub
+
+    ''' <summary>
+    ''' "column = 'entry'" for the entry picked from one quick list, or "" when the pick is cancelled.
+    ''' </summary>
+    Private Function QuickCondition(ByVal qType As smcWorkOrders.clsWorkOrders.QwkTypes, ByVal title As String, ByVal column As String) As String
+        Dim ObjLookup As New smcWorkOrders.clsWorkOrders
+        If ObjLookup.ShowQuick(WOData.WOConnect, qType, title, False, False) <> DialogResult.OK Then Return ""
+        Return column & " = '" & Replace(ObjLookup.qwkText, "'", "''") & "'"
+    End Function
 
 #End Region
 
@@ -403,11 +409,8 @@ Partial Public Class ucScheduler
     End Sub
 
     Private Sub GenerateByQuick(ByVal qType As smcWorkOrders.clsWorkOrders.QwkTypes, ByVal title As String, ByVal column As String)
-        Dim ObjLookup As New smcWorkOrders.clsWorkOrders
-        If ObjLookup.ShowQuick(WOData.WOConnect, qType, title, False, False) = DialogResult.OK Then
-            ShowGeneratedWO(column & " = '" & Replace(ObjLookup.qwkText, "'", "''") & "'")
-        End If
-        ObjLookup = Nothing
+        Dim condition As String = QuickCondition(qType, title, column)
+        If condition <> "" Then ShowGeneratedWO(condition)
     End Sub
 
 #End Region
