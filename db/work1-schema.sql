@@ -294,9 +294,8 @@ CREATE TABLE TimeTracker (
   WOuid          INT          NULL,                            -- -> WorkOrders.UniqueID; -1 = none
   EmployeeUID    INT          NULL,                            -- -> main Employees.EmployID
   EmployeeName   VARCHAR(100) NULL,
-  VendorUID      INT          NULL,                            -- -> main Contacts.ContactCnt
   VendorName     VARCHAR(100) NULL,
-  ContactCnt     INT          NULL,
+  ContactCnt     INT          NULL,                            -- -> main Contacts.ContactCnt
   CustUID        INT          NULL,
   Project        VARCHAR(100) NULL,
   Subject        VARCHAR(100) NULL,

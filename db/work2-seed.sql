@@ -345,22 +345,22 @@ INSERT INTO Attachments (ParentID, Module, Link, AttType, Description) VALUES
 INSERT INTO WOAudits (WorkID, ItemID, Initial) VALUES
  (2, 1, 'Yes'), (2, 2, 'Yes'), (2, 3, 'No'), (2, 4, 'Yes'), (2, 5, 'new');
 
-INSERT INTO TimeTracker (RecDate, WOuid, EmployeeUID, EmployeeName, VendorUID, VendorName, ContactCnt, CustUID,
+INSERT INTO TimeTracker (RecDate, WOuid, EmployeeUID, EmployeeName, VendorName, ContactCnt, CustUID,
   Project, Subject, EstTime, ActTime, Updated, Completed, Billable, StartDateTime, EndDateTime,
   ClockStartTime, ClockRunning, ClockRunTime, SavedTime) VALUES
- (CURDATE() - INTERVAL 2 DAY, 18, 3, 'Linda Chen', NULL, '', NULL, NULL,
+ (CURDATE() - INTERVAL 2 DAY, 18, 3, 'Linda Chen', '', NULL, NULL,
   'Line A Upgrade', 'Conveyor motor diagnostics', 120, 135, 1, 1, 0,
   CURDATE() - INTERVAL 2 DAY + INTERVAL 6 HOUR, CURDATE() - INTERVAL 2 DAY + INTERVAL 8 HOUR + INTERVAL 15 MINUTE, NULL, 0, 0, 0),
- (CURDATE() - INTERVAL 1 DAY, 18, 2, 'Carlos Ramirez', NULL, '', NULL, NULL,
+ (CURDATE() - INTERVAL 1 DAY, 18, 2, 'Carlos Ramirez', '', NULL, NULL,
   'Line A Upgrade', 'Drive motor bearing replacement', 180, 0, 0, 0, 0,
   NULL, NULL, NULL, 0, 0, 0),
- (CURDATE() - INTERVAL 6 DAY, 19, 4, 'Tom Becker', 4, 'Door Pros Inc', 4, NULL,
+ (CURDATE() - INTERVAL 6 DAY, 19, 4, 'Tom Becker', 'Door Pros Inc', 4, NULL,
   '', 'Dock door 3 assessment', 60, 45, 1, 1, 1,
   CURDATE() - INTERVAL 6 DAY + INTERVAL 9 HOUR, CURDATE() - INTERVAL 6 DAY + INTERVAL 9 HOUR + INTERVAL 45 MINUTE, NULL, 0, 0, 0),
- (LAST_DAY(CURDATE() - INTERVAL 2 MONTH) + INTERVAL 12 DAY, 20, 3, 'Linda Chen', 1, 'Bright Electric Contractors', 1, NULL,
+ (LAST_DAY(CURDATE() - INTERVAL 2 MONTH) + INTERVAL 12 DAY, 20, 3, 'Linda Chen', 'Bright Electric Contractors', 1, NULL,
   '', 'Panel LP-2 rewiring', 120, 120, 1, 1, 0,
   LAST_DAY(CURDATE() - INTERVAL 2 MONTH) + INTERVAL 12 DAY + INTERVAL 8 HOUR,
   LAST_DAY(CURDATE() - INTERVAL 2 MONTH) + INTERVAL 12 DAY + INTERVAL 10 HOUR, NULL, 0, 0, 0),
- (CURDATE(), -1, 6, 'Greg Olsen', NULL, '', NULL, NULL,
+ (CURDATE(), -1, 6, 'Greg Olsen', '', NULL, NULL,
   'Energy Savings Program', 'Lighting survey for the LED retrofit', 240, 90, 0, 0, 0,
   NULL, NULL, NULL, 0, 0, 0);

@@ -44,4 +44,16 @@ Public Class RibbonTests
         Scheduler.Main()
     End Sub
 
+    <Fact>
+    Public Sub PasteWorkOrder_IsOfferedAfterCopyAndWritesTheCopy()
+        Dim uc = Scheduler.Main()
+        Opened(Sub() uc.rbShowAll.PerformClick())
+        uc.bsWorkOrders.Position = uc.bsWorkOrders.Find("UniqueID", 1)
+        Opened(Sub() uc.rbCopyWorkOrder.PerformClick())
+        Assert.True(uc.rbPasteWorkOrder.Enabled)
+        uc.bsWorkOrders.Position = uc.bsWorkOrders.Find("UniqueID", 24)
+        Opened(Sub() uc.rbPasteWorkOrder.PerformClick(), "Yes")
+        Assert.Equal(CStr(Scalar(WorkConn, "SELECT Subject FROM WorkOrders WHERE UniqueID = 1")), CStr(CType(uc.bsWorkOrders.Current, DataRowView)("Subject")))
+    End Sub
+
 End Class

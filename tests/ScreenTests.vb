@@ -60,4 +60,70 @@ Public Class ScreenTests
         Scheduler.Main()
     End Sub
 
+    <Fact>
+    Public Sub PerformAudit_SavesTheFirstAnswer()
+        Scalar(WorkConn, "DELETE FROM WOAudits WHERE WorkID = 23")
+        Dim uc = Scheduler.Main()
+        Opened(Sub() uc.rbShowAll.PerformClick())
+        uc.bsWorkOrders.Position = uc.bsWorkOrders.Find("UniqueID", 23)
+        uc.TabControl.SelectedTabPage = uc.pageOptions
+        Using Watch(Function(f)
+                        Dim audit = TryCast(f, frmAuditPerform)
+                        If audit Is Nothing Then Return False
+                        audit.cboResponse.Focus()
+                        audit.cboResponse.SelectedIndex = audit.cboResponse.FindStringExact("Yes")
+                        audit.btnAccept.Focus()
+                        audit.btnAccept.PerformClick()
+                        Return True
+                    End Function)
+            uc.btnPerformAudit.PerformClick()
+        End Using
+        Assert.Equal("Yes", CStr(Scalar(WorkConn, "SELECT Initial FROM WOAudits WHERE WorkID = 23 AND ItemID = 6")))
+    End Sub
+
+    <Fact>
+    Public Sub InstructionLibrary_ListsOnlyTheTypeAskedFor()
+        Dim titles As New List(Of String)
+        Using Watch(Function(f)
+                        For Each grd In f.Controls.Find("grdList", True).OfType(Of DataGridView)()
+                            titles.AddRange(grd.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("Title").Value)))
+                        Next
+                        Return False
+                    End Function)
+            modWorkFunctions.AddEditInstructions(2)
+        End Using
+        Assert.Equal(CStr(Scalar(WorkConn, "SELECT GROUP_CONCAT(Title ORDER BY Title SEPARATOR '|') FROM Instructions WHERE InsType = 2")),
+                     String.Join("|", titles))
+    End Sub
+
+    <Fact>
+    Public Sub TimeCardByVendor_FindsTheTimeOfTheVendorChosenInTheTracker()
+        Dim tracker As New frmTimeTracker
+        Dim report As String = ""
+        Using Watch(Function(f)
+                        For Each grd In f.Controls.Find("grdList", True).OfType(Of DataGridView)()
+                            grd.CurrentCell = grd.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("Company").Value) = "Summit Elevator Services").Cells(1)
+                        Next
+                        Dim preview = TryCast(f, PrintWO.frmPrintPreview)
+                        If preview IsNot Nothing Then report = preview.txtPreview.Text
+                        For Each b In f.Controls.Find("btnOK", True).Concat(f.Controls.OfType(Of Button).Where(Function(c) c.Text = "OK" OrElse c.Text = "&No")).OfType(Of Button)()
+                            b.PerformClick()
+                            Return True
+                        Next
+                        Return False
+                    End Function)
+            tracker.Show()
+            Pump()
+            tracker.btnAddNew.PerformClick()
+            tracker.btnVendor.PerformClick()
+            Pump()
+            tracker.btnSaveRecord.PerformClick()
+            tracker.btnRptVendor.PerformClick()
+            tracker.ckAllDates.Checked = True
+            tracker.btnCreateReport.PerformClick()
+        End Using
+        tracker.Close()
+        Assert.Contains("Summit Elevator Services", report)
+    End Sub
+
 End Class

@@ -178,7 +178,7 @@ Public Class SyraTia
         Inherits TypedDataTable
         Public Sub New()
             MyBase.New("TimeTracker", "UniqueID Int32, RecDate DateTime, WOuid Int32, EmployeeUID Int32, EmployeeName String, " &
-                "VendorUID Int32, VendorName String, ContactCnt Int32, CustUID Int32, Project String, Subject String, " &
+                "VendorName String, ContactCnt Int32, CustUID Int32, Project String, Subject String, " &
                 "EstTime Int32, ActTime Int32, Updated Boolean, Completed Boolean, Billable Boolean, " &
                 "StartDateTime DateTime, EndDateTime DateTime, ClockStartTime DateTime, ClockRunning Boolean, " &
                 "ClockRunTime Int32, SavedTime Int32")

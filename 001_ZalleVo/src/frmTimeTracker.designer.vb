@@ -834,7 +834,7 @@ Partial Class frmTimeTracker
         'txtVendor
         '
         Me.txtVendor.DataBindings.Add(New System.Windows.Forms.Binding("Text", Me.bsTimeTracker, "VendorName", True))
-        Me.txtVendor.DataBindings.Add(New System.Windows.Forms.Binding("Tag", Me.bsTimeTracker, "VendorUID", True))
+        Me.txtVendor.DataBindings.Add(New System.Windows.Forms.Binding("Tag", Me.bsTimeTracker, "ContactCnt", True))
         Me.txtVendor.Location = New System.Drawing.Point(161, 58)
         Me.txtVendor.Name = "txtVendor"
         Me.txtVendor.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Delete)})

@@ -149,11 +149,8 @@ Partial Public Class frmWOSettings
 
         Dim clsMail As New smcMail.clsMail
         If clsMail.ShowRecipients(connMain, LastList, " ", True) = 1 Then
-            If bsMainSettings.Count > 0 Then
-                CType(bsMainSettings.Current, DataRowView)("NewWOTo") = clsMail.MailTo
-            Else
-                txtNewNotices.Text = clsMail.MailTo
-            End If
+            If bsMainSettings.Count > 0 Then CType(bsMainSettings.Current, DataRowView)("NewWOTo") = clsMail.MailTo
+            txtNewNotices.Text = clsMail.MailTo
         End If
         clsMail = Nothing
     End Sub

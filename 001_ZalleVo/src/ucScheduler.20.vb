@@ -345,6 +345,7 @@ Partial Public Class ucScheduler
             End If
         Next
         HasCopy = True
+        rbPasteWorkOrder.Enabled = True
     End Sub
 
     ''' <summary>

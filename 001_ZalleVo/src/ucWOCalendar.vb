@@ -181,6 +181,9 @@ Public Class ucWOCalendar
             .dateStart.Text = FormatDateTime(StartDate, DateFormat.ShortDate)
             ' The end date starts out on the same day as the start date.
             .dateEnd.EditValue = FormatDateTime(StartDate, DateFormat.ShortDate)
+            ' Mono binds the date editors only when their page is shown, so the new row takes the day too.
+            CType(.bsWorkOrders.Current, DataRowView)("StartDate") = StartDate.Date
+            CType(.bsWorkOrders.Current, DataRowView)("EndDate") = StartDate.Date
 
             .ShowDialog()
         End With

@@ -49,7 +49,7 @@ Namespace Global.smcPrintWO
         ''' The caller's connection strings (the same databases) take the place of PrintWO's settings
         ''' for the rest of the process; empty ones leave the settings as they are.
         ''' </summary>
-        Private Sub UseConnections(ByVal mainConn As String, ByVal workConn As String)
+        Public Sub UseConnections(ByVal mainConn As String, ByVal workConn As String)
             If Trim(mainConn) <> "" Then Global.PrintWO.My.Settings.Item("MCMainConnectionString") = mainConn
             If Trim(workConn) <> "" Then Global.PrintWO.My.Settings.Item("MCWorkConnectionString") = workConn
         End Sub

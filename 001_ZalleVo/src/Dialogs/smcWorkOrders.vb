@@ -123,10 +123,12 @@ Namespace Global.smcWorkOrders
         ''' </summary>
         Public Function ShowInstructions(ByVal strConn As String, ByVal insType As InsTypes, ByVal b1 As Boolean, ByVal b2 As Boolean) As Integer
             Dim dt As DataTable
-            Dim sqlList As String = "SELECT InstructID, Title, Instructions FROM Instructions ORDER BY Title"
+            Dim sqlList As String = "SELECT InstructID, Title, Instructions FROM Instructions WHERE InsType = ? ORDER BY Title"
             Dim title As String = "Instructions - " & Replace(insType.ToString, "_", " ")
+            ' Instructions.InsType of each kind asked for: 1 PM, 2 Safety, 3 Comments, 10 work instructions.
+            Dim listType As Integer = Choose(insType, 1, 2, 3, 1, 10, 2)
             Try
-                dt = smcDialog.GetTable(strConn, sqlList)
+                dt = smcDialog.GetTable(strConn, sqlList, listType)
             Catch ex As Exception
                 MessageBox.Show(ex.Message, title, MessageBoxButtons.OK, MessageBoxIcon.Error)
                 Return DialogResult.Cancel
@@ -150,9 +152,9 @@ Namespace Global.smcWorkOrders
                     AddHandler btnAdd.Click, Sub()
                                                  If Trim(txtNew.Text) = "" Then Exit Sub
                                                  Try
-                                                     smcDialog.Execute(strConn, "INSERT INTO Instructions (Title, Instructions, InsType) VALUES (?, ?, ?)", Trim(txtNew.Text), "", CInt(insType))
+                                                     smcDialog.Execute(strConn, "INSERT INTO Instructions (Title, Instructions, InsType) VALUES (?, ?, ?)", Trim(txtNew.Text), "", listType)
                                                      Dim newID As Object = smcDialog.GetTable(strConn, "SELECT MAX(InstructID) FROM Instructions WHERE Title = ?", Trim(txtNew.Text)).Rows(0)(0)
-                                                     grd.DataSource = smcDialog.GetTable(strConn, sqlList)
+                                                     grd.DataSource = smcDialog.GetTable(strConn, sqlList, listType)
                                                      dlg.SelectRow("InstructID", newID)
                                                      txtNew.Text = ""
                                                  Catch ex As Exception

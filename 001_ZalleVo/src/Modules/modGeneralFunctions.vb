@@ -29,6 +29,8 @@ Namespace Global.MainModule
         Public Sub GetMCSet()
             connWork = ZalleVo.My.Settings.MCWorkConnectionString
             connMain = ZalleVo.My.Settings.MCMainConnectionString
+            ' The reports of the print part read its own settings, so they take these connections.
+            Call New smcPrintWO.printWO().UseConnections(connMain, connWork)
             ReDim ZalleVo.modWorkFunctions.TaskType(11)
             ZalleVo.modWorkFunctions.DicPath = GetSetting(AppName, "Settings", "DicPath", AppPath())
             Try
