@@ -1,5 +1,7 @@
 ' Stands in for the editors of DevExpress.XtraEditors of the DevExpress WinForms suite. Each editor is the nearest
-' WinForms control with EditValue (bindable, raises EditValueChanged, Text kept in step) and Properties.
+' WinForms control with EditValue (bindable, raises EditValueChanged, Text kept in step) and Properties. A value the user
+' or the code gives an editor (a spin editor too) reaches its bindings, a value the code gives only the bound row is not
+' overwritten, a combo box selects the item whose text is typed, and a form opens at least at its designer's size.
 Imports System.ComponentModel
 Imports DevExpress.XtraEditors.Controls
 Imports DevExpress.XtraEditors.Repository
@@ -29,6 +31,17 @@ Namespace DevExpress.XtraEditors
         Protected Overrides Sub OnVisibleChanged(e As EventArgs)
             MyBase.OnVisibleChanged(e)
             If Modal AndAlso Not Visible AndAlso DialogResult = DialogResult.None Then DialogResult = DialogResult.Cancel
+        End Sub
+
+        ''' <summary>
+        ''' A size the code gives the form in its Load is in the designer's pixels; Mono's font is larger
+        ''' than the designer's, so Mono has scaled the form and its controls up already. So the form
+        ''' opens no smaller than the (scaled) size its designer gives it, with every control inside.
+        ''' </summary>
+        Protected Overrides Sub OnLoad(e As EventArgs)
+            Dim designed = ClientSize
+            MyBase.OnLoad(e)
+            ClientSize = New Size(Math.Max(ClientSize.Width, designed.Width), Math.Max(ClientSize.Height, designed.Height))
         End Sub
     End Class
 
@@ -62,28 +75,31 @@ Namespace DevExpress.XtraEditors
             Return 0D
         End Function
 
-        Private ReadOnly _shown As New HashSet(Of Control)
+        Private ReadOnly _shown As New HashSet(Of Tuple(Of Control, Boolean))
 
         ''' <summary>
         ''' .NET's BindingSource.EndEdit writes the value of every bound control to the data source;
         ''' Mono's does not, it writes a binding only when its control is validated. So an editor whose
-        ''' value the code changed while it had not the focus is noted here, and once the code is done
-        ''' (the application is idle) each of its bindings whose source value differs is written.
+        ''' value (or, with tag, whose Tag) the code changed while it had not the focus is noted here,
+        ''' and once the code is done (the application is idle) each of its bindings of what changed
+        ''' whose source value differs is written; a binding of what the code left alone is not.
         ''' </summary>
-        Friend Sub WriteBound(ByVal c As Control)
+        Friend Sub WriteBound(ByVal c As Control, Optional ByVal tag As Boolean = False)
             If c.Focused OrElse c.DataBindings.Count = 0 Then Return
             If _shown.Count = 0 Then AddHandler Application.Idle, AddressOf WriteShown
-            _shown.Add(c)
+            _shown.Add(Tuple.Create(c, tag))
         End Sub
 
         Private Sub WriteShown(ByVal sender As Object, ByVal e As EventArgs)
             RemoveHandler Application.Idle, AddressOf WriteShown
             Dim shown = _shown.ToList()
             _shown.Clear()
-            For Each c In shown
+            For Each t In shown
+                Dim c = t.Item1
                 If c.IsDisposed Then Continue For
                 For Each b As Binding In c.DataBindings
                     If Not b.IsBinding OrElse b.DataSourceUpdateMode = DataSourceUpdateMode.Never Then Continue For
+                    If (b.PropertyName = "Tag") <> t.Item2 Then Continue For
                     Dim m = b.BindingManagerBase
                     If m.Position < 0 OrElse m.Position >= m.Count Then Continue For
                     Dim field = m.GetItemProperties().Find(b.BindingMemberInfo.BindingField, True)
@@ -203,7 +219,7 @@ Namespace DevExpress.XtraEditors
             End Get
             Set(value As Object)
                 MyBase.Tag = value
-                WriteBound(Me)
+                WriteBound(Me, True)
             End Set
         End Property
 
@@ -533,6 +549,16 @@ Namespace DevExpress.XtraEditors
                 _editValue = MyBase.Value
                 If Not Properties.IsLoading Then RaiseEvent EditValueChanged(Me, EventArgs.Empty)
             End If
+            WriteBound(Me)
+        End Sub
+
+        ''' <summary>
+        ''' Mono's NumericUpDown leaves ChangingText set when the text it shows stays the same, so the
+        ''' next typed text is not taken as typed and never becomes the value; it is cleared here.
+        ''' </summary>
+        Protected Overrides Sub UpdateEditText()
+            MyBase.UpdateEditText()
+            ChangingText = False
         End Sub
 
         ''' <summary>Shows as many decimals as the value or the increment has (none unless IsFloatValue).</summary>
@@ -771,6 +797,12 @@ Namespace DevExpress.XtraEditors
 
         Protected Overrides Sub OnTextChanged(e As EventArgs)
             TakeValue()
+            ' The item whose text is typed is selected, as SelectedIndex follows EditValue; the caret stays.
+            Dim i = FindStringExact(MyBase.Text), caret = SelectionStart
+            If Not _syncing AndAlso i >= 0 AndAlso i <> SelectedIndex Then
+                SelectedIndex = i
+                SelectionStart = caret
+            End If
             MyBase.OnTextChanged(e)
             WriteBound(Me)
         End Sub
@@ -797,7 +829,7 @@ Namespace DevExpress.XtraEditors
             End Get
             Set(value As Object)
                 MyBase.Tag = value
-                WriteBound(Me)
+                WriteBound(Me, True)
             End Set
         End Property
 

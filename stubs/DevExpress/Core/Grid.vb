@@ -1,5 +1,6 @@
 ' Stands in for DevExpress.XtraGrid of the DevExpress WinForms suite: a GridControl shows the rows of its DataSource
-' in a DataGridView, with the main view's visible columns (FieldName, Caption, VisibleIndex, Width).
+' in a DataGridView, with the main view's visible columns (FieldName, Caption, VisibleIndex, Width) at the widths the
+' designer gives them, which the user can change (SaveLayoutToRegistry keeps the user's widths).
 Imports System.ComponentModel
 Imports System.Collections.ObjectModel
 Imports System.Text
@@ -32,8 +33,6 @@ Namespace DevExpress.XtraGrid
                 .SelectionMode = DataGridViewSelectionMode.FullRowSelect
                 .MultiSelect = False
                 .RowHeadersWidth = 24
-                ' Columns share the grid's width in proportion to their widths.
-                .AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill
                 .BackgroundColor = SystemColors.Window
             End With
             Controls.Add(Grid)
@@ -112,7 +111,7 @@ Namespace DevExpress.XtraGrid
                     dgc.DataPropertyName = col.FieldName
                     dgc.Name = col.FieldName
                     dgc.HeaderText = col.GetCaption()
-                    dgc.FillWeight = If(col.Width > 0, col.Width, 75)
+                    dgc.Width = If(col.Width > 0, col.Width, 75)
                     dgc.ReadOnly = Not col.OptionsColumn.AllowEdit OrElse col.ColumnEdit IsNot Nothing
                     dgc.Tag = col
                     Grid.Columns.Add(dgc)

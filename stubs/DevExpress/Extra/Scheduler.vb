@@ -1,6 +1,7 @@
 ' Stands in for DevExpress.XtraScheduler of the DevExpress WinForms suite: the storage keeps the appointments the code
 ' creates, and the scheduler lists those that fall in its visible interval (start, end, subject), raises its mouse events
-' from that list and prints it; the date navigator is a month calendar that moves the scheduler.
+' from that list and prints it (a printing error, such as no printer installed, is shown and the program goes on); the
+' date navigator is a month calendar that moves the scheduler.
 Imports System.ComponentModel
 Imports System.Collections.ObjectModel
 Imports System.Drawing.Printing
@@ -444,14 +445,23 @@ Namespace DevExpress.XtraScheduler
         Public Sub ShowPrintOptionsForm()
             Using doc = NewPrintDocument(), dlg As New PrintDialog
                 dlg.Document = doc
-                If dlg.ShowDialog(FindForm()) = DialogResult.OK Then doc.Print()
+                If dlg.ShowDialog(FindForm()) = DialogResult.OK Then PrintOrReport(doc)
             End Using
         End Sub
 
         Friend Sub Print()
             Using doc = NewPrintDocument()
-                doc.Print()
+                PrintOrReport(doc)
             End Using
+        End Sub
+
+        ''' <summary>Prints, or shows why it cannot (e.g. no printer is installed) and goes on.</summary>
+        Private Sub PrintOrReport(ByVal doc As PrintDocument)
+            Try
+                doc.Print()
+            Catch ex As Exception
+                MessageBox.Show(ex.Message, "Print", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            End Try
         End Sub
 
         Private Function NewPrintDocument() As PrintDocument
