@@ -98,31 +98,43 @@ Public Class ScreenTests
 
     <Fact>
     Public Sub TimeCardByVendor_FindsTheTimeOfTheVendorChosenInTheTracker()
-        Dim tracker As New frmTimeTracker
+        Dim uc = Scheduler.Main()
         Dim report As String = ""
         Using Watch(Function(f)
+                        Dim tracker = TryCast(f, frmTimeTracker)
+                        If tracker IsNot Nothing Then
+                            ' One step a tick, as a user clicks, so the tracker's own loop runs in between.
+                            Dim steps As New Queue(Of Action)({
+                                Sub() tracker.XtraTabControl1.SelectedTabPage = tracker.tabDetails,
+                                Sub() tracker.btnAddNew.PerformClick(),
+                                Sub() tracker.btnVendor.PerformClick(),
+                                Sub() tracker.btnSaveRecord.PerformClick(),
+                                Sub() tracker.XtraTabControl1.SelectedTabPage = tracker.tabReport,
+                                Sub() tracker.btnRptVendor.PerformClick(),
+                                Sub() tracker.ckAllDates.Checked = True,
+                                Sub() tracker.btnCreateReport.PerformClick(),
+                                Sub() tracker.Close()})
+                            Dim clock As New Timer With {.Interval = 300, .Enabled = True}
+                            AddHandler clock.Tick, Sub()
+                                                       clock.Stop()
+                                                       steps.Dequeue()()
+                                                       If steps.Count > 0 Then clock.Start()
+                                                   End Sub
+                            Return True
+                        End If
                         For Each grd In f.Controls.Find("grdList", True).OfType(Of DataGridView)()
                             grd.CurrentCell = grd.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("Company").Value) = "Summit Elevator Services").Cells(1)
                         Next
                         Dim preview = TryCast(f, PrintWO.frmPrintPreview)
                         If preview IsNot Nothing Then report = preview.txtPreview.Text
-                        For Each b In f.Controls.Find("btnOK", True).Concat(f.Controls.OfType(Of Button).Where(Function(c) c.Text = "OK" OrElse c.Text = "&No")).OfType(Of Button)()
+                        For Each b In f.Controls.Find("btnOK", True).Concat(f.Controls.OfType(Of Button).Where(Function(c) {"OK", "No"}.Contains(c.Text.Replace("&", "")))).OfType(Of Button)()
                             b.PerformClick()
                             Return True
                         Next
                         Return False
                     End Function)
-            tracker.Show()
-            Pump()
-            tracker.btnAddNew.PerformClick()
-            tracker.btnVendor.PerformClick()
-            Pump()
-            tracker.btnSaveRecord.PerformClick()
-            tracker.btnRptVendor.PerformClick()
-            tracker.ckAllDates.Checked = True
-            tracker.btnCreateReport.PerformClick()
+            uc.rbTimeTracker.PerformClick()
         End Using
-        tracker.Close()
         Assert.Contains("Summit Elevator Services", report)
     End Sub
 

@@ -798,9 +798,17 @@ Namespace DevExpress.XtraEditors
         Protected Overrides Sub OnTextChanged(e As EventArgs)
             TakeValue()
             ' The item whose text is typed is selected, as SelectedIndex follows EditValue; the caret stays.
-            Dim i = FindStringExact(MyBase.Text), caret = SelectionStart
-            If Not _syncing AndAlso i >= 0 AndAlso i <> SelectedIndex Then
-                SelectedIndex = i
+            ' A text of no item selects none (Mono's ComboBox blanks its text for that, so it is put back).
+            Dim i = FindStringExact(MyBase.Text), caret = SelectionStart, shown = MyBase.Text
+            If Not _syncing AndAlso i <> SelectedIndex Then
+                If i >= 0 Then
+                    SelectedIndex = i
+                Else
+                    _syncing = True
+                    SelectedIndex = -1
+                    MyBase.Text = shown
+                    _syncing = False
+                End If
                 SelectionStart = caret
             End If
             MyBase.OnTextChanged(e)
