@@ -1,7 +1,8 @@
 ' Stands in for the editors of DevExpress.XtraEditors of the DevExpress WinForms suite. Each editor is the nearest
 ' WinForms control with EditValue (bindable, raises EditValueChanged, Text kept in step) and Properties. A value the user
 ' or the code gives an editor (a spin editor too) reaches its bindings, a value the code gives only the bound row is not
-' overwritten, a combo box selects the item whose text is typed, and a form opens at least at its designer's size.
+' overwritten, a combo box selects the item whose text is shown (none for a text of no item), and a form opens at least
+' at its designer's size.
 Imports System.ComponentModel
 Imports DevExpress.XtraEditors.Controls
 Imports DevExpress.XtraEditors.Repository

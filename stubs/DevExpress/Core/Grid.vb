@@ -1,6 +1,7 @@
 ' Stands in for DevExpress.XtraGrid of the DevExpress WinForms suite: a GridControl shows the rows of its DataSource
 ' in a DataGridView, with the main view's visible columns (FieldName, Caption, VisibleIndex, Width) at the widths the
-' designer gives them, which the user can change (SaveLayoutToRegistry keeps the user's widths).
+' designer gives them, which the user can change (SaveLayoutToRegistry keeps the user's widths); the last column takes
+' the width the others leave.
 Imports System.ComponentModel
 Imports System.Collections.ObjectModel
 Imports System.Text
