@@ -118,8 +118,8 @@ Namespace DevExpress.XtraGrid
                     Grid.Columns.Add(dgc)
                 Next
                 ' As the view's columns fill its width, the last one takes what the others leave.
-                If Grid.Columns.Count > 0 Then Grid.Columns(Grid.Columns.Count - 1).MinimumWidth = Grid.Columns(Grid.Columns.Count - 1).Width
-                If Grid.Columns.Count > 0 Then Grid.Columns(Grid.Columns.Count - 1).AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill
+                Dim last = Grid.Columns.Cast(Of DataGridViewColumn)().LastOrDefault()
+                If last IsNot Nothing Then last.MinimumWidth = last.Width : last.AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill
             End If
             FindBox.Visible = view IsNot Nothing AndAlso view.IsFindPanelVisible
         End Sub
