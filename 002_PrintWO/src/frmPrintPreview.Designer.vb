@@ -26,6 +26,7 @@ Partial Class frmPrintPreview
         Me.btnExport = New System.Windows.Forms.Button()
         Me.btnClose = New System.Windows.Forms.Button()
         Me.txtPreview = New System.Windows.Forms.TextBox()
+        Me.pnlDocument = New System.Windows.Forms.FlowLayoutPanel()
         Me.pnlButtons.SuspendLayout()
         Me.SuspendLayout()
         '
@@ -67,11 +68,22 @@ Partial Class frmPrintPreview
         Me.txtPreview.ScrollBars = System.Windows.Forms.ScrollBars.Both
         Me.txtPreview.WordWrap = False
         '
+        'pnlDocument
+        '
+        Me.pnlDocument.AutoScroll = True
+        Me.pnlDocument.BackColor = System.Drawing.SystemColors.Window
+        Me.pnlDocument.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.pnlDocument.FlowDirection = System.Windows.Forms.FlowDirection.TopDown
+        Me.pnlDocument.Name = "pnlDocument"
+        Me.pnlDocument.Visible = False
+        Me.pnlDocument.WrapContents = False
+        '
         'frmPrintPreview
         '
         Me.CancelButton = Me.btnClose
         Me.ClientSize = New System.Drawing.Size(900, 650)
         Me.Controls.Add(Me.txtPreview)
+        Me.Controls.Add(Me.pnlDocument)
         Me.Controls.Add(Me.pnlButtons)
         Me.Name = "frmPrintPreview"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
@@ -89,4 +101,5 @@ Partial Class frmPrintPreview
     Friend WithEvents btnExport As System.Windows.Forms.Button
     Friend WithEvents btnClose As System.Windows.Forms.Button
     Friend WithEvents txtPreview As System.Windows.Forms.TextBox
+    Friend WithEvents pnlDocument As System.Windows.Forms.FlowLayoutPanel
 End Class

@@ -1,7 +1,8 @@
 ' Stands in for the C1PrintDocument of ComponentOne's C1Preview report library, without a renderer: the document keeps
 ' what the code builds and renders it as plain text in reading order (page header, body, page footer; [PageNo] and
-' [PageCount] filled in as one page). Export writes that text to the named file (a .pdf name gets a small PDF
-' holding the lines); Print hands the lines to System.Drawing.Printing.
+' [PageCount] filled in as one page), each image as the line [image]; GetPictures hands the images themselves to the
+' preview, each with its line. Export writes that text to the named file (a .pdf name gets a small PDF holding the
+' lines); Print hands the lines to System.Drawing.Printing.
 Imports System.ComponentModel
 Imports System.Drawing.Printing
 Imports System.IO
@@ -32,7 +33,7 @@ Namespace C1.C1Preview
 
         ''' <summary>The document as text lines in reading order.</summary>
         Public Function GetLines() As List(Of String)
-            Dim lines As New List(Of String)
+            Dim lines As New PictureLines
             If PageLayout.PageHeader IsNot Nothing Then
                 PageLayout.PageHeader.AddLines(lines)
                 lines.Add("")
@@ -46,6 +47,12 @@ Namespace C1.C1Preview
                 lines(i) = lines(i).Replace("[PageNo]", "1").Replace("[PageCount]", "1")
             Next
             Return lines
+        End Function
+
+        ''' <summary>The document's images (render images and table cells' images) in reading order, each with the index
+        ''' of its line in GetLines.</summary>
+        Public Function GetPictures() As List(Of KeyValuePair(Of Integer, Image))
+            Return CType(GetLines(), PictureLines).Pictures
         End Function
 
         Public Function ToText() As String

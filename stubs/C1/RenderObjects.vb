@@ -1,5 +1,6 @@
 ' Stands in for the render objects of ComponentOne's C1Preview report library (text, paragraph, rich text, image,
-' area), without a renderer: each keeps what the code gives it and adds its text lines to the document's text.
+' area), without a renderer: each keeps what the code gives it and adds its text lines to the document's text; an
+' image adds the line [image] and notes the image with that line.
 Namespace C1.C1Preview
 
     Public MustInherit Class RenderObject
@@ -11,6 +12,17 @@ Namespace C1.C1Preview
         Friend Shared Sub AddText(lines As List(Of String), text As String)
             lines.AddRange(If(text, "").Replace(vbCrLf, vbLf).Replace(vbCr, vbLf).Split(ChrW(10)))
         End Sub
+
+        ''' <summary>Notes image (if any) as standing on the last line added.</summary>
+        Friend Shared Sub AddPicture(lines As List(Of String), image As Image)
+            If image IsNot Nothing Then CType(lines, PictureLines).Pictures.Add(New KeyValuePair(Of Integer, Image)(lines.Count - 1, image))
+        End Sub
+    End Class
+
+    ''' <summary>The document's text lines, with the images met and the index of the line each stands on.</summary>
+    Friend Class PictureLines
+        Inherits List(Of String)
+        Public ReadOnly Pictures As New List(Of KeyValuePair(Of Integer, Image))
     End Class
 
     Public Class RenderArea
@@ -188,6 +200,7 @@ Namespace C1.C1Preview
 
         Friend Overrides Sub AddLines(lines As List(Of String))
             If Image IsNot Nothing Then lines.Add("[image]")
+            AddPicture(lines, Image)
         End Sub
     End Class
 

@@ -1,6 +1,6 @@
 ' Stands in for the RenderTable of ComponentOne's C1Preview report library, without a renderer: it keeps its cells
 ' (text, image, spans, styles), inserted rows and row groups, and renders as one text line per row with the cells
-' in column order separated by " | ".
+' in column order separated by " | "; the cells' images are noted with their row's line.
 Namespace C1.C1Preview
 
     Public Class RenderTable
@@ -55,6 +55,11 @@ Namespace C1.C1Preview
                     texts.RemoveAt(texts.Count - 1)
                 End While
                 lines.Add(String.Join(" | ", texts))
+                If r < rowList.Count Then
+                    For Each cell As TableCell In rowList(r).Values
+                        AddPicture(lines, cell.Image)
+                    Next
+                End If
             Next
         End Sub
 

@@ -2,9 +2,12 @@
 ' and in ExportToImage alike. A pie series is a flat pie (Pie3D too) of each point's first value, its slices labelled
 ' "argument: value" (or listed in a legend when Legend.Visible) under the pie view's titles; bar series are bars side by
 ' side, one per point, scaled to the largest value, the argument under and the value above. Colours come from a fixed
-' list (per point in a pie, per series in bars); label patterns, appearance, palette and border are kept, not used.
+' list (per point in a pie, per series in bars). A pie label's TextPattern, when set, gives the slice labels instead:
+' {A} the argument, {VP:format} the point's share of the series total in that format. Appearance, palette and border
+' are kept, not used.
 Imports System.Collections.ObjectModel
 Imports System.Drawing.Imaging
+Imports System.Text.RegularExpressions
 
 Namespace DevExpress.XtraCharts
 
@@ -142,6 +145,15 @@ Namespace DevExpress.XtraCharts
             Return p.Argument & ": " & Value(p).ToString("#,0.##")
         End Function
 
+        ''' <summary>A slice's label: from the label's TextPattern when the code set one, else the caption.</summary>
+        Private Shared Function SliceLabel(ByVal s As Series, ByVal p As SeriesPoint) As String
+            Dim pattern = CType(s.Label, PieSeriesLabel).TextPattern
+            If pattern = "" Then Return Caption(p)
+            Dim total = s.Points.Sum(Function(q) Math.Max(Value(q), 0))
+            Dim share = If(total > 0, Math.Max(Value(p), 0) / total, 0)
+            Return Regex.Replace(pattern.Replace("{A}", p.Argument), "\{VP:([^}]*)\}", Function(m) share.ToString(m.Groups(1).Value))
+        End Function
+
         ''' <summary>The one drawing of the chart: each pie series in a column of its own, the bar series together in the last.</summary>
         Private Sub DrawChart(ByVal g As Graphics, ByVal area As Rectangle)
             Dim pies = Series.Where(Function(s) TypeOf s.View Is PieSeriesView).ToList()
@@ -165,7 +177,7 @@ Namespace DevExpress.XtraCharts
                 Next
                 ' The legend lists the points on the right; without it each label goes beside its slice, in
                 ' the room (side) kept left and right of the pie.
-                Dim side = s.Points.Select(Function(p) CInt(g.MeasureString(Caption(p), Font).Width)).DefaultIfEmpty(0).Max() + 6
+                Dim side = s.Points.Select(Function(p) CInt(g.MeasureString(If(Legend.Visible, Caption(p), SliceLabel(s, p)), Font).Width)).DefaultIfEmpty(0).Max() + 6
                 If Legend.Visible Then
                     For i = 0 To s.Points.Count - 1
                         Dim y = r.Y + (r.Height - s.Points.Count * lineH) \ 2 + i * lineH
@@ -193,14 +205,14 @@ Namespace DevExpress.XtraCharts
                     If Not Legend.Visible Then
                         ' Beside the middle of the slice, moved off any label already placed.
                         Dim a = (start + sweep / 2) * Math.PI / 180
-                        Dim size = g.MeasureString(Caption(s.Points(i)), Font)
+                        Dim size = g.MeasureString(SliceLabel(s, s.Points(i)), Font)
                         Dim x = pie.X + d / 2 + (d / 2 + 4) * Math.Cos(a)
                         Dim box As New RectangleF(CSng(If(Math.Cos(a) >= 0, x + 2, x - size.Width - 2)), CSng(pie.Y + d / 2 + (d / 2 + 4) * Math.Sin(a) - lineH / 2), size.Width, lineH)
                         Do While placed.Any(Function(q) q.IntersectsWith(box))
                             box.Y += If(Math.Sin(a) >= 0, lineH, -lineH)
                         Loop
                         placed.Add(box)
-                        g.DrawString(Caption(s.Points(i)), Font, text, box.Location)
+                        g.DrawString(SliceLabel(s, s.Points(i)), Font, text, box.Location)
                     End If
                     start += sweep
                 Next
