@@ -101,7 +101,6 @@ Public Class frmWOParts
                 End With
                 spinQtyNeed.Focus()
                 bsWOParts.EndEdit()
-                bsWOParts.ResetBindings(False)
             Catch ex As Exception
                 MessageBox.Show(ex.Message, "Add Part Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try

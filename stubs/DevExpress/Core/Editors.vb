@@ -96,20 +96,41 @@ Namespace DevExpress.XtraEditors
             Dim shown = _shown.ToList()
             _shown.Clear()
             For Each t In shown
-                Dim c = t.Item1
-                If c.IsDisposed Then Continue For
-                For Each b As Binding In c.DataBindings
-                    If Not b.IsBinding OrElse b.DataSourceUpdateMode = DataSourceUpdateMode.Never Then Continue For
-                    If (b.PropertyName = "Tag") <> t.Item2 Then Continue For
-                    Dim m = b.BindingManagerBase
-                    If m.Position < 0 OrElse m.Position >= m.Count Then Continue For
-                    Dim field = m.GetItemProperties().Find(b.BindingMemberInfo.BindingField, True)
-                    Dim prop = TypeDescriptor.GetProperties(c).Find(b.PropertyName, True)
-                    If field Is Nothing OrElse prop Is Nothing Then Continue For
-                    Dim value = prop.GetValue(c), stored = field.GetValue(m.Current)
-                    If b.PropertyName = "SelectedIndex" AndAlso CInt(value) < 0 Then value = Nothing
-                    If If(IsNull(value), "", value.ToString()) <> If(IsNull(stored), "", stored.ToString()) Then b.WriteValue()
-                Next
+                If Not t.Item1.IsDisposed Then WriteChanged(t.Item1, t.Item2)
+            Next
+        End Sub
+
+        ''' <summary>
+        ''' .NET's BindingSource.EndEdit also takes what is typed in the editor that has the focus;
+        ''' Mono's does not, and a click on a bar item or a tab page leaves the focus in the editor.
+        ''' So before such a click does its work, the focused editor's value is written.
+        ''' </summary>
+        Friend Sub WriteFocused(ByVal clicked As Control)
+            Dim c As Control = clicked.FindForm()
+            Do While TypeOf c Is ContainerControl AndAlso CType(c, ContainerControl).ActiveControl IsNot Nothing
+                c = CType(c, ContainerControl).ActiveControl
+            Loop
+            Do While c IsNot Nothing AndAlso c.DataBindings.Count = 0
+                c = c.Parent
+            Loop
+            If c Is Nothing Then Return
+            If TypeOf c Is SpinEdit Then CType(c, SpinEdit).TakeTypedText()
+            WriteChanged(c, False)
+        End Sub
+
+        ''' <summary>Writes each binding of the control's value (or, with tag, of its Tag) whose source value differs.</summary>
+        Private Sub WriteChanged(ByVal c As Control, ByVal tag As Boolean)
+            For Each b As Binding In c.DataBindings
+                If Not b.IsBinding OrElse b.DataSourceUpdateMode = DataSourceUpdateMode.Never Then Continue For
+                If (b.PropertyName = "Tag") <> tag Then Continue For
+                Dim m = b.BindingManagerBase
+                If m.Position < 0 OrElse m.Position >= m.Count Then Continue For
+                Dim field = m.GetItemProperties().Find(b.BindingMemberInfo.BindingField, True)
+                Dim prop = TypeDescriptor.GetProperties(c).Find(b.PropertyName, True)
+                If field Is Nothing OrElse prop Is Nothing Then Continue For
+                Dim value = prop.GetValue(c), stored = field.GetValue(m.Current)
+                If b.PropertyName = "SelectedIndex" AndAlso CInt(value) < 0 Then value = Nothing
+                If If(IsNull(value), "", value.ToString()) <> If(IsNull(stored), "", stored.ToString()) Then b.WriteValue()
             Next
         End Sub
 
@@ -500,6 +521,10 @@ Namespace DevExpress.XtraEditors
             AddHandler _properties.Changed, Sub() ApplyProperties()
             ApplyProperties()
             ParseEmptyAsNull(Me)
+            ' A click on the arrows is a click on the editor, as they are a part of it.
+            For Each arrows In Controls.Cast(Of Control)().Where(Function(c) Not TypeOf c Is TextBox)
+                AddHandler arrows.Click, Sub() OnClick(EventArgs.Empty)
+            Next
         End Sub
 
         <DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)>
@@ -551,6 +576,38 @@ Namespace DevExpress.XtraEditors
                 If Not Properties.IsLoading Then RaiseEvent EditValueChanged(Me, EventArgs.Empty)
             End If
             WriteBound(Me)
+        End Sub
+
+        ''' <summary>An empty text (a binding on Text gives one for an empty value) is the empty value, shown empty.</summary>
+        Public Overrides Property Text As String
+            Get
+                Return MyBase.Text
+            End Get
+            Set(value As String)
+                If value = "" Then EditValue = Nothing
+                MyBase.Text = If(value = "", _properties.NullText, value)
+            End Set
+        End Property
+
+        ''' <summary>A text the user left empty stays empty, as the empty value.</summary>
+        Protected Overrides Sub ValidateEditText()
+            If MyBase.Text.Trim() <> "" Then
+                MyBase.ValidateEditText()
+            Else
+                EditValue = Nothing
+                UserEdit = False
+            End If
+        End Sub
+
+        ''' <summary>Takes the typed text as the value, as leaving the editor does.</summary>
+        Friend Sub TakeTypedText()
+            If UserEdit Then ValidateEditText()
+        End Sub
+
+        ''' <summary>The typed text is the value before the bindings take it (Mono takes it only after).</summary>
+        Protected Overrides Sub OnValidating(e As CancelEventArgs)
+            TakeTypedText()
+            MyBase.OnValidating(e)
         End Sub
 
         ''' <summary>
@@ -673,6 +730,7 @@ Namespace DevExpress.XtraEditors
         Protected Overridable Sub OnEditValueChanged(ByVal e As EventArgs)
             If Not Properties.IsLoading Then RaiseEvent EditValueChanged(Me, e)
             OnTextChanged(EventArgs.Empty)
+            WriteBound(Me)
         End Sub
 
         Protected Overrides Sub OnValueChanged(e As EventArgs)

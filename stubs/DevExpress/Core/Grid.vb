@@ -1,7 +1,7 @@
 ' Stands in for DevExpress.XtraGrid of the DevExpress WinForms suite: a GridControl shows the rows of its DataSource
-' in a DataGridView, with the main view's visible columns (FieldName, Caption, VisibleIndex, Width) at the widths the
-' designer gives them, which the user can change (SaveLayoutToRegistry keeps the user's widths); the last column takes
-' the width the others leave.
+' in a DataGridView, with the main view's visible columns (FieldName, Caption, VisibleIndex, Width) fitted to the grid's
+' width in proportion to the widths the designer gives them, which the user can change (SaveLayoutToRegistry keeps the
+' user's widths).
 Imports System.ComponentModel
 Imports System.Collections.ObjectModel
 Imports System.Text
@@ -18,9 +18,11 @@ Namespace DevExpress.XtraGrid
 
         Friend Const InvalidRowHandle As Integer = Integer.MinValue
 
-        Friend ReadOnly Grid As New DataGridView
+        Friend ReadOnly Grid As New FillGrid
         Friend ReadOnly FindBox As New TextBox With {.Dock = DockStyle.Top, .Visible = False}
         Private _dataSource As Object
+        Private _list As IBindingList
+        Private _checking As Boolean
         Private _mainView As BaseView
         Private _initializing As Boolean
 
@@ -55,10 +57,29 @@ Namespace DevExpress.XtraGrid
                 Return _dataSource
             End Get
             Set(value As Object)
+                If _list IsNot Nothing Then RemoveHandler _list.ListChanged, AddressOf OnListChanged
                 _dataSource = value
                 LayoutGrid()
+                _list = TryCast(If(value Is Nothing, Nothing, ListBindingHelper.GetList(value)), IBindingList)
+                If _list IsNot Nothing Then AddHandler _list.ListChanged, AddressOf OnListChanged
             End Set
         End Property
+
+        ''' <summary>
+        ''' Mono's DataGridView keeps rows its list no longer holds (after a filter, or a second ItemAdded
+        ''' as a new row is committed); so once a change of the list is handled, a grid whose rows are
+        ''' not the list's is bound anew.
+        ''' </summary>
+        Private Sub OnListChanged(sender As Object, e As ListChangedEventArgs)
+            If _checking OrElse Not IsHandleCreated Then Return
+            _checking = True
+            BeginInvoke(Sub()
+                            _checking = False
+                            If _list Is Nothing OrElse Grid.Rows.Count = _list.Count Then Return
+                            Grid.DataSource = Nothing
+                            Grid.DataSource = _dataSource
+                        End Sub)
+        End Sub
 
         Public Property MainView As BaseView
             Get
@@ -112,14 +133,13 @@ Namespace DevExpress.XtraGrid
                     dgc.DataPropertyName = col.FieldName
                     dgc.Name = col.FieldName
                     dgc.HeaderText = col.GetCaption()
-                    dgc.Width = If(col.Width > 0, col.Width, 75)
+                    ' As the view's columns fit its width (ColumnAutoWidth), each takes its share by its width.
+                    dgc.FillWeight = If(col.Width > 0, col.Width, 75)
+                    dgc.AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill
                     dgc.ReadOnly = Not col.OptionsColumn.AllowEdit OrElse col.ColumnEdit IsNot Nothing
                     dgc.Tag = col
                     Grid.Columns.Add(dgc)
                 Next
-                ' As the view's columns fill its width, the last one takes what the others leave.
-                Dim last = Grid.Columns.Cast(Of DataGridViewColumn)().LastOrDefault()
-                If last IsNot Nothing Then last.MinimumWidth = last.Width : last.AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill
             End If
             FindBox.Visible = view IsNot Nothing AndAlso view.IsFindPanelVisible
         End Sub
@@ -201,6 +221,40 @@ Namespace DevExpress.XtraGrid
         Public Sub EndInit() Implements ISupportInitialize.EndInit
             _initializing = False
             LayoutGrid()
+        End Sub
+    End Class
+
+    ''' <summary>
+    ''' The grid's rows, whose columns fill its width by their weights. Mono's DataGridView keeps a
+    ''' column's weight when the user resizes it, and so undoes the resize; here the resized column
+    ''' keeps its new width and the others share the rest by their widths.
+    ''' </summary>
+    Friend Class FillGrid
+        Inherits DataGridView
+
+        Private _byUser As Boolean
+
+        Protected Overrides Sub OnMouseUp(e As MouseEventArgs)
+            _byUser = True
+            MyBase.OnMouseUp(e)
+            _byUser = False
+        End Sub
+
+        Protected Overrides Sub OnColumnWidthChanged(e As DataGridViewColumnEventArgs)
+            If _byUser AndAlso e.Column.InheritedAutoSizeMode = DataGridViewAutoSizeColumnMode.Fill Then
+                _byUser = False
+                Dim others = Columns.Cast(Of DataGridViewColumn)().Where(Function(c) c.Visible AndAlso c IsNot e.Column).ToList()
+                Dim widths = others.Select(Function(c) c.Width).ToList()
+                Dim rest = widths.Sum()
+                If rest > 0 Then
+                    Dim share = (rest + e.Column.FillWeight * rest / others.Sum(Function(c) c.FillWeight) - e.Column.Width) / rest
+                    e.Column.FillWeight = e.Column.Width
+                    For i = 0 To others.Count - 1
+                        others(i).FillWeight = CSng(Math.Max(1, widths(i) * share))
+                    Next
+                End If
+            End If
+            MyBase.OnColumnWidthChanged(e)
         End Sub
     End Class
 
