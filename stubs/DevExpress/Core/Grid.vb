@@ -1,7 +1,7 @@
 ' Stands in for DevExpress.XtraGrid of the DevExpress WinForms suite: a GridControl shows the rows of its DataSource
 ' in a DataGridView, with the main view's visible columns (FieldName, Caption, VisibleIndex, Width) fitted to the grid's
 ' width in proportion to the widths the designer gives them, which the user can change (SaveLayoutToRegistry keeps the
-' user's widths).
+' user's widths); it shows just the rows its list holds.
 Imports System.ComponentModel
 Imports System.Collections.ObjectModel
 Imports System.Text
