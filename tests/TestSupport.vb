@@ -27,16 +27,21 @@ Friend Module TestSupport
     Private ReadOnly Backstop As New Threading.Timer(AddressOf CloseForgotten, Nothing, 1000, 1000)
     Private ReadOnly Appeared As New Dictionary(Of Form, Date)
 
-    Private Sub CloseForgotten(state As Object)
-        Dim forms As List(Of Form)
+    ''' <summary>The forms shown now, or Nothing while the list of open forms is changing.</summary>
+    Private Function ShownForms() As List(Of Form)
         Try
-            forms = Application.OpenForms.Cast(Of Form).ToList()
+            Return Application.OpenForms.Cast(Of Form).Where(Function(f) f.IsHandleCreated AndAlso f.Visible).ToList()
         Catch ex As InvalidOperationException
-            Return
+            Return Nothing
         End Try
+    End Function
+
+    Private Sub CloseForgotten(state As Object)
+        Dim forms = ShownForms()
+        If forms Is Nothing Then Return
         SyncLock Appeared
             For Each f In forms
-                If TypeOf f Is ZalleVo.frmScheduler OrElse Not f.IsHandleCreated OrElse Not f.Visible Then Continue For
+                If TypeOf f Is ZalleVo.frmScheduler Then Continue For
                 If Not Appeared.ContainsKey(f) Then
                     Appeared(f) = Date.Now
                 ElseIf Date.Now - Appeared(f) > TimeSpan.FromSeconds(10) Then
@@ -74,14 +79,9 @@ Friend Module TestSupport
             Next
             Timer = New Threading.Timer(
                 Sub()
-                    Dim forms As List(Of Form)
-                    Try
-                        forms = Application.OpenForms.Cast(Of Form).ToList()
-                    Catch ex As InvalidOperationException
-                        Return
-                    End Try
+                    Dim forms = ShownForms()
+                    If forms Is Nothing Then Return
                     For Each f In forms
-                        If Not f.IsHandleCreated OrElse Not f.Visible Then Continue For
                         SyncLock Known
                             If Not Known.Add(f) Then Continue For
                         End SyncLock

@@ -1,9 +1,9 @@
 ' Stands in for the editors of DevExpress.XtraEditors of the DevExpress WinForms suite. Each editor is the nearest
 ' WinForms control with EditValue (bindable, raises EditValueChanged, Text kept in step) and Properties. A value the user
-' or the code gives an editor (a date or spin editor too, and what is typed in the focused editor when a bar item or tab
-' page is clicked) reaches its bindings, a value the code gives only the bound row is not overwritten, an empty spin
-' editor stays empty, a click on its arrows is a click on it, a combo box selects the item whose text is shown (none for
-' a text of no item), and a form opens at least at its designer's size.
+' or the code gives an editor (a date or spin editor too, a spin editor's typed text before its bindings take it)
+' reaches its bindings, a value the code gives only the bound row is not overwritten, an empty spin editor stays empty,
+' a click on its arrows is a click on it, a combo box selects the item whose text is shown (none for a text of no item),
+' and a form opens at least at its designer's size.
 Imports System.ComponentModel
 Imports DevExpress.XtraEditors.Controls
 Imports DevExpress.XtraEditors.Repository
@@ -97,41 +97,20 @@ Namespace DevExpress.XtraEditors
             Dim shown = _shown.ToList()
             _shown.Clear()
             For Each t In shown
-                If Not t.Item1.IsDisposed Then WriteChanged(t.Item1, t.Item2)
-            Next
-        End Sub
-
-        ''' <summary>
-        ''' .NET's BindingSource.EndEdit also takes what is typed in the editor that has the focus;
-        ''' Mono's does not, and a click on a bar item or a tab page leaves the focus in the editor.
-        ''' So before such a click does its work, the focused editor's value is written.
-        ''' </summary>
-        Friend Sub WriteFocused(ByVal clicked As Control)
-            Dim c As Control = clicked.FindForm()
-            Do While TypeOf c Is ContainerControl AndAlso CType(c, ContainerControl).ActiveControl IsNot Nothing
-                c = CType(c, ContainerControl).ActiveControl
-            Loop
-            Do While c IsNot Nothing AndAlso c.DataBindings.Count = 0
-                c = c.Parent
-            Loop
-            If c Is Nothing Then Return
-            If TypeOf c Is SpinEdit Then CType(c, SpinEdit).TakeTypedText()
-            WriteChanged(c, False)
-        End Sub
-
-        ''' <summary>Writes each binding of the control's value (or, with tag, of its Tag) whose source value differs.</summary>
-        Private Sub WriteChanged(ByVal c As Control, ByVal tag As Boolean)
-            For Each b As Binding In c.DataBindings
-                If Not b.IsBinding OrElse b.DataSourceUpdateMode = DataSourceUpdateMode.Never Then Continue For
-                If (b.PropertyName = "Tag") <> tag Then Continue For
-                Dim m = b.BindingManagerBase
-                If m.Position < 0 OrElse m.Position >= m.Count Then Continue For
-                Dim field = m.GetItemProperties().Find(b.BindingMemberInfo.BindingField, True)
-                Dim prop = TypeDescriptor.GetProperties(c).Find(b.PropertyName, True)
-                If field Is Nothing OrElse prop Is Nothing Then Continue For
-                Dim value = prop.GetValue(c), stored = field.GetValue(m.Current)
-                If b.PropertyName = "SelectedIndex" AndAlso CInt(value) < 0 Then value = Nothing
-                If If(IsNull(value), "", value.ToString()) <> If(IsNull(stored), "", stored.ToString()) Then b.WriteValue()
+                Dim c = t.Item1
+                If c.IsDisposed Then Continue For
+                For Each b As Binding In c.DataBindings
+                    If Not b.IsBinding OrElse b.DataSourceUpdateMode = DataSourceUpdateMode.Never Then Continue For
+                    If (b.PropertyName = "Tag") <> t.Item2 Then Continue For
+                    Dim m = b.BindingManagerBase
+                    If m.Position < 0 OrElse m.Position >= m.Count Then Continue For
+                    Dim field = m.GetItemProperties().Find(b.BindingMemberInfo.BindingField, True)
+                    Dim prop = TypeDescriptor.GetProperties(c).Find(b.PropertyName, True)
+                    If field Is Nothing OrElse prop Is Nothing Then Continue For
+                    Dim value = prop.GetValue(c), stored = field.GetValue(m.Current)
+                    If b.PropertyName = "SelectedIndex" AndAlso CInt(value) < 0 Then value = Nothing
+                    If If(IsNull(value), "", value.ToString()) <> If(IsNull(stored), "", stored.ToString()) Then b.WriteValue()
+                Next
             Next
         End Sub
 
@@ -600,14 +579,9 @@ Namespace DevExpress.XtraEditors
             End If
         End Sub
 
-        ''' <summary>Takes the typed text as the value, as leaving the editor does.</summary>
-        Friend Sub TakeTypedText()
-            If UserEdit Then ValidateEditText()
-        End Sub
-
         ''' <summary>The typed text is the value before the bindings take it (Mono takes it only after).</summary>
         Protected Overrides Sub OnValidating(e As CancelEventArgs)
-            TakeTypedText()
+            If UserEdit Then ValidateEditText()
             MyBase.OnValidating(e)
         End Sub
 

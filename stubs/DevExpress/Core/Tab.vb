@@ -178,7 +178,6 @@ Namespace DevExpress.XtraTab
             Dim page = TryCast(e.TabPage, XtraTabPage)
             If page Is _selected Then Return
             Dim args As New TabPageChangingEventArgs(_selected, page)
-            DevExpress.XtraEditors.WriteFocused(Me)
             RaiseEvent SelectedPageChanging(Me, args)
             e.Cancel = args.Cancel
         End Sub

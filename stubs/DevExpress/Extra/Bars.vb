@@ -163,7 +163,6 @@ Namespace DevExpress.XtraBars
         End Sub
 
         Private Sub DoClick(ByVal link As BarItemLink)
-            If Ribbon IsNot Nothing Then DevExpress.XtraEditors.WriteFocused(Ribbon)
             OnClickToggle()
             Dim e As New ItemClickEventArgs(Me, link)
             OnItemClick(e)
