@@ -86,11 +86,12 @@ Friend Module TestSupport
                             If Not Known.Add(f) Then Continue For
                         End SyncLock
                         Dim form = f
+                        ' Noted at once: a form closed before the UI thread runs the answer is still seen.
+                        SyncLock Seen
+                            Seen.Add(form.Text)
+                        End SyncLock
                         form.BeginInvoke(New MethodInvoker(
                             Sub()
-                                SyncLock Seen
-                                    Seen.Add(form.Text)
-                                End SyncLock
                                 Dim keep = False
                                 Try
                                     If answer IsNot Nothing Then keep = answer(form)
@@ -105,7 +106,7 @@ Friend Module TestSupport
                                 End If
                             End Sub))
                     Next
-                End Sub, Nothing, 100, 100)
+                End Sub, Nothing, 20, 20)
         End Sub
 
         Public Sub Dispose() Implements IDisposable.Dispose
