@@ -215,6 +215,7 @@ Namespace DevExpress.XtraLayout
 
         Private Const CaptionHeight As Integer = 19
         Private _root As LayoutControlGroup
+        Private _scale As New SizeF(1, 1)
         Private ReadOnly _tabHeaders As New List(Of KeyValuePair(Of Rectangle, Action))
 
         Public Sub New()
@@ -235,6 +236,12 @@ Namespace DevExpress.XtraLayout
         End Property
 
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
+        End Sub
+
+        ''' <summary>The form's scaling moves the controls; the items' designer places are scaled when drawn.</summary>
+        Protected Overrides Sub ScaleControl(factor As SizeF, specified As BoundsSpecified)
+            MyBase.ScaleControl(factor, specified)
+            _scale = New SizeF(_scale.Width * factor.Width, _scale.Height * factor.Height)
         End Sub
 
         Public Sub EndInit() Implements ISupportInitialize.EndInit
@@ -260,6 +267,13 @@ Namespace DevExpress.XtraLayout
                     Yield d
                 Next
             Next
+        End Function
+
+        ''' <summary>Whether an item is on the selected page of each tabbed group above it.</summary>
+        Private Shared Function OnSelectedPage(ByVal item As BaseLayoutItem) As Boolean
+            If item.Parent Is Nothing Then Return True
+            Dim tg = TryCast(item.Parent, TabbedControlGroup)
+            Return (tg Is Nothing OrElse tg.SelectedTabPage Is item) AndAlso OnSelectedPage(item.Parent)
         End Function
 
         ''' <summary>Where an item's caption goes, beside its control.</summary>
@@ -295,7 +309,7 @@ Namespace DevExpress.XtraLayout
             If _root Is Nothing Then Return
             Dim g = e.Graphics
             Dim fmt As New StringFormat With {.LineAlignment = StringAlignment.Center, .Trimming = StringTrimming.EllipsisCharacter, .FormatFlags = StringFormatFlags.NoWrap}
-            For Each item In Descendants(_root)
+            For Each item In Descendants(_root).Where(AddressOf OnSelectedPage)
                 If TypeOf item Is LayoutControlItem Then
                     Dim li = CType(item, LayoutControlItem)
                     If li.Control Is Nothing OrElse Not li.Control.Visible OrElse Not li.TextVisible OrElse li.Text = "" Then Continue For
@@ -318,11 +332,10 @@ Namespace DevExpress.XtraLayout
                     End If
                 ElseIf TypeOf item Is TabbedControlGroup Then
                     Dim tg = CType(item, TabbedControlGroup)
-                    Dim r = ContentBounds(tg, g)
-                    If r.IsEmpty Then Continue For
-                    r.Inflate(6, 4)
+                    ' Where the designer puts it: the root's items start 12 px in (so the controls' places say).
+                    Dim r As New Rectangle(CInt((tg.Location.X + 12) * _scale.Width) + AutoScrollPosition.X, CInt((tg.Location.Y + 12) * _scale.Height) + AutoScrollPosition.Y, CInt(tg.Size.Width * _scale.Width), CInt(tg.Size.Height * _scale.Height))
                     Dim x = r.Left
-                    Dim top = r.Top - CaptionHeight - 2
+                    Dim top = r.Top
                     For Each p In tg.TabPages
                         Dim page = TryCast(p, LayoutControlGroup)
                         If page Is Nothing Then Continue For
