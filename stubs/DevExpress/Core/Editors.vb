@@ -626,6 +626,7 @@ Namespace DevExpress.XtraEditors
 
         Private _editValue As Object
         Private _syncing As Boolean
+        Private _droppedDown As Boolean
         Private ReadOnly _properties As New RepositoryItemDateEdit
         Private _superTip As DevExpress.Utils.SuperToolTip
 
@@ -635,6 +636,7 @@ Namespace DevExpress.XtraEditors
         Public Sub New()
             Format = DateTimePickerFormat.Custom
             CustomFormat = " "
+            AddHandler DropDown, Sub() _droppedDown = True
         End Sub
 
         <DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)>
@@ -723,6 +725,21 @@ Namespace DevExpress.XtraEditors
             Dim v As Date = MyBase.Value
             If Not TypeOf _editValue Is Date Then v = v.Date
             EditValue = v
+        End Sub
+
+        ''' <summary>
+        ''' Mono's drop-down takes the focus into its month calendar and gives it back once a date is picked;
+        ''' the editor counts as focused while it is open.
+        ''' </summary>
+        Public Overrides ReadOnly Property Focused As Boolean
+            Get
+                Return MyBase.Focused OrElse _droppedDown
+            End Get
+        End Property
+
+        Protected Overrides Sub OnGotFocus(e As EventArgs)
+            _droppedDown = False
+            MyBase.OnGotFocus(e)
         End Sub
 
         Protected Overrides Sub OnCloseUp(eventargs As EventArgs)

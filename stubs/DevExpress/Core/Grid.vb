@@ -234,6 +234,12 @@ Namespace DevExpress.XtraGrid
 
         Private _byUser As Boolean
 
+        ''' <summary>Mono gives no focus to a click on the control its container still holds as active, as after a switch of views.</summary>
+        Protected Overrides Sub OnMouseDown(e As MouseEventArgs)
+            If Not Focused Then Focus()
+            MyBase.OnMouseDown(e)
+        End Sub
+
         Protected Overrides Sub OnMouseUp(e As MouseEventArgs)
             _byUser = True
             MyBase.OnMouseUp(e)

@@ -456,10 +456,13 @@ Namespace DevExpress.XtraBars.Ribbon
             HookForm()
         End Sub
 
-        ''' <summary>Watches the keys of the form the ribbon is on, for the items' shortcuts.</summary>
+        ''' <summary>
+        ''' Watches the keys of the form the ribbon is on, for the items' shortcuts. A ribbon taken off its form
+        ''' keeps the hook (FormKeyDown answers only on its form): Mono tells no ribbon when its container is put back.
+        ''' </summary>
         Private Sub HookForm()
             Dim f = FindForm()
-            If f Is _form Then Return
+            If f Is Nothing OrElse f Is _form Then Return
             If _form IsNot Nothing Then RemoveHandler _form.KeyDown, AddressOf FormKeyDown
             _form = f
             If f IsNot Nothing Then

@@ -1,5 +1,6 @@
 ' Stands in for DevExpress.XtraSplashScreen and DevExpress.XtraWaitForm of the DevExpress WinForms suite: splash and
-' wait forms are plain forms, shown on top (on the calling thread) until CloseForm.
+' wait forms are plain forms, shown on top (on the calling thread) until CloseForm, a splash also until the code disposes an
+' instance of its type.
 Imports System.ComponentModel
 
 Namespace DevExpress.XtraSplashScreen
@@ -16,6 +17,12 @@ Namespace DevExpress.XtraSplashScreen
         End Sub
 
         Public Overridable Sub ProcessCommand(ByVal cmd As [Enum], ByVal arg As Object)
+        End Sub
+
+        ''' <summary>The code closes the splash by disposing an instance of its type; the one shown closes with it.</summary>
+        Protected Overrides Sub Dispose(disposing As Boolean)
+            If disposing Then SplashScreenManager.CloseSplash(Me)
+            MyBase.Dispose(disposing)
         End Sub
     End Class
 
@@ -70,6 +77,10 @@ Namespace DevExpress.XtraSplashScreen
             _default._form.Close()
             _default._form.Dispose()
             _default._form = Nothing
+        End Sub
+
+        Friend Shared Sub CloseSplash(ByVal disposed As SplashScreen)
+            If _default IsNot Nothing AndAlso _default.IsShown AndAlso _default._form IsNot disposed AndAlso _default._form.GetType() Is disposed.GetType() Then CloseForm(False)
         End Sub
 
         Public Sub SetWaitFormDescription(ByVal description As String)
