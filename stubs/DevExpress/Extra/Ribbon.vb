@@ -465,10 +465,8 @@ Namespace DevExpress.XtraBars.Ribbon
             If f Is Nothing OrElse f Is _form Then Return
             If _form IsNot Nothing Then RemoveHandler _form.KeyDown, AddressOf FormKeyDown
             _form = f
-            If f IsNot Nothing Then
-                f.KeyPreview = True
-                AddHandler f.KeyDown, AddressOf FormKeyDown
-            End If
+            f.KeyPreview = True
+            AddHandler f.KeyDown, AddressOf FormKeyDown
         End Sub
 
         Private Sub FormKeyDown(ByVal sender As Object, ByVal e As KeyEventArgs)
