@@ -534,21 +534,24 @@ Partial Public Class ucScheduler
 
     ''' <summary>
     ''' An end date before the start date is moved to the start date. Only a date the user
-    ''' changes is checked, not one a record change brings in.
+    ''' changes is checked, not one a record change brings in: that date is the row's own (the user's is
+    ''' not written to the row while the editor has the focus), whatever has the focus.
     ''' </summary>
-    Private Sub ValidateDates(ByVal editor As Control)
+    Private Sub ValidateDates(ByVal editor As DateEdit, ByVal field As String)
         If Not CurRecord Or Not editor.Focused Then Exit Sub
         If IsDate(dateStart.EditValue) And IsDate(dateEnd.EditValue) Then
+            Dim own As Object = CType(bsWorkOrders.Current, DataRowView)(field)
+            If IsDate(own) AndAlso CDate(own).Date = CDate(editor.EditValue).Date Then Exit Sub
             If CDate(dateStart.EditValue).Date > CDate(dateEnd.EditValue).Date Then dateEnd.EditValue = dateStart.EditValue
         End If
     End Sub
 
     Private Sub dateStart_EditValueChanged(sender As Object, e As EventArgs) Handles dateStart.EditValueChanged
-        ValidateDates(dateStart)
+        ValidateDates(dateStart, "StartDate")
     End Sub
 
     Private Sub dateEnd_EditValueChanged(sender As Object, e As EventArgs) Handles dateEnd.EditValueChanged
-        ValidateDates(dateEnd)
+        ValidateDates(dateEnd, "EndDate")
     End Sub
 
 #End Region

@@ -1,6 +1,7 @@
 ' Stands in for the editors of DevExpress.XtraEditors of the DevExpress WinForms suite. Each editor is the nearest
 ' WinForms control with EditValue (bindable, raises EditValueChanged, Text kept in step) and Properties. A value the user
-' or the code gives an editor (a date or spin editor too, a spin editor's typed text before its bindings take it)
+' or the code gives an editor (a date or spin editor too, a spin editor's typed text before its bindings take it, the focused
+' editor's value before a shortcut's item does its work)
 ' reaches its bindings, a value the code gives only the bound row is not overwritten, an empty spin editor stays empty,
 ' a click on its arrows is a click on it, a combo box selects the item whose text is shown (none for a text of no item),
 ' and a form opens at least at its designer's size.
@@ -97,20 +98,35 @@ Namespace DevExpress.XtraEditors
             Dim shown = _shown.ToList()
             _shown.Clear()
             For Each t In shown
-                Dim c = t.Item1
-                If c.IsDisposed Then Continue For
-                For Each b As Binding In c.DataBindings
-                    If Not b.IsBinding OrElse b.DataSourceUpdateMode = DataSourceUpdateMode.Never Then Continue For
-                    If (b.PropertyName = "Tag") <> t.Item2 Then Continue For
-                    Dim m = b.BindingManagerBase
-                    If m.Position < 0 OrElse m.Position >= m.Count Then Continue For
-                    Dim field = m.GetItemProperties().Find(b.BindingMemberInfo.BindingField, True)
-                    Dim prop = TypeDescriptor.GetProperties(c).Find(b.PropertyName, True)
-                    If field Is Nothing OrElse prop Is Nothing Then Continue For
-                    Dim value = prop.GetValue(c), stored = field.GetValue(m.Current)
-                    If b.PropertyName = "SelectedIndex" AndAlso CInt(value) < 0 Then value = Nothing
-                    If If(IsNull(value), "", value.ToString()) <> If(IsNull(stored), "", stored.ToString()) Then b.WriteValue()
-                Next
+                If Not t.Item1.IsDisposed Then WriteChanged(t.Item1, t.Item2)
+            Next
+        End Sub
+
+        ''' <summary>
+        ''' A shortcut moves no focus, so Mono validates no editor before its item does its work (a click on the
+        ''' item does): the value of the editor that has the focus in the form is written first, where it changed.
+        ''' </summary>
+        Friend Sub WriteFocused(ByVal form As Control)
+            Dim c As Control = form
+            Do While c IsNot Nothing AndAlso c.DataBindings.Count = 0
+                c = c.Controls.Cast(Of Control)().FirstOrDefault(Function(x) x.ContainsFocus)
+            Loop
+            If c IsNot Nothing Then WriteChanged(c, False)
+        End Sub
+
+        ''' <summary>Writes each binding of the control's value (or, with tag, of its Tag) whose source value differs.</summary>
+        Private Sub WriteChanged(ByVal c As Control, ByVal tag As Boolean)
+            For Each b As Binding In c.DataBindings
+                If Not b.IsBinding OrElse b.DataSourceUpdateMode = DataSourceUpdateMode.Never Then Continue For
+                If (b.PropertyName = "Tag") <> tag Then Continue For
+                Dim m = b.BindingManagerBase
+                If m.Position < 0 OrElse m.Position >= m.Count Then Continue For
+                Dim field = m.GetItemProperties().Find(b.BindingMemberInfo.BindingField, True)
+                Dim prop = TypeDescriptor.GetProperties(c).Find(b.PropertyName, True)
+                If field Is Nothing OrElse prop Is Nothing Then Continue For
+                Dim value = prop.GetValue(c), stored = field.GetValue(m.Current)
+                If b.PropertyName = "SelectedIndex" AndAlso CInt(value) < 0 Then value = Nothing
+                If If(IsNull(value), "", value.ToString()) <> If(IsNull(stored), "", stored.ToString()) Then b.WriteValue()
             Next
         End Sub
 

@@ -321,6 +321,7 @@ Namespace DevExpress.XtraBars.Ribbon
         Friend Function ProcessShortcut(ByVal keyData As Keys) As Boolean
             For Each item In Items
                 If item IsNot Nothing AndAlso item.ItemShortcut IsNot Nothing AndAlso item.ItemShortcut.Key = keyData AndAlso item.Enabled AndAlso item.IsShown Then
+                    DevExpress.XtraEditors.WriteFocused(_form)
                     item.ClickFromUI(Nothing)
                     Return True
                 End If
