@@ -1,10 +1,9 @@
 ' Stands in for the editors of DevExpress.XtraEditors of the DevExpress WinForms suite. Each editor is the nearest
 ' WinForms control with EditValue (bindable, raises EditValueChanged, Text kept in step) and Properties. A value the user
-' or the code gives an editor (a date or spin editor too, a spin editor's typed text before its bindings take it, the focused
-' editor's value before a shortcut's item does its work)
-' reaches its bindings, a value the code gives only the bound row is not overwritten, an empty spin editor stays empty,
-' a click on its arrows is a click on it, a combo box selects the item whose text is shown (none for a text of no item),
-' and a form opens at least at its designer's size.
+' or the code gives an editor (a date or spin editor too, a spin editor's typed text before its bindings take it, the
+' focused editor's value before a shortcut's item does its work) reaches its bindings, a value the code gives only the
+' bound row is not overwritten, an empty spin editor stays empty, a click on its arrows is a click on it, a combo box
+' selects the item whose text is shown (none for a text of no item), and a form opens at least at its designer's size.
 Imports System.ComponentModel
 Imports DevExpress.XtraEditors.Controls
 Imports DevExpress.XtraEditors.Repository
