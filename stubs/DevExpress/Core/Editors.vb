@@ -110,6 +110,7 @@ Namespace DevExpress.XtraEditors
             Do While c IsNot Nothing AndAlso c.DataBindings.Count = 0
                 c = c.Controls.Cast(Of Control)().FirstOrDefault(Function(x) x.ContainsFocus)
             Loop
+            If TypeOf c Is SpinEdit Then DirectCast(c, SpinEdit).TakeText()
             If c IsNot Nothing Then WriteChanged(c, False)
         End Sub
 
@@ -596,8 +597,13 @@ Namespace DevExpress.XtraEditors
 
         ''' <summary>The typed text is the value before the bindings take it (Mono takes it only after).</summary>
         Protected Overrides Sub OnValidating(e As CancelEventArgs)
-            If UserEdit Then ValidateEditText()
+            TakeText()
             MyBase.OnValidating(e)
+        End Sub
+
+        ''' <summary>A text the user typed becomes the value (a shortcut writes the value without a validation).</summary>
+        Friend Sub TakeText()
+            If UserEdit Then ValidateEditText()
         End Sub
 
         ''' <summary>
