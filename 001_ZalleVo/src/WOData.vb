@@ -34,6 +34,7 @@ Module WOData
             oDR = cmd.ExecuteReader()
         Catch ex As Exception
             MessageBox.Show(ex.Message & vbCrLf & vbCrLf & strSql, "Open Data Reader", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            conn.Close()
             Exit Function
         End Try
         WODataReader = oDR
@@ -148,6 +149,7 @@ Module WOData
         commandDelete.Parameters.AddWithValue("UniqueID_del", WorkID)
         ' dt.Rows(0) raises an exception when no WorkOrders row has this UniqueID. It is outside
         ' the Try, so the exception reaches the caller.
+        If dt.Rows.Count < 1 Then oleConnection.Close()
         dr = dt.Rows(0)
         Try
             commandDelete.ExecuteNonQuery()
@@ -644,7 +646,12 @@ Module WOData
             Exit Function
         End Try
         cmd = New OleDb.OleDbCommand(strSql, conn)
-        oDR = cmd.ExecuteReader()
+        Try
+            oDR = cmd.ExecuteReader()
+        Catch
+            conn.Close()
+            Throw
+        End Try
         MainDataReader = oDR
     End Function
 
@@ -749,9 +756,10 @@ Module WOData
         da.InsertCommand = cb.GetInsertCommand
         da.DeleteCommand = cb.GetDeleteCommand
         ' Rows that fail to save do not raise an error. They get a RowError and the remaining rows
-        ' are still sent, so a True result does not mean every row was written.
+        ' are still sent; the failed rows keep their changes and False is returned.
         da.ContinueUpdateOnError = True
         da.Update(ds, tblName)
+        If ds.HasErrors Then Return bReturn
         ds.AcceptChanges()
         bReturn = True
         Return bReturn
@@ -792,6 +800,7 @@ Err_SQLSave:
             da.DeleteCommand = cb.GetDeleteCommand
             da.Update(ds, tblName)
             ds.AcceptChanges()
+            oleSave = True
         Catch ex As Exception
             ' Messages that mention DeleteCommand are not shown. Examples are a delete that the
             ' command builder cannot generate for a query without key columns, and a delete that
@@ -807,11 +816,11 @@ Err_SQLSave:
         Dim cString As String = strConn
         'Create instances of OleDbDataAdapter objects.
         Dim strSql As String = "SELECT * FROM " & tblName
-        ' ds must already contain a table named tblName. Otherwise Fill gets no table and the
-        ' error handler runs.
+        ' ds must already contain a table named tblName. Otherwise the table lookup before Fill
+        ' fails and the error handler runs.
         Dim Da As OleDb.OleDbDataAdapter = New OleDb.OleDbDataAdapter(strSql, cString)
 
-        Da.Fill(ds.Tables(tblName))
+        Da.Fill(ds.Tables(tblName).Clone())
         ACCSave = False
         'The CommandBuilder auto-generates the SQL statements.
         '-----------------------------------------------------
@@ -945,7 +954,7 @@ SaveError:
         If Not Trim(strConn) = vbNullString Then
             If nPosMDB > 4 Then
                 For i = nPosMDB To 1 Step -1
-                    If Mid(strConn, i, 1) = ":\" Then
+                    If Mid(strConn, i + 1, 2) = ":\" Then
                         nFound = i - 1
                         Exit For
                     End If
