@@ -39,6 +39,7 @@ Partial Module c1WOReports
         Catch ex As Exception
             ' A failure while building the command or opening the reader ends the routine without
             ' a message. Only a failed connection open is reported.
+            cn.Close()
             Exit Sub
         End Try
 
@@ -188,7 +189,7 @@ Partial Module c1WOReports
                     End If
                 End If
             Case "Months-Open"
-                If Not IsDBNull(rdr.Item("StartDate")) Then
+                If Not IsDBNull(rdr.Item(strDateField)) Then
                     strGroupFld = Format(rdr.Item(strDateField), "MMMM - yyyy")
                 End If
             Case "Quarters"
@@ -323,7 +324,7 @@ Partial Module c1WOReports
 
         ' Image.FromFile keeps the chart file locked until the image is disposed, so it must be
         ' released before another report exports over the same file.
-        MyImg.Dispose()
+        If Not IsNothing(MyImg) Then MyImg.Dispose()
         Doc.Dispose()
         Doc = Nothing
         rdr.Close()
@@ -596,7 +597,7 @@ Partial Module c1WOReports
     ''' through rptNumbersChart, and prints the grand total as currency.
     ''' </summary>
     Public Sub rptWOCostsOLD(ByVal rptSQL As String, ByRef GrpBy As String, Optional RptTitle As String = "Work Orders Costs Report")
-        Dim TotalAllActual As Integer = 0
+        Dim TotalAllActual As Double = 0
         Dim cn As New OleDb.OleDbConnection(WOData.WOConnect)
         Dim cmd As OleDb.OleDbCommand
         Dim wDone As Boolean

@@ -8,7 +8,7 @@ Partial Module c1WOReports
     ''' sit on a row. On return it sits on the first row of the next group, or Done is True when
     ''' rows ran out.
     ''' </summary>
-    Private Sub rptWOCostsGroups(ByVal rdr As OleDb.OleDbDataReader, ByVal doc As C1PrintDocument, ByVal grpTitle As String, ByVal GrpBy As String, ByRef RptTotal As Integer, ByRef Done As Boolean)
+    Private Sub rptWOCostsGroups(ByVal rdr As OleDb.OleDbDataReader, ByVal doc As C1PrintDocument, ByVal grpTitle As String, ByVal GrpBy As String, ByRef RptTotal As Double, ByRef Done As Boolean)
         Dim PrevGroup As String = "NoGroupYet"
         ' grpTitle is compared with the title GroupByTitle builds for the next row, so the caller
         ' must build it the same way or the group ends after one row.
