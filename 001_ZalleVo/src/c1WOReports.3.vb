@@ -193,6 +193,7 @@ Partial Module c1WOReports
                 tbl.Cells(tRow, 10).SpanCols = 2
 
             End If
+            rdr.Close()
         End If
     End Sub
 
@@ -264,6 +265,7 @@ Partial Module c1WOReports
             Else
                 ' With no parts, no document is shown.
                 rdr2.Close()
+                cnDB.Close()
                 Exit Sub
             End If
             rdr2.Close()
