@@ -19,7 +19,12 @@ Partial Module c1WOReports
         End Try
         Dim readWO As OleDb.OleDbDataReader
         Dim cmdWO As New OleDb.OleDbCommand(rptSQL, cnWO)
-        readWO = cmdWO.ExecuteReader
+        Try
+            readWO = cmdWO.ExecuteReader
+        Catch
+            cnWO.Close()
+            Throw
+        End Try
 
         ' With no rows, the reader and connection are closed and no document is built.
         If readWO.HasRows = False Then
@@ -37,6 +42,7 @@ Partial Module c1WOReports
         Dim TontTime(15) As Integer ' on-time totals
         Dim TC(15) As Integer ' completed totals
         Dim TOpen(15) As Integer ' open totals
+        Try
         Do While readWO.Read
             RecCnt += 1
             ' WOType indexes the 16-slot arrays, so it must be 0 to 15. Any other value throws
@@ -59,7 +65,10 @@ Partial Module c1WOReports
                 TOpen(myType) += 1
             End If
         Loop
-        readWO.Close()
+        Finally
+            readWO.Close()
+            cnWO.Close()
+        End Try
         ' create report of complete (on time) late, and inomplete (open) workorders
         Dim RdC As Integer = 0
         Dim RdL As Integer = 0
@@ -203,7 +212,7 @@ Partial Module c1WOReports
         ptDoc = Nothing
         ' Image.FromFile keeps the PNG locked until the image is disposed. The next chart export
         ' writes to the same path.
-        ClassImage.Dispose()
+        If ClassImage IsNot Nothing Then ClassImage.Dispose()
 
         pDoc.Dispose()
         pDoc = Nothing
@@ -282,7 +291,12 @@ Partial Module c1WOReports
         Dim cmd As New OleDb.OleDbCommand(rptSql, cn)
         Dim readCodes As OleDb.OleDbDataReader
 
-        readCodes = cmd.ExecuteReader
+        Try
+            readCodes = cmd.ExecuteReader
+        Catch
+            cn.Close()
+            Throw
+        End Try
         If readCodes.HasRows = False Then
             MessageBox.Show("Insufficient data available to create the report. " & "Action aborted", "Create Report", MessageBoxButtons.OK, MessageBoxIcon.Error)
             readCodes.Close()
@@ -302,6 +316,7 @@ Partial Module c1WOReports
         Dim repairCode As String = ""
         Dim rTabV As C1.C1Preview.RenderTable
         Dim RP As String
+        Try
         Do While readCodes.Read
             ' Each work order gets its own table, and tabReportID stays 0, so every table has a
             ' single row.
@@ -344,8 +359,6 @@ Partial Module c1WOReports
             rTabV.Cells(tabReportID, 2).SpanCols = 5
             rAreaCodes.Children.Add(rTabV)
 
-            pDoc.Body.Children.Add(rAreaCodes)
-
             ' Delays is passed to RenderRichText and rendered below the work order line.
             If IsDBNull(readCodes("Delays")) = False Then
                 RP = readCodes("Delays")
@@ -353,8 +366,11 @@ Partial Module c1WOReports
                 rAreaCodes.Children.Add(rRichText)
             End If
         Loop
-        readCodes.Close()
-        cn.Close()
+        Finally
+            readCodes.Close()
+            cn.Close()
+        End Try
+        pDoc.Body.Children.Add(rAreaCodes)
         Dim ptDoc As New SSTPreview.sstPreview
         ptDoc.ShowDocument(pDoc, 0, "")
         ptDoc = Nothing
