@@ -68,8 +68,9 @@ Partial Friend Module c1WOReports
         ' HasRows has already confirmed there is at least one row, so this first Read lands on
         ' data.
         myReader.Read()
+        If Not IsDBNull(myReader.Item("AssetName")) AndAlso Not IsDBNull(myReader.Item("AssetID")) Then LastAsset = EquipReference(myReader.Item("AssetID"))
         Do
-            If Not IsDBNull(myReader.Item("AssetName")) Then
+            If Not IsDBNull(myReader.Item("AssetName")) AndAlso Not IsDBNull(myReader.Item("AssetID")) Then
                 NextAsset = myReader.Item("AssetName")
             Else
                 NextAsset = "Unassigned"
@@ -137,7 +138,7 @@ Partial Friend Module c1WOReports
                     accum(6) += 0
                 End If
                 ' LastAsset holds the ID that was looked up when the current row was read ahead.
-                ' On the very first row nothing has been read ahead yet, so the ID is blank.
+                ' For the very first row, the ID is looked up before the loop starts.
                 LastAssetID = LastAsset
                 firstCol = NextAsset
                 If myReader.Read Then
@@ -190,7 +191,7 @@ Partial Friend Module c1WOReports
         Loop
         ' Shades every second data row, starting with row 2, since the header is row 0. This runs
         ' before the totals row is added, so the totals row is never shaded.
-        If rRow > 2 Then
+        If rRow >= 2 Then
             For y As Integer = 2 To rRow Step 2
                 For x = 0 To 10
                     rTbl.Cells(y, x).CellStyle.BackColor = Color.Honeydew
