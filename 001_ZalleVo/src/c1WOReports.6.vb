@@ -11,8 +11,10 @@ Partial Friend Module c1WOReports
       MessageBox.Show(ex.Message, "Open Data Reader", MessageBoxButtons.OK, MessageBoxIcon.Error)
       Exit Sub
     End Try
+    Dim rdr As OleDbDataReader = Nothing
+    Try
     Dim cmd As New OleDbCommand(rptSQL, Conn)
-    Dim rdr As OleDbDataReader = cmd.ExecuteReader()
+    rdr = cmd.ExecuteReader()
     If Not rdr.HasRows Then
       MessageBox.Show("Insufficient data available to create the report. " & _
       "Action aborted", "Create Report", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -102,9 +104,13 @@ Partial Friend Module c1WOReports
     Dim fv As New SSTPreview.sstPreview
     fv.ShowDocument(c1doc, SSTPreview.sstPreview.pntAction.Preview, "")
     fv = Nothing
+    Finally
+      If rdr IsNot Nothing Then rdr.Close()
+      Conn.Close()
+    End Try
   End Sub
   Public Sub rptWOProjectedCosts(ByVal rptSQL As String, ByRef GrpBy As String, Optional ByVal RptTitle As String = "Work Orders Costs Report")
-    Dim RptTotal As Integer = 0
+    Dim RptTotal As Double = 0
     Dim Conn As New OleDbConnection(WOConnect)
     Try
       Conn.Open()
@@ -112,8 +118,10 @@ Partial Friend Module c1WOReports
       MessageBox.Show(ex.Message, "Open Data Reader", MessageBoxButtons.OK, MessageBoxIcon.Error)
       Exit Sub
     End Try
+    Dim rdr As OleDbDataReader = Nothing
+    Try
     Dim cmd As New OleDbCommand(rptSQL, Conn)
-    Dim rdr As OleDbDataReader = cmd.ExecuteReader()
+    rdr = cmd.ExecuteReader()
     If Not rdr.HasRows Then
       MessageBox.Show("Insufficient data available to create the report. " & _
         "Action aborted", "Create Report", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -141,7 +149,6 @@ Partial Friend Module c1WOReports
       End If
     Loop
     Dim pr As New RenderParagraph
-    ' RptTotal holds only whole numbers, so the one decimal place always shows zero.
     Dim pTitle As String = "GRAND TOTAL: " & FormatCurrency(RptTotal, 1)
     rpFont = New Font(pr.Style.Font, FontStyle.Bold)
     pr.Content.AddText(vbCrLf & pTitle, rpFont, Color.Blue)
@@ -156,6 +163,10 @@ Partial Friend Module c1WOReports
     Conn.Close()
     c1doc.Dispose()
     c1doc = Nothing
+    Finally
+      If rdr IsNot Nothing Then rdr.Close()
+      Conn.Close()
+    End Try
   End Sub
   ''' <summary>
   ''' Precondition: the reader is positioned on a row whose group title is grpTitle. This sub
@@ -163,7 +174,7 @@ Partial Friend Module c1WOReports
   ''' RptTotal.
   ''' </summary>
   Private Sub rptWOEstimatedCostsGroups(ByVal rdr As OleDbDataReader, ByVal doc As C1PrintDocument, ByVal grpTitle As String, _
-  ByVal GrpBy As String, ByRef RptTotal As Integer, ByRef Done As Boolean)
+  ByVal GrpBy As String, ByRef RptTotal As Double, ByRef Done As Boolean)
     Dim tWOTotal As Double = 0
     Dim CoName As String = "Fenlemex"
     Dim ntTotal As Double
@@ -254,12 +265,10 @@ Partial Friend Module c1WOReports
 
     tRow += 1
     RndrCell(rtbl, tRow, 0, " ", 7, False, "Left", "None")
-    rtbl.Cells(tRow, 1).SpanCols = 6
+    rtbl.Cells(tRow, 1).SpanCols = 5
     RndrCell(rtbl, tRow, 6, "TOTAL", 7, False, "Center", "All")
     RndrCell(rtbl, tRow, 7, FormatCurrency(tWOTotal, 2), 7, False, "Center", "All")
     rtbl.Cells(tRow, 7).Style.TextColor = Color.Blue
-    ' RptTotal is an Integer, so each addition rounds the running sum to a whole number. For
-    ' example, 10.40 then 20.60 gives 10, then 31.
     RptTotal += tWOTotal
 
     ra.Children.Add(pr)
