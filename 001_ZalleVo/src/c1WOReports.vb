@@ -83,7 +83,9 @@ Partial Module c1WOReports
 
         Dim BuildSQL As New OleDb.OleDbCommand(rptSQL, cnString)
 
-        Dim dr2 As OleDb.OleDbDataReader = BuildSQL.ExecuteReader
+        Dim dr2 As OleDb.OleDbDataReader = Nothing
+        Try
+        dr2 = BuildSQL.ExecuteReader
 
         ' With no rows, nothing is added to Doc and no message is shown.
         If dr2.HasRows = False Then
@@ -211,6 +213,10 @@ Partial Module c1WOReports
 
         dr2.Close()
         cnString.Close()
+        Finally
+            If dr2 IsNot Nothing Then dr2.Close()
+            cnString.Close()
+        End Try
 
     End Sub
 
@@ -309,7 +315,7 @@ Partial Module c1WOReports
             RndrCell(cTable, 2, 0, "Start Time:", 8)
             ' The start time is printed only when StartDate is present, and the end time only when
             ' EndDate is present.
-            If IsDBNull(dr2("StartDate")) = False Then
+            If IsDBNull(dr2("StartDate")) = False AndAlso IsDBNull(dr2("StartTime")) = False Then
                 RndrCell(cTable, 2, 1, dr2("StartTime"), 8)
             End If
             cTable.Cells(2, 1).Style.Borders.Right = New LineDef("1pt", Color.Gray)
@@ -321,7 +327,7 @@ Partial Module c1WOReports
             cTable.Cells(3, 1).Style.Borders.Right = New LineDef("1pt", Color.Gray)
 
             RndrCell(cTable, 4, 0, "End Time:", 8)
-            If IsDBNull(dr2("EndDate")) = False Then
+            If IsDBNull(dr2("EndDate")) = False AndAlso IsDBNull(dr2("EndTime")) = False Then
                 RndrCell(cTable, 4, 1, dr2("EndTime"), 8)
             End If
             cTable.Cells(4, 1).Style.Borders.Right = New LineDef("1pt", Color.Gray)
