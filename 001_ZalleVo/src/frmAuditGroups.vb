@@ -72,7 +72,6 @@ Public Class frmAuditGroups
             ' removes the row itself.
             e.Handled = True
             DeleteGroup()
-            GroupChanges = True
         ElseIf e.Button.ButtonType = DevExpress.XtraEditors.NavigatorButtonType.Append Then
             NewGroup = InputBox("Enter the name or title for your new group in the space provide and click OK", "New Audit Group", "New Group")
             ' InputBox returns an empty string on Cancel. A blank or cancelled name suppresses the
@@ -196,6 +195,7 @@ Public Class frmAuditGroups
         Try
             If MessageBox.Show(msg, "Warning", MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation) = Windows.Forms.DialogResult.Yes Then
                 bsAuditGroups.RemoveCurrent()
+                GroupChanges = True
                 Me.SaveGroups()
             End If
 
@@ -247,7 +247,6 @@ Public Class frmAuditGroups
         If e.Button.ButtonType = DevExpress.XtraEditors.NavigatorButtonType.Remove Then
             e.Handled = True
             DeleteItem()
-            AuditChanges = True
 
         ElseIf e.Button.ButtonType = DevExpress.XtraEditors.NavigatorButtonType.Append Then
             ' Without a group there is no GroupID to give the question.
@@ -267,7 +266,6 @@ Public Class frmAuditGroups
             End If
         ElseIf e.Button.ButtonType = DevExpress.XtraEditors.NavigatorButtonType.EndEdit Then
             SaveItems()
-            AuditChanges = False
         ElseIf e.Button.ButtonType = DevExpress.XtraEditors.NavigatorButtonType.CancelEdit Then
             AuditChanges = False
         Else
@@ -316,7 +314,7 @@ Public Class frmAuditGroups
             DR.Item("ItemOrder") = count.ToString
             bsAuditQuestions.EndEdit()
             Me.taAuditQuestions.Update(Me.SyraTia.AuditItems)
-            AuditChanges = True
+            AuditChanges = False
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Add New Group Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
@@ -331,8 +329,8 @@ Public Class frmAuditGroups
         Try
             If MessageBox.Show(msg, "Warning", MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation) = Windows.Forms.DialogResult.Yes Then
                 bsAuditQuestions.RemoveCurrent()
+                AuditChanges = True
                 Me.SaveItems()
-                AuditChanges = False
             End If
 
         Catch ex As Exception
