@@ -158,6 +158,8 @@ Public Class frmAuditPerform
             dadMain.Update(dsMain, "WOAudits")
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Save Changes Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            If objConnect IsNot Nothing Then objConnect.Dispose()
         End Try
     End Sub
 
