@@ -19,14 +19,15 @@ Partial Class frmGeneratedWO
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmGeneratedWO))
         Me.Label1 = New System.Windows.Forms.Label()
-        Me.largeImages = New System.Windows.Forms.ImageList()
+        Me.largeImages = New System.Windows.Forms.ImageList(Me.components)
         Me.btnPrintAll = New DevExpress.XtraEditors.SimpleButton()
         Me.btnPrintSelected = New DevExpress.XtraEditors.SimpleButton()
         Me.btnPreviewSelected = New DevExpress.XtraEditors.SimpleButton()
         Me.DataNavigator1 = New DevExpress.XtraEditors.DataNavigator()
-        Me.bsWorkOrders = New System.Windows.Forms.BindingSource()
+        Me.bsWorkOrders = New System.Windows.Forms.BindingSource(Me.components)
         Me.SyraTia = New ZalleVo.SyraTia()
         Me.GridControl1 = New DevExpress.XtraGrid.GridControl()
         Me.GridView1 = New DevExpress.XtraGrid.Views.Grid.GridView()
