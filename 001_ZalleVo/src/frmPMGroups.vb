@@ -101,7 +101,6 @@ Public Class frmPMGroups
         If e.Button.ButtonType = DevExpress.XtraEditors.NavigatorButtonType.Remove Then
             e.Handled = True
             DeleteRecord()
-            HasChanges = True
         ElseIf e.Button.ButtonType = DevExpress.XtraEditors.NavigatorButtonType.Append Then
             Dim result As Integer = MessageBox.Show("Do you want to create a new PM Group?", "New Group", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question)
             ' Both No and Cancel stop the append.
@@ -113,9 +112,10 @@ Public Class frmPMGroups
         ElseIf e.Button.ButtonType = DevExpress.XtraEditors.NavigatorButtonType.EndEdit Then
             SaveChanges()
         Else
-            ' Cancelling only clears the flag; it does not undo edits already pushed into the row.
+            ' Cancelling does not undo edits already pushed into the rows, so the flag stays while
+            ' any are pending.
             If e.Button.ButtonType = DevExpress.XtraEditors.NavigatorButtonType.CancelEdit Then
-                HasChanges = False
+                HasChanges = SyraTia.PM_Groups.GetChanges() IsNot Nothing
             End If
         End If
 
@@ -128,6 +128,11 @@ Public Class frmPMGroups
             taPMGroups.Adapter.ContinueUpdateOnError = True
             bsPMGroups.EndEdit()
             taPMGroups.Update(SyraTia.PM_Groups)
+
+            If SyraTia.PM_Groups.HasErrors Then
+                MessageBox.Show(SyraTia.PM_Groups.GetErrors()(0).RowError, "Save PM Groups Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Exit Sub
+            End If
 
             HasChanges = False
         Catch ex As Exception
@@ -254,7 +259,6 @@ Public Class frmPMGroups
                 ' RemoveCurrent only marks the row; SaveChanges sends the delete to the database.
                 bsPMGroups.RemoveCurrent()
                 SaveChanges()
-                HasChanges = False
             End If
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Delete Record Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
