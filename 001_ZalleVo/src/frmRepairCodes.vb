@@ -78,8 +78,8 @@ Public Class frmRepairCodes
                 ' RemoveCurrent only marks the row deleted in the data set; the database is not
                 ' touched until SaveChanges runs Update.
                 bsRepairCodes.RemoveCurrent()
+                HasChanges = True
             End If
-            HasChanges = True
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Delete Record Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
@@ -116,12 +116,12 @@ Public Class frmRepairCodes
 
         'getting ready to clean up the data table..
         Dim row As DataRow
-        ' Rows(0) needs QuickUid to match an existing row; an unknown id throws here, before the
-        ' Try.
-        row = RepairCodes.Rows(0)
+        ' Rows(0) needs QuickUid to match an existing row; an unknown id throws inside the
+        ' Try below.
 
         'tell the row about the delete statement..
         Try
+            row = RepairCodes.Rows(0)
             delcommand.ExecuteNonQuery()
             row.AcceptChanges()
         Catch ex As Exception
@@ -212,6 +212,7 @@ Public Class frmRepairCodes
         ElseIf e.Button.ButtonType = DevExpress.XtraEditors.NavigatorButtonType.EndEdit Then
             SaveChanges()
         ElseIf e.Button.ButtonType = DevExpress.XtraEditors.NavigatorButtonType.CancelEdit Then
+            Me.SyraTia.RepairCodes.RejectChanges()
             HasChanges = False
         Else
             Exit Sub
@@ -233,6 +234,8 @@ Public Class frmRepairCodes
     End Sub
 
     Private Sub btnOK_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
+
+        If bsRepairCodes.Current Is Nothing Then Exit Sub
 
         If HasChanges = True Then
             Dim Msg As String = "You have unsaved changes. Do you still want to exit?"
