@@ -25,7 +25,7 @@ Public Class frmRptProjections
             groupMechanic.Enabled = False
             groupMechanic.Location = New System.Drawing.Point(5000, 5000)
             ' With mechanics hidden, the asset group takes the mechanic group's slot.
-            groupAsset.Location = New System.Drawing.Point(17, 136)
+            If HideAssets = False Then groupAsset.Location = New System.Drawing.Point(17, 136)
             Me.Height = 279
         End If
 
@@ -58,9 +58,9 @@ Public Class frmRptProjections
             End If
 
             If UseStartDates = True Then
-                mySQL += String.Format("AND StartDate >= #{0}# AND StartDate <= #{1}# ", dateStart.EditValue, dateEnd.EditValue)
+                mySQL += String.Format(System.Globalization.CultureInfo.InvariantCulture, "AND StartDate >= #{0:MM/dd/yyyy HH:mm:ss}# AND StartDate <= #{1:MM/dd/yyyy HH:mm:ss}# ", dateStart.EditValue, dateEnd.EditValue)
             Else
-                mySQL += String.Format("AND CompletionDate >= #{0}# AND CompletionDate <= #{1}# ", dateStart.EditValue, dateEnd.EditValue)
+                mySQL += String.Format(System.Globalization.CultureInfo.InvariantCulture, "AND CompletionDate >= #{0:MM/dd/yyyy HH:mm:ss}# AND CompletionDate <= #{1:MM/dd/yyyy HH:mm:ss}# ", dateStart.EditValue, dateEnd.EditValue)
             End If
         End If
 
