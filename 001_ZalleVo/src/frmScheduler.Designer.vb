@@ -22,6 +22,7 @@ Partial Class frmScheduler
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
         Dim SplashScreenManager1 As DevExpress.XtraSplashScreen.SplashScreenManager = New DevExpress.XtraSplashScreen.SplashScreenManager(Me, GetType(SplashScreen1), True, True)
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmScheduler))
         Me.SplitContainerControl1 = New DevExpress.XtraEditors.SplitContainerControl()
@@ -31,7 +32,7 @@ Partial Class frmScheduler
         Me.GroupControl5 = New DevExpress.XtraEditors.GroupControl()
         Me.grpWOShortcuts = New DevExpress.XtraEditors.GroupControl()
         Me.btnDefaultFilter = New System.Windows.Forms.Button()
-        Me.ButtonImages = New System.Windows.Forms.ImageList()
+        Me.ButtonImages = New System.Windows.Forms.ImageList(Me.components)
         Me.btnCompleteWorkOrder = New System.Windows.Forms.Button()
         Me.btnExportWorkOrder = New System.Windows.Forms.Button()
         Me.btnPrintWorkOrder = New System.Windows.Forms.Button()
