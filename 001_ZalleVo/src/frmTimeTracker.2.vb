@@ -152,6 +152,8 @@ Partial Public Class frmTimeTracker
             Dim row As System.Data.DataRowView = bsTimeTracker.Current
 
             ClockStartTime = Nothing
+            row("ClockRunning") = False
+            row.Item("ClockStartTime") = DBNull.Value
 
             ' ClockRunTime holds the value written by the last tick, so the saved total is as of
             ' that tick.
