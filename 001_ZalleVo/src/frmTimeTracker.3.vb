@@ -171,6 +171,10 @@ Partial Public Class frmTimeTracker
         cboFilterOptions.SelectedIndex = 0
         cboDatesFilter.SelectedIndex = 0
         Me.taTimeTracker.Fill(SyraTia.TimeTracker)
+        If Err.Number <> 0 Then
+            MessageBox.Show(Err.Description, "Time Tracker", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Err.Clear()
+        End If
 
         FillWOQuickCombo(cboProjects, 1300, True)
         FillWOQuickCombo(rptProjects, 1300, True)
@@ -385,7 +389,7 @@ Partial Public Class frmTimeTracker
 
                 cntr.Item("ClockRunning") = ClockRunning
 
-                If IsDate(ClockRunTime) Then
+                If ClockRunning Then
                     cntr.Item("ClockStartTime") = ClockStartTime
                 End If
 
@@ -450,9 +454,18 @@ Partial Public Class frmTimeTracker
             taTimeTracker.Update(SyraTia.TimeTracker)
             bsTimeTracker.RemoveFilter()
             taTimeTracker.Fill(SyraTia.TimeTracker)
-            ' Find returns the first row whose Subject matches. With duplicate subjects, the
-            ' position lands on the earliest one. If there is no match, Find returns -1.
-            bsTimeTracker.Position = bsTimeTracker.Find("Subject", nSub)
+            ' The newest row whose Subject matches is the one with the highest UniqueID. If there
+            ' is no match, the position is set to -1.
+            Dim newPos As Integer = -1
+            Dim newID As Integer = -1
+            For i As Integer = 0 To bsTimeTracker.Count - 1
+                Dim rv As DataRowView = bsTimeTracker.Item(i)
+                If Not IsDBNull(rv.Item("Subject")) AndAlso rv.Item("Subject") = nSub AndAlso rv.Item("UniqueID") > newID Then
+                    newID = rv.Item("UniqueID")
+                    newPos = i
+                End If
+            Next
+            bsTimeTracker.Position = newPos
 
             Dim St As String = TaskSubject(WOUniqueID, True)
             ClockRunning = False
@@ -539,6 +552,7 @@ Partial Public Class frmTimeTracker
                 txtWOSubject.Text = datareader("Subject")
             End If
         End If
+        datareader.Close()
     End Sub
 
     Private Sub ShowAct_EstTimes()
@@ -585,9 +599,12 @@ Partial Public Class frmTimeTracker
                 ' The key must be read before RemoveCurrent, because afterwards Current points at
                 ' a different row.
                 Dim delID As Integer = cnt.Item("UniqueID")
+                Dim delRow As DataRow = cnt.Row
                 Try
                     bsTimeTracker.RemoveCurrent()
-                    Call DeleteTimeTrack(delID)
+                    If DeleteTimeTrack(delID) Then
+                        delRow.AcceptChanges()
+                    End If
                 Catch ex As Exception
                     MessageBox.Show(ex.Message, "Remove Record", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     Exit Sub
