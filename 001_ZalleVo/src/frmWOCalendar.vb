@@ -106,6 +106,9 @@ Public Class frmWOCalendar
                 End If
             End While
         End If
+        reader.Close()
+        myCommand.Dispose()
+        myConnection.Close()
 
         'Turn off all filter buttons
         Me.rbFilter_AllWorkOrders.Down = False
@@ -331,7 +334,7 @@ Public Class frmWOCalendar
         If SaveDialog.ShowDialog = DialogResult.OK Then
             Try
                 ' Exports what the scheduler control prints, then opens the file with its
-                ' associated program. Any exception from either step is caught and not shown.
+                ' associated program. Any exception from either step is caught and shown.
                 Dim component As New DevExpress.XtraPrinting.ComponentPrinter(Me.SchedulerControl1)
                 component.Export(DevExpress.XtraPrinting.ExportTarget.Pdf, SaveDialog.FileName)
 
@@ -340,6 +343,7 @@ Public Class frmWOCalendar
                 appProc.Start()
 
             Catch ex As Exception
+                MessageBox.Show(ex.Message, "Export Schedule", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         End If
 
