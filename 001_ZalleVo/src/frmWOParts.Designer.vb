@@ -161,7 +161,6 @@ Partial Class frmWOParts
         '
         'btnClose
         '
-        Me.btnClose.DialogResult = System.Windows.Forms.DialogResult.Cancel
         Me.btnClose.ImageIndex = 0
         Me.btnClose.ImageList = Me.LargeImages
         Me.btnClose.Location = New System.Drawing.Point(507, 352)

@@ -10,7 +10,7 @@ Public Class frmWOParts
     Private EquipID As Integer
     ''' <summary>
     ''' Set by adding, removing or editing quantities. Cleared only by a successful SaveChanges or
-    ''' the navigator CancelEdit button.
+    ''' the navigator CancelEdit button when no other changes are pending.
     ''' </summary>
     Private HasChanges As Boolean = False
 
@@ -124,7 +124,7 @@ Public Class frmWOParts
 
         ElseIf e.Button.ButtonType = DevExpress.XtraEditors.NavigatorButtonType.CancelEdit Then
             ' Not marked Handled, so the navigator still runs its own cancel.
-            HasChanges = False
+            HasChanges = Me.SyraTia.WOParts.GetChanges() IsNot Nothing
             Exit Sub
         End If
     End Sub
@@ -144,11 +144,9 @@ Public Class frmWOParts
             HasChanges = False
         Catch ex As Exception
             Dim msg As String = ex.Message
-            ' Errors whose message mentions DeleteCommand are not shown. HasChanges stays True
+            ' Every error is shown. HasChanges stays True
             ' after any failure.
-            If InStr(msg, "DeleteCommand") < 1 Then
-                MessageBox.Show(ex.Message, "Update Record Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
-            End If
+            MessageBox.Show(msg, "Update Record Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
 
         End Try
     End Sub
@@ -163,6 +161,7 @@ Public Class frmWOParts
         Dim UID As Integer
         Dim Msg As String
 
+        If bsWOParts.Current Is Nothing Then Exit Sub
         HasChanges = True
         Dim Rec As DataRowView = bsWOParts.Current
         UID = Rec.Item("UniqueID")
@@ -235,6 +234,7 @@ Public Class frmWOParts
                 ' No inventory row for this PartCnt returns False and changes nothing.
                 If Not reader.HasRows Then
                     reader.Close()
+                    connection.Close()
                     Exit Function
                 End If
                 reader.Read()
@@ -246,10 +246,13 @@ Public Class frmWOParts
                 Cnt = OhHand - PartsUsed
             Catch ex As Exception
                 MessageBox.Show(ex.Message, "Update Inventory Error (Read)", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                reader.Close()
+                connection.Close()
                 Exit Function
             End Try
 
             reader.Close()
+            connection.Close()
             'Now get the rest of the record for this part number
             'so we can update and save it
             '
@@ -306,6 +309,7 @@ Public Class frmWOParts
         Dim Ans As DialogResult
         Dim modMvt As smcModules.clsModules
         Dim Desc As String = ""
+        Dim Deducted As Boolean
 
         If bsWOParts.Count < 1 Then
             Exit Sub
@@ -323,6 +327,7 @@ Public Class frmWOParts
                 Msg &= "Are you sure you want to update the inventory levels again on this same item?"
 
                 If Not IsDBNull(Rec.Item("QtyUsed")) Then
+                    Deducted = False
                     If Rec.Item("CheckedOut") = True Then
                         Beep()
                         Ans = MessageBox.Show(Msg, "WARNING", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Warning)
@@ -333,17 +338,22 @@ Public Class frmWOParts
                         ElseIf Ans = DialogResult.Yes Then
                             ' CheckedOut takes the result, so a failed deduction clears the flag.
                             ' The flag reaches the database only through SaveChanges.
-                            Rec.Item("CheckedOut") = UpdateInventory(Rec.Item("QtyUsed"), Rec.Item("PartID"))
+                            Deducted = UpdateInventory(Rec.Item("QtyUsed"), Rec.Item("PartID"))
+                            Rec.Item("CheckedOut") = Deducted
+                            HasChanges = True
                         End If
                     Else
-                        Rec.Item("CheckedOut") = UpdateInventory(Rec.Item("QtyUsed"), Rec.Item("PartID"))
+                        Deducted = UpdateInventory(Rec.Item("QtyUsed"), Rec.Item("PartID"))
+                        Rec.Item("CheckedOut") = Deducted
+                        HasChanges = True
 
                     End If
-                    ' The movement is logged for every row with a non-null QtyUsed, whatever the
-                    ' answer or the result of the deduction.
-                    modMvt = New smcModules.clsModules
-                    modMvt.PartsMovement(connMain, Rec.Item("PartID"), "Work Order Usage", Rec.Item("QtyUsed"), "", "", "")
-                    modMvt = Nothing
+                    ' The movement is logged only for rows whose deduction succeeded.
+                    If Deducted Then
+                        modMvt = New smcModules.clsModules
+                        modMvt.PartsMovement(connMain, Rec.Item("PartID"), "Work Order Usage", Rec.Item("QtyUsed"), "", "", "")
+                        modMvt = Nothing
+                    End If
                 End If
                 If i < bsWOParts.Count Then
                     bsWOParts.MoveNext()
@@ -402,7 +412,7 @@ Public Class frmWOParts
     End Sub
 
     ''' <summary>
-    ''' btnClose has DialogResult set to Cancel. Hide is reached only when HasChanges is True.
+    ''' Cancel, or a save that fails, keeps the dialog open; otherwise it closes with Cancel.
     ''' </summary>
     Private Sub btnClose_Click(sender As Object, e As EventArgs) Handles btnClose.Click
         If HasChanges Then
@@ -410,11 +420,13 @@ Public Class frmWOParts
             result = MessageBox.Show("You have unsave changes. Do you want save changes before closing", "Unsaved Information", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question)
             If result = DialogResult.Yes Then
                 btnSave.PerformClick()
+                If HasChanges Then Exit Sub
             ElseIf result = DialogResult.Cancel Then
                 Exit Sub
             End If
             Me.Hide()
         End If
+        Me.DialogResult = DialogResult.Cancel
     End Sub
 
     Private Sub spinQtyNeed_Click(sender As Object, e As EventArgs) Handles spinQtyNeed.Click
