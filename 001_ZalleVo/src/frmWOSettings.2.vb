@@ -39,9 +39,12 @@ Partial Public Class frmWOSettings
 
     End Sub
     Private Sub frmWOSettings_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
-        ' This fill has no handler of its own, so an exception here escapes the Load handler.
-        ' RefreshData and the time lists are then never reached.
-        taMainSettings.Fill(Me.MCMainDataSet.MainSettings)
+        ' A failed fill is only reported, so RefreshData and the time lists are still reached.
+        Try
+            taMainSettings.Fill(Me.MCMainDataSet.MainSettings)
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "frmWOSettings_Load", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End Try
         RefreshData()
         ' The 30 is the step in minutes, so the start and end lists both offer half-hour entries.
         FillComboTimes(cboStart, 30)
