@@ -222,7 +222,7 @@ Partial Public Class frmWOWizard
 
         ' Assets can only be linked to a saved order. A null or negative UniqueID means the row is
         ' not saved yet. Answering Yes saves and carries on; No or Cancel leaves without changes.
-        If IsDBNull(crntWork("UniqueID")) Or crntWork("UniqueID") < 0 Then
+        If IsDBNull(crntWork("UniqueID")) OrElse crntWork("UniqueID") < 0 Then
             myresult = MessageBox.Show("The current work order must be saved to add assets. Save the work order now?", "Add Equipment", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Information)
 
             If myresult = Windows.Forms.DialogResult.Yes Then
@@ -294,8 +294,10 @@ Partial Public Class frmWOWizard
             If InStr(myerror, "currency") > 0 Then
                 Try
                     'Troubleshoot problem and fix
-                    Me.SyraTia.WOAssets.Merge(SyraTia.WOAssets)
-                    bsWorkOrders.EndEdit()
+                    Dim freshAssets As DataTable = Me.SyraTia.WOAssets.Clone()
+                    taWOAssets.Fill(freshAssets)
+                    Me.SyraTia.WOAssets.Merge(freshAssets, True)
+                    bsWOAssets.EndEdit()
                     taWOAssets.Update(SyraTia.WOAssets)
 
                 Catch myerror3 As Exception
