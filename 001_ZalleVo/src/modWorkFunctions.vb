@@ -28,7 +28,7 @@ Module modWorkFunctions
     ''' <summary>
     ''' Filled by GetTaskTypes at indexes 0 to 11 and read by HistoryString through WOType.
     ''' </summary>
-    Public TaskType() As String
+    Public TaskType(11) As String
 #Region "Lookups"
     ''' <summary>
     ''' FreqIndex is zero-based, and Choose returns Nothing for any index outside 0 to 15. Stored
@@ -161,6 +161,8 @@ Module modWorkFunctions
             Connect.Close()
         Catch myerror As Exception
             MessageBox.Show(myerror.Message, "Get Task Types (Read)", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            Connect.Close()
         End Try
     End Sub
 
@@ -288,6 +290,7 @@ Module modWorkFunctions
         Try
             If Not myReader.HasRows Then
                 myReader.Close()
+                ConnectW.Close()
                 NewTaskID = "Error-Read"
                 Exit Function
             End If
@@ -317,6 +320,8 @@ Module modWorkFunctions
         Catch myerror As Exception
             NewTaskID = "Error-Read"
             MessageBox.Show(myerror.Message, "New Task ID_New (Read)", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            myReader.Close()
+            ConnectW.Close()
             Exit Function
         End Try
         myReader.Close()
@@ -345,9 +350,9 @@ Module modWorkFunctions
 
             Dim bltw As New OleDb.OleDbCommandBuilder(adpwo)
             adpwo.UpdateCommand = bltw.GetUpdateCommand()
-            ' With ContinueUpdateOnError set, a row that fails to save gets a row error instead of
-            ' throwing. "Error-Save" therefore only covers exceptions outside the row update.
-            adpwo.ContinueUpdateOnError = True
+            ' With ContinueUpdateOnError cleared, a row that fails to save throws, so the catch
+            ' returns "Error-Save".
+            adpwo.ContinueUpdateOnError = False
             adpwo.Update(setDS, "WOSettings")
             setDS.AcceptChanges()
         Catch myerror As Exception
@@ -934,6 +939,7 @@ Module modWorkFunctions
             MessageBox.Show(myerror.Message, "Get Employee Name and Pay", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
         myReader.Close()
+        Connect.Close()
 
     End Sub
     ''' <summary>
@@ -1135,8 +1141,8 @@ Module modWorkFunctions
     End Function
 #Region "Work History"
     ''' <summary>
-    ''' Calls SaveToHistory, with AllAssets False, once for every WOAssets row of the work order
-    ''' that has an AssetID.
+    ''' Calls SaveToHistory once, with AllAssets True, when any WOAssets row of the work order
+    ''' has an AssetID.
     ''' </summary>
     Public Function SaveALLToHistory(ByVal WorkID As Integer, Optional ByVal HideFeedback As Boolean = False) As Boolean
         SaveALLToHistory = False
@@ -1157,7 +1163,8 @@ Module modWorkFunctions
         If myReader.HasRows Then
             Do While myReader.Read()
                 If Not IsDBNull(myReader.Item("AssetID")) Then
-                    SaveToHistory(WorkID, False)
+                    SaveALLToHistory = SaveToHistory(WorkID, HideFeedback, True)
+                    Exit Do
                 End If
             Loop
         End If
@@ -1191,7 +1198,7 @@ Module modWorkFunctions
         myReader = myCommand.ExecuteReader
         If myReader.HasRows Then
             myReader.Read()
-        Else : myReader.Close() : Exit Sub
+        Else : myReader.Close() : Connect.Close() : Exit Sub
         End If
         If Not IsDBNull(myReader.Item("AssetID")) Then
             If myReader.HasRows Then
@@ -1265,6 +1272,7 @@ Module modWorkFunctions
             End If
         End If
         myReader.Close()
+        Connect.Close()
     End Sub
 
     ''' <summary>
@@ -1335,6 +1343,8 @@ Module modWorkFunctions
                     Catch myerror As Exception
                         MessageBox.Show(myerror.Message, "Save To History", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                         SaveToHistory = False
+                        myReader.Close()
+                        Connect.Close()
                         Exit Function
                     End Try
 

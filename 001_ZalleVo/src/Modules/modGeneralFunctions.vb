@@ -24,14 +24,13 @@ Namespace Global.MainModule
 
         ''' <summary>
         ''' Loads the Maintenance Coordinator settings at start-up: the connection strings, the
-        ''' task-type array that GetTaskTypes fills, the dictionary path and the user's UserUID.
+        ''' dictionary path and the user's UserUID.
         ''' </summary>
         Public Sub GetMCSet()
             connWork = ZalleVo.My.Settings.MCWorkConnectionString
             connMain = ZalleVo.My.Settings.MCMainConnectionString
             ' The reports of the print part read its own settings, so they take these connections.
             Call New smcPrintWO.printWO().UseConnections(connMain, connWork)
-            ReDim ZalleVo.modWorkFunctions.TaskType(11)
             ZalleVo.modWorkFunctions.DicPath = GetSetting(AppName, "Settings", "DicPath", AppPath())
             Try
                 Using conn As New OleDb.OleDbConnection(connMain)
