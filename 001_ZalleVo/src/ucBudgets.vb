@@ -46,8 +46,7 @@ Partial Public Class ucBudgets
             drv("BudYear") = frmNewBudget.cboAccountingYears.Text
             drv("BudCat") = frmNewBudget.txtCategory.Text
 
-            Call Update_Record()
-            MessageBox.Show("The " + drv("BudCat") + " budget was created.", "New Budget", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            If Update_Record() Then MessageBox.Show("The " + drv("BudCat") + " budget was created.", "New Budget", MessageBoxButtons.OK, MessageBoxIcon.Information)
 
         End If
         ' Disposing the default form instance gives a fresh dialog the next time it is opened.
@@ -64,7 +63,7 @@ Partial Public Class ucBudgets
         answer = MessageBox.Show("Do you want to save any recent changes before exiting?", "Exit Budgets", _
                 MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question)
         If answer = Windows.Forms.DialogResult.Yes Then
-            Call Update_Record()
+            If Not Update_Record() Then Exit Sub
         ElseIf answer = Windows.Forms.DialogResult.Cancel Then
             Exit Sub
         End If
@@ -82,10 +81,12 @@ Partial Public Class ucBudgets
             Me.bsBudgets.EndEdit()
             taBudgets.Update(Me.MCMainDataSet.Budgets)
             Cursor = Cursors.Default
+            Return True
 
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Update Record Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Cursor = Cursors.Default
+            Return False
 
         Finally
             Cursor = Cursors.Default
@@ -187,7 +188,7 @@ Partial Public Class ucBudgets
 
         ' OLE DB binds ? markers by position, not name, so the parameters must be added as
         ' category, start date, end date.
-        sSQL = " AND CompletionDate >= ? AND CompletionDate <= ? ORDER BY CompletionDate"
+        sSQL = " AND CompletionDate >= ? AND CompletionDate < ? ORDER BY CompletionDate"
         ' BudType 0 means accounts and any other value means projects, the same split the type box
         ' shows.
         If drv("BudType") = 0 Then
@@ -208,8 +209,9 @@ Partial Public Class ucBudgets
         cmd = New OleDbCommand(sSQL, cnn)
         cmd.Parameters.AddWithValue("@Category", drv("BudCat").ToString())
         cmd.Parameters.AddWithValue("@StartDate", Date.Parse(sInitialMonth, Globalization.CultureInfo.InvariantCulture))
-        cmd.Parameters.AddWithValue("@EndDate", Date.Parse(sFinalMonth, Globalization.CultureInfo.InvariantCulture))
+        cmd.Parameters.AddWithValue("@EndDate", Date.Parse(sFinalMonth, Globalization.CultureInfo.InvariantCulture).AddDays(1))
 
+        Try
         rdr = cmd.ExecuteReader()
 
         If rdr.HasRows Then
@@ -233,8 +235,10 @@ Partial Public Class ucBudgets
             MessageBox.Show("There were no completed work orders found in the selected budget year.", "Get Actual Costs", MessageBoxButtons.OK, MessageBoxIcon.Information)
         End If
 
-        rdr.Close()
-        cnn.Close()
+        Finally
+            If rdr IsNot Nothing Then rdr.Close()
+            cnn.Close()
+        End Try
 
         ' The # digits drop leading zeros, so 0 shows as ".00" and 1234.5 as "1234.50".
         txtAct_JAN.Text = Format$(WOCost(1), "##########.00")
