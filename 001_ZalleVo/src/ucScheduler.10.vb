@@ -60,14 +60,17 @@ Partial Public Class ucScheduler
         Cursor = Cursors.WaitCursor
         ' Each row's UniqueID is passed to both delete calls, and x counts the rows read, so the
         ' message reports that count.
-        Do While da.Read
-            x = x + 1
-            oleDeleteWorkOrder(CInt(da.Item("UniqueID")))
-            oleDeleteRecs(WOConnect, "WorkOrders", "UniqueID", da.Item("UniqueID"))
-        Loop
-        Cursor = Cursors.Default
-        da.Close()
-        cnt.Close()
+        Try
+            Do While da.Read
+                x = x + 1
+                oleDeleteWorkOrder(CInt(da.Item("UniqueID")))
+                oleDeleteRecs(WOConnect, "WorkOrders", "UniqueID", da.Item("UniqueID"))
+            Loop
+        Finally
+            Cursor = Cursors.Default
+            da.Close()
+            cnt.Close()
+        End Try
         ' /* Display the results of how many work orders were purged.
         RefreshData()
         msg = x.ToString & " work orders were removed from the database." & vbCrLf & vbCrLf & "A compact and repair operation will help to regain database space."
