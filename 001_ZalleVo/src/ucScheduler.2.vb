@@ -24,7 +24,7 @@ Partial Public Class ucScheduler
     Private WOCopy(20) As String  'Saves previously entered field values for new entry
     Private TimerTicks As Integer = 0 'counts autosave time
     Private FormIsLoading As Boolean = True
-    Private GridSaveFile As String = "C:\Maintenance Coordinator ACC\SchedulerGrid.xml)"
+    Private GridSaveFile As String = "C:\Maintenance Coordinator ACC\SchedulerGrid.xml"
 #End Region
 
     Private regKey As String = "Maintenance Coordinator\Incidents\Layouts\MainLayout"
