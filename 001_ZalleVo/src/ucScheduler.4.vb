@@ -41,8 +41,7 @@ Partial Public Class ucScheduler
         Try
             taWOInstructions.Fill(Me.SyraTia.WOInstructions)
         Catch ex As Exception
-            sConnect = ex.Message & sConnect
-            MessageBox.Show(sConnect, "Load WO Instructions (ACC)", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            MessageBox.Show(ex.Message & sConnect, "Load WO Instructions (ACC)", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
         Try
@@ -289,6 +288,8 @@ Partial Public Class ucScheduler
             Else
                 txtInstructions.Text = rView.Item("Comments1")
             End If
+        Else
+            txtInstructions.Text = ""
         End If
 
         rbAddToCurrent.Enabled = False
@@ -458,6 +459,8 @@ Partial Public Class ucScheduler
                 sError = ex.Message
                 MessageBox.Show(sError, "Add Attachment Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
+        Else
+            bsWOAttach.CancelEdit()
         End If
 
         dialog = Nothing
@@ -470,6 +473,7 @@ Partial Public Class ucScheduler
         End If
 
         Dim rView As DataRowView = CType(bsWOAttach.Current, DataRowView)
+        Dim attachRow As DataRow = rView.Row
         Dim sMsg As String
         Dim sPath As String
         Dim attachID As Integer
@@ -492,6 +496,7 @@ Partial Public Class ucScheduler
                 ' second. This happens only after the user answers Yes.
                 bsWOAttach.RemoveCurrent()
                 WOData.DeleteAttachment(attachID)
+                attachRow.AcceptChanges()
             End If
 
         Catch ex As Exception
