@@ -337,9 +337,14 @@ Partial Public Class ucScheduler
         Command.Parameters.AddWithValue("GroupID", RecUid)
         Dim Ds As Stubs.OleDb.OleDbDataReader
 
-        ' ExecuteReader runs outside the Try, so a query failure is not caught by the handler
-        ' below.
-        Ds = Command.ExecuteReader
+        ' A query failure closes the connection and leaves the work order row untouched.
+        Try
+            Ds = Command.ExecuteReader
+        Catch ex As Exception
+            NewCon.Close()
+            MessageBox.Show(ex.Message, "Get PM Group Schedule", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Exit Sub
+        End Try
         Try
             ' This early exit closes the reader and connection itself because the closing lines at
             ' the end are skipped.
@@ -387,6 +392,7 @@ Partial Public Class ucScheduler
     End Sub
     Private Sub btnSelectAudit_Click(sender As Object, e As EventArgs) Handles btnSelectAudit.Click
         If Not CurRecord Or MeReadOnly Then Exit Sub
+        If Not Rt_Edit Then NotAllowed() : Exit Sub
 
         Dim RecUid As Integer
         frmAuditGroups.LoadandConnect(True, MeReadOnly)
