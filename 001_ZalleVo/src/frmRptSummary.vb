@@ -12,15 +12,16 @@ Public Class frmRptSummary
 
     ''' <summary>
     ''' The title picks the starting grouping and date: equipment reports group by asset, location
-    ''' reports by location, cost and completion reports go by completion dates. ShowPrintOptions
-    ''' shows the instructions and delays choices of the main summary.
+    ''' reports by location, cost and completion reports go by completion dates, projected costs by
+    ''' the start dates of open orders. ShowPrintOptions shows the instructions and delays choices of
+    ''' the main summary.
     ''' </summary>
     Public Sub LoadandConnect(ByVal DialogTitle As String, ByVal ShowPrintOptions As Boolean)
         Me.Text = DialogTitle
         ckInstructions.Visible = ShowPrintOptions
         ckDelays.Visible = ShowPrintOptions
 
-        cboStatus.SelectedIndex = 0
+        cboStatus.SelectedIndex = If(InStr(DialogTitle, "Projected") > 0, 1, 0)
         If InStr(DialogTitle, "Equipment") > 0 Then
             cboOrderBy.EditValue = "Equipment"
         ElseIf InStr(DialogTitle, "Locations") > 0 Then
@@ -28,7 +29,7 @@ Public Class frmRptSummary
         Else
             cboOrderBy.EditValue = "Months"
         End If
-        If InStr(DialogTitle, "Costs") > 0 Or InStr(DialogTitle, "Completion") > 0 Then
+        If (InStr(DialogTitle, "Costs") > 0 And InStr(DialogTitle, "Projected") = 0) Or InStr(DialogTitle, "Completion") > 0 Then
             cboDateTypes.EditValue = "Completion Dates"
         Else
             cboDateTypes.EditValue = "Start Dates"

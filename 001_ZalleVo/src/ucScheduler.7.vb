@@ -339,11 +339,11 @@ gotError:
         ' pressed. A ranged query keeps only orders that start and end inside the range.
         If frmDateRange.ckUseAllDates.Checked = True Then
             Sql = "SELECT * FROM WorkOrders ORDER BY StartDate"
-        Else
-            dateStart = Format(frmDateRange.dateStart.EditValue, "MM/dd/yy")
-            dateEnd = Format(frmDateRange.dateEnd.EditValue, "MM/dd/yy")
-            Sql = "SELECT * FROM WorkOrders WHERE StartDate >= #" & dateStart.ToShortDateString & "# "
-            Sql = Sql & "AND EndDate <= #" & dateEnd.ToShortDateString & "# ORDER BY StartDate"
+        ElseIf frmDateRange.DialogResult = Windows.Forms.DialogResult.OK Then
+            dateStart = CDate(frmDateRange.dateStart.EditValue).Date
+            dateEnd = CDate(frmDateRange.dateEnd.EditValue).Date
+            Sql = "SELECT * FROM WorkOrders WHERE StartDate >= #" & dateStart.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "# "
+            Sql = Sql & "AND EndDate <= #" & dateEnd.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "# ORDER BY StartDate"
         End If
         If frmDateRange.DialogResult = Windows.Forms.DialogResult.OK Then
             Cursor = Cursors.WaitCursor
@@ -429,7 +429,7 @@ gotError:
     End Sub
 
     Private Sub rbRptPastDue_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles rbRptPastDue.ItemClick
-        Dim tDate As String = Format(Now, "MM/dd/yyyy")
+        Dim tDate As String = Now.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture)
         ' Past due means the end date is strictly before today and the status is below the
         ' completed code.
         Dim Sql As String = "SELECT * FROM WorkOrders WHERE EndDate < #" & tDate & "# AND Status < 9 ORDER BY EndDate"
@@ -453,7 +453,7 @@ gotError:
         If lookups.ShowAssets(MainConnect(), True, True, "") = vbOK Then
             recUID = lookups.recUID
             aName = lookups.recDescription
-            Sql = "SELECT * FROM WorkOrders WHERE AssetID = '" & recUID.ToString & "'"
+            Sql = "SELECT * FROM WorkOrders WHERE AssetID = " & recUID.ToString & " AND Status < 9"
             Sql = Sql & " ORDER BY StartDate"
             Cursor = Cursors.WaitCursor
             rptMainWOSummary(Sql, "Open Work Orders for " & Trim(aName), False, False)
@@ -495,8 +495,8 @@ gotError:
         If frmRptSummary.ShowDialog() = Windows.Forms.DialogResult.OK Then
             Dim Group As String, Sql As String
             Cursor = Cursors.WaitCursor
-            Sql = "SELECT * FROM WorkOrders ORDER BY StartDate"
-            Group = "Months"
+            Sql = frmRptSummary.FullSql
+            Group = frmRptSummary.GroupBy
             rptWOProjectedCosts(Sql, Group, "Work Orders Projected Costs Report")
             Cursor = Cursors.Default
         End If
