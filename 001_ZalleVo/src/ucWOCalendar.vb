@@ -57,11 +57,18 @@ Public Class ucWOCalendar
             ' Appointments were already cleared above, so a failed connection leaves the calendar
             ' empty.
             MessageBox.Show(ex.Message, "Load Appointments", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            OleDbConn.Dispose()
             Return
         End Try
         Dim oleDbCmnd As New OleDb.OleDbCommand(strSql, OleDbConn)
 
-        Dim rs As OleDb.OleDbDataReader = oleDbCmnd.ExecuteReader
+        Dim rs As OleDb.OleDbDataReader = Nothing
+        Try
+            rs = oleDbCmnd.ExecuteReader
+        Catch ex As Exception
+            OleDbConn.Close()
+            Throw
+        End Try
         Dim txt As String = ""
 
         If rs.HasRows Then
@@ -119,6 +126,8 @@ Public Class ucWOCalendar
 
             Loop
         End If
+        rs.Close()
+        OleDbConn.Close()
 
         ' All three filter buttons are reset first so that only the one matching cal_ViewOption
         ' shows as pressed.
@@ -421,12 +430,12 @@ Public Class ucWOCalendar
                 ' View the pdf.
                 Dim process As New System.Diagnostics.Process()
                 ' The exported file is opened with whatever program the system associates with
-                ' .pdf files; an error while exporting or opening it is not reported.
+                ' .pdf files; an error while exporting or opening it is shown in a message.
                 process.StartInfo.FileName = SaveDialog.FileName
                 process.Start()
 
             Catch ex As Exception
-
+                MessageBox.Show(ex.Message, "Export Schedule", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         End If
 
