@@ -233,17 +233,17 @@ ErrorHandler:
 
         Select Case cboDatesFilter.SelectedIndex
             Case -1, 0
-                ' The 7-day cutoff goes through a date-only string, so it falls at midnight. The
+                ' The 7-day cutoff is a date only, so it falls at midnight. The
                 ' 14- and 28-day cutoffs keep the current time of day; at 3 PM, the 14-day cutoff
                 ' is 3 PM on that day.
-                dteEntered = CDate(Format(DateAdd(DateInterval.Day, -7, Now), "MM/dd/yyyy"))
-                strDateFilter = "RecDate >= #" & dteEntered & "#"
+                dteEntered = DateAdd(DateInterval.Day, -7, Today)
+                strDateFilter = "RecDate >= #" & dteEntered.ToString(Globalization.CultureInfo.InvariantCulture) & "#"
             Case 1
                 dteEntered = DateAdd(DateInterval.Day, -14, Now)
-                strDateFilter = "RecDate >= #" & dteEntered.ToString & "#"
+                strDateFilter = "RecDate >= #" & dteEntered.ToString(Globalization.CultureInfo.InvariantCulture) & "#"
             Case 2
                 dteEntered = DateAdd(DateInterval.Day, -28, Now)
-                strDateFilter = "RecDate >= #" & dteEntered.ToString & "#"
+                strDateFilter = "RecDate >= #" & dteEntered.ToString(Globalization.CultureInfo.InvariantCulture) & "#"
             Case Else
                 strDateFilter = ""
         End Select
@@ -349,8 +349,8 @@ ErrorHandler:
         If ckAllDates.Checked = False Then
             ' The dates are written month first inside # delimiters, the form the database reads
             ' as a date literal.
-            dteStart = Format(dateStart.EditValue, "MM/dd/yyyy")
-            dteEnd = Format(dateEnd.EditValue, "MM/dd/yyyy")
+            dteStart = CDate(dateStart.EditValue).ToString("MM/dd/yyyy", Globalization.CultureInfo.InvariantCulture)
+            dteEnd = CDate(dateEnd.EditValue).ToString("MM/dd/yyyy", Globalization.CultureInfo.InvariantCulture)
             strTCSQL &= String.Format("AND RecDate >= #{0}# AND RecDate <= #{1}# ", dteStart, dteEnd)
         End If
 

@@ -602,9 +602,9 @@ L0:
         If TaskID < 0 Then Exit Function
 
         daysBetwween = DateDiff(DateInterval.Day, rdr("StartDate"), rdr("EndDate"))
-        ' Format produces text that converts back to today's date with no time of day. The
+        ' Today has no time of day. The
         ' two-year date below keeps the current time.
-        stDate = Format(Now, "MM/dd/yyyy")
+        stDate = Today
         stTime = Now
         newEndDate = DateAdd(DateInterval.Day, daysBetwween, stDate)
         If MeterNotSatisfied Then
@@ -800,7 +800,7 @@ L0:
         On Error GoTo L0
 
         WorkCon = New OleDbConnection(connWork)
-        MyYear = genDate.ToString
+        MyYear = genDate.ToString(Globalization.CultureInfo.InvariantCulture)
         Regen = False
         strMsg = ""
         isRecurring = False
@@ -1149,7 +1149,7 @@ L0:
                 End If
 
                 'Code checks and updates the dates when they are to far off
-                Dim testDate As Date = Format(Now, "MM/dd/yyyy")
+                Dim testDate As Date = Today
                 If Not IsDBNull(WorkDR("StartDate")) And Not IsDBNull(WorkDR("NextMeter")) Then
                     If WorkDR("StartDate") >= testDate And WorkDR("MeterValue") >= WorkDR("NextMeter") Then
                         If UpdateMeterDates(WorkDR("UniqueID"), WorkDR) Then
@@ -1335,7 +1335,7 @@ L0:
         Dim WorkDR As OleDbDataReader
         Dim LineOK As Boolean = True
 
-        strGenDate = Format(genDate, "MM/dd/yyyy")
+        strGenDate = genDate.ToString("MM/dd/yyyy", Globalization.CultureInfo.InvariantCulture)
 
         'Get next criteria
         qryString = "SELECT * FROM PM_Groups WHERE (StartDate < #" &
@@ -1822,7 +1822,7 @@ L0:
         Dim cmdText As String
         Dim strDays As String = Format(cStartDate, "MM/dd/yy")
         cmdText = "SELECT Subject, StartDate, TaskID, AssetID FROM WorkOrders " &
-                  "WHERE StartDate = #" & cStartDate & "# AND "
+                  "WHERE StartDate = #" & cStartDate.ToString(Globalization.CultureInfo.InvariantCulture) & "# AND "
         If Trim(AssetUID) = "" Then
             cmdText &= "Subject = ? ORDER BY StartDate"
         Else

@@ -182,7 +182,7 @@ Partial Public Class ucScheduler
     Public Sub DefaultFilter()
         Dim lastDate As Date = DateAdd(DateInterval.Day, setDaysInAdvance, Today)
         bsWorkOrders.RemoveSort()
-        FilterWorkOrders("Status < " & WOStatusDone.ToString & " AND StartDate <= #" & Format(lastDate, "MM/dd/yyyy") & "#")
+        FilterWorkOrders("Status < " & WOStatusDone.ToString & " AND StartDate <= #" & lastDate.ToString("MM/dd/yyyy", Globalization.CultureInfo.InvariantCulture) & "#")
     End Sub
 
     Public Sub ShowRequestsOnly()
@@ -218,7 +218,7 @@ Partial Public Class ucScheduler
     End Sub
 
     Private Sub rbFilterPastDue_ItemClick(sender As Object, e As ItemClickEventArgs) Handles rbFilterPastDue.ItemClick
-        FilterWorkOrders("EndDate < #" & Format(Today, "MM/dd/yyyy") & "# AND Status < " & WOStatusDone.ToString)
+        FilterWorkOrders("EndDate < #" & Today.ToString("MM/dd/yyyy", Globalization.CultureInfo.InvariantCulture) & "# AND Status < " & WOStatusDone.ToString)
     End Sub
 
     Private Sub rbAllOpen_ItemClick(sender As Object, e As ItemClickEventArgs) Handles rbAllOpen.ItemClick
@@ -384,8 +384,8 @@ Partial Public Class ucScheduler
     End Sub
 
     Private Sub rbGenerateToday_ItemClick(sender As Object, e As ItemClickEventArgs) Handles rbGenerateToday.ItemClick
-        Dim tDate As String = Format(Today, "MM/dd/yyyy")
-        ShowGeneratedWO("StartDate >= #" & tDate & "# AND StartDate < #" & Format(Today.AddDays(1), "MM/dd/yyyy") & "#")
+        Dim tDate As String = Today.ToString("MM/dd/yyyy", Globalization.CultureInfo.InvariantCulture)
+        ShowGeneratedWO("StartDate >= #" & tDate & "# AND StartDate < #" & Today.AddDays(1).ToString("MM/dd/yyyy", Globalization.CultureInfo.InvariantCulture) & "#")
     End Sub
 
     Private Sub rbGenerateDates_ItemClick(sender As Object, e As ItemClickEventArgs) Handles rbGenerateDates.ItemClick
@@ -395,7 +395,7 @@ Partial Public Class ucScheduler
                 ShowGeneratedWO("")
             Else
                 Dim endDay As Date = CDate(frmDateRange.dateEnd.EditValue).Date.AddDays(1)
-                ShowGeneratedWO("StartDate >= #" & Format(CDate(frmDateRange.dateStart.EditValue), "MM/dd/yyyy") & "# AND StartDate < #" & Format(endDay, "MM/dd/yyyy") & "#")
+                ShowGeneratedWO("StartDate >= #" & CDate(frmDateRange.dateStart.EditValue).ToString("MM/dd/yyyy", Globalization.CultureInfo.InvariantCulture) & "# AND StartDate < #" & endDay.ToString("MM/dd/yyyy", Globalization.CultureInfo.InvariantCulture) & "#")
             End If
         End If
         frmDateRange.Dispose()
@@ -526,7 +526,7 @@ Partial Public Class ucScheduler
         Dim active As String = "Status > 0 AND Status < 9 AND Status <> " & WOStatusOnHold.ToString
         Dim cReqs As Integer = tbl.Select("Status = " & WOStatusRequest.ToString).Length
         Dim cHold As Integer = tbl.Select("Status = " & WOStatusOnHold.ToString).Length
-        Dim cLate As Integer = tbl.Select(active & " AND EndDate < #" & Format(Today, "MM/dd/yyyy") & "#").Length
+        Dim cLate As Integer = tbl.Select(active & " AND EndDate < #" & Today.ToString("MM/dd/yyyy", Globalization.CultureInfo.InvariantCulture) & "#").Length
         Dim cOpen As Integer = tbl.Select(active).Length - cLate
 
         frmScheduler.CreateChart(cReqs, cOpen, cLate, cHold)

@@ -200,7 +200,7 @@ Partial Public Class ucScheduler
         End If
         Dim lastDate As String = GetSetting("Maintenance Coordinator", "Over Due", "LastCheck", "None")
         Dim curDate As String
-        curDate = Format(Now, "MM/dd/yyyy")
+        curDate = Now.ToString("MM/dd/yyyy", Globalization.CultureInfo.InvariantCulture)
         ' A second call on the same day returns without changing the filter.
         If lastDate = curDate Then Exit Sub
         ' The day is stamped before the query runs, so a failed or empty query still counts as
@@ -398,7 +398,7 @@ Partial Public Class ucScheduler
         ' The window is 30 days back from the current time, time of day included. The comparison
         ' is strict, so a completion exactly at the cutoff is left out.
         Dim cutoff As Date = DateAdd(DateInterval.Day, -30, Now)
-        Dim filterSet As String = "Status = 9 AND CompletionDate > #" & cutoff.ToString & "#"
+        Dim filterSet As String = "Status = 9 AND CompletionDate > #" & cutoff.ToString(Globalization.CultureInfo.InvariantCulture) & "#"
         FilterWorkOrders(filterSet)
     End Sub
 
@@ -528,9 +528,9 @@ Partial Public Class ucScheduler
         frmDateRange.LoadandConnect(True, 0, "Delete Date Range")
         If frmDateRange.ShowDialog = Windows.Forms.DialogResult.OK Then
             ' dvalue2 holds the start date and ddvalue1 the end date. They are passed in that
-            ' order as two-digit-year MM/dd/yy text.
-            dvalue2 = Format(frmDateRange.dateStart.EditValue, "MM/dd/yy")
-            ddvalue1 = Format(frmDateRange.dateEnd.EditValue, "MM/dd/yy")
+            ' order as short date text.
+            dvalue2 = FormatDateTime(frmDateRange.dateStart.EditValue, DateFormat.ShortDate)
+            ddvalue1 = FormatDateTime(frmDateRange.dateEnd.EditValue, DateFormat.ShortDate)
 
             msg = "Do you really want to delete all records between " & FormatDateTime(dvalue2, DateFormat.ShortDate)
             msg = msg & " and " & FormatDateTime(ddvalue1, DateFormat.ShortDate) & "?"

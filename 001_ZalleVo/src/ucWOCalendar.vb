@@ -39,8 +39,8 @@ Public Class ucWOCalendar
         Dim curOutDate As Date = DateAdd(DateInterval.Day, 90, Now())
 
         ' The dates go into # literals in the SQL, so month comes before day.
-        Dim StartDateF As String = Format(curIntDate, "MM/dd/yy")
-        Dim EndDateF As String = Format(curOutDate, "MM/dd/yy")
+        Dim StartDateF As String = curIntDate.ToString("MM/dd/yy", Globalization.CultureInfo.InvariantCulture)
+        Dim EndDateF As String = curOutDate.ToString("MM/dd/yy", Globalization.CultureInfo.InvariantCulture)
 
         ' With no query given, only work orders from 150 days back to 90 days ahead are loaded, a
         ' window of 240 days around today.
