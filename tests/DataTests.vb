@@ -60,6 +60,17 @@ Public Class DataTests
     End Sub
 
     <Fact>
+    Public Sub SQLSave_ReportsAnOrderThatAnotherUserChangedMeanwhile()
+        Dim da As New Stubs.OleDb.OleDbDataAdapter("SELECT * FROM WorkOrders WHERE UniqueID = 27", WOData.WOConnect)
+        Dim ds As New DataSet
+        da.Fill(ds, "WorkOrders")
+        Scalar(WorkConn, "UPDATE WorkOrders SET Subject = 'Changed by another user' WHERE UniqueID = 27")
+        ds.Tables("WorkOrders").Rows(0)("Subject") = "Changed here"
+        Assert.False(WOData.SQLSave(ds, da, "WorkOrders"))
+        Assert.Equal(DataRowState.Modified, ds.Tables("WorkOrders").Rows(0).RowState)
+    End Sub
+
+    <Fact>
     Public Sub UpdateInstructions_SavesThroughTheCommandBuilder()
         modWorkFunctions.UpdateInstructions(1, "Check the belts.")
         Assert.Equal("Check the belts.", CStr(Scalar(WorkConn, "SELECT Instructions FROM Instructions WHERE InstructID = 1")))

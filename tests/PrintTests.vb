@@ -52,4 +52,21 @@ Public Class PrintTests
         Assert.Contains("V-belt A48", text)
     End Sub
 
+    <Fact>
+    Public Sub ProjectedCostsReport_TotalsTheCentsOfEveryGroup()
+        MainModule.GetMCSet()
+        Dim group = "Months"
+        Dim text = PreviewText(Sub() c1WOReports.rptWOProjectedCosts("SELECT * FROM WorkOrders WHERE CostTotal > 0 ORDER BY StartDate", group))
+        Assert.Contains("GRAND TOTAL: " & FormatCurrency(CDec(Scalar(WorkConn, "SELECT SUM(CostTotal) FROM WorkOrders")), 1), text)
+    End Sub
+
+    <Fact>
+    Public Sub MainSummary_ListsAnOrderThatHasNoStartTime()
+        MainModule.GetMCSet()
+        Dim newID = modWOGenerate.WONewCopy(True, Today.AddDays(60), Today.AddDays(61), 27)
+        Scalar(WorkConn, "UPDATE WorkOrders SET StartTime = NULL, EndTime = NULL WHERE UniqueID = ?", newID)
+        Dim text = PreviewText(Sub() c1WOReports.rptMainWOSummary("SELECT * FROM WorkOrders WHERE UniqueID = " & newID))
+        Assert.Contains(CStr(Scalar(WorkConn, "SELECT TaskID FROM WorkOrders WHERE UniqueID = ?", newID)), text)
+    End Sub
+
 End Class
