@@ -1,5 +1,5 @@
 ''' <summary>
-''' Record helpers named by c1WOReports.5.vb's Imports; nothing of it is used.
+''' Record helpers named by c1WOReports.Summaries.vb's Imports; nothing of it is used.
 ''' </summary>
 Module RecordFunctions
 

@@ -1,5 +1,5 @@
 ''' <summary>
-''' Windows API declarations named by c1WOReports.5.vb's Imports; nothing of it is used.
+''' Windows API declarations named by c1WOReports.Summaries.vb's Imports; nothing of it is used.
 ''' </summary>
 Module WindowsAPI
 

@@ -1,5 +1,5 @@
 ''' <summary>
-''' Sub-process helpers, aliased as subs by c1WOReports.4.vb; nothing of it is used.
+''' Sub-process helpers, aliased as subs by c1WOReports.CompletionAnalysis.vb; nothing of it is used.
 ''' </summary>
 Module modSubprocesses
 
