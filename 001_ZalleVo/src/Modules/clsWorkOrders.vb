@@ -1,5 +1,5 @@
 ''' <summary>
-''' Named by frmWOWizard.3.vb's Imports (with its WOFields); every work-order dialog the code
+''' Named by frmWOWizard.Editing.vb's Imports (with its WOFields); every work-order dialog the code
 ''' calls is smcWorkOrders.clsWorkOrders.
 ''' </summary>
 Public Class clsWorkOrders

@@ -1,5 +1,5 @@
 ''' <summary>
-''' Edit-control helpers of the forms (frmWOWizard.3.vb imports it).
+''' Edit-control helpers of the forms (frmWOWizard.Editing.vb imports it).
 ''' </summary>
 Module modEditControl
 
