@@ -1,5 +1,5 @@
 ''' <summary>
-''' Work-order helpers named by ucScheduler.5.vb's Imports; only the person codes are used.
+''' Work-order helpers named by ucScheduler.InstructionsGroups.vb's Imports; only the person codes are used.
 ''' </summary>
 Module WorkFunctions
 
