@@ -204,9 +204,6 @@ Partial Module c1WOReports
         rAreaT.Children.Add(RTableT)
         pDoc.Body.Children.Add(rAreaT)
 
-        readWO.Close()
-        cnWO.Close()
-
         Dim ptDoc As New SSTPreview.sstPreview
         ptDoc.ShowDocument(pDoc, 0, "")
         ptDoc = Nothing

@@ -159,8 +159,6 @@ Partial Friend Module c1WOReports
     fv = Nothing
 
     If Not IsNothing(ThispImage) Then ThispImage.Dispose()
-    rdr.Close()
-    Conn.Close()
     c1doc.Dispose()
     c1doc = Nothing
     Finally

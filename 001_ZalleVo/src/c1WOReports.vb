@@ -211,8 +211,6 @@ Partial Module c1WOReports
         rptArea.Children.Add(cTable)
         Doc.Body.Children.Add(rptArea)
 
-        dr2.Close()
-        cnString.Close()
         Finally
             If dr2 IsNot Nothing Then dr2.Close()
             cnString.Close()

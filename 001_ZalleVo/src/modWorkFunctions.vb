@@ -158,7 +158,6 @@ Module modWorkFunctions
                 setWOOpts = CStr(myReader.Item("WOOpts"))
             End If
             myReader.Close()
-            Connect.Close()
         Catch myerror As Exception
             MessageBox.Show(myerror.Message, "Get Task Types (Read)", MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally
