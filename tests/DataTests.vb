@@ -71,6 +71,16 @@ Public Class DataTests
     End Sub
 
     <Fact>
+    Public Sub WOSaveChanges_SavesTheChangesOfTheGivenDataSet()
+        Dim sSQL As String = "SELECT * FROM WorkOrders WHERE UniqueID = 27"
+        Dim ds As New DataSet
+        Call New Stubs.OleDb.OleDbDataAdapter(sSQL, WOData.WOConnect).Fill(ds, "WorkOrders")
+        ds.Tables("WorkOrders").Rows(0)("Subject") = "Saved by WOSaveChanges"
+        Assert.True(WOData.WOSaveChanges(ds, "WorkOrders", sSQL))
+        Assert.Equal("Saved by WOSaveChanges", CStr(Scalar(WorkConn, "SELECT Subject FROM WorkOrders WHERE UniqueID = 27")))
+    End Sub
+
+    <Fact>
     Public Sub UpdateInstructions_SavesThroughTheCommandBuilder()
         modWorkFunctions.UpdateInstructions(1, "Check the belts.")
         Assert.Equal("Check the belts.", CStr(Scalar(WorkConn, "SELECT Instructions FROM Instructions WHERE InstructID = 1")))
