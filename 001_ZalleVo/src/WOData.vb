@@ -65,9 +65,9 @@ Module WOData
         WODataReportReader = dr
     End Function
     ''' <summary>
-    ''' Saves the changes in ds's table named TableToUpdate using commands generated from sSQL, or
-    ''' from SELECT * on that table when sSQL is blank. Returns False after a message if generation
-    ''' or the update fails.
+    ''' Saves the table named TableToUpdate using commands generated from sSQL, or from SELECT * on
+    ''' that table when sSQL is blank. Returns False after a message if generation or the update
+    ''' fails.
     ''' </summary>
     Public Function WOSaveChanges(ds As DataSet, TableToUpdate As String, Optional sSQL As String = "") As Boolean
         WOSaveChanges = False
