@@ -56,6 +56,8 @@ Public Class DataTests
         modWOGenerate.GenerateNewTasks(Now.AddDays(modWorkFunctions.setDaysInAdvance))
         Assert.Contains("Task " & task & " generated Task", modWorkFunctions.GenNewWOs)
         Assert.True(CBool(Scalar(WorkConn, "SELECT Generated FROM WorkOrders WHERE UniqueID = ?", due)))
+        Assert.Equal(CInt(Scalar(WorkConn, "SELECT MIN(UniqueID) FROM WorkOrders WHERE ParentID = ?", due)),
+                     CInt(Scalar(WorkConn, "SELECT ChildID FROM WorkOrders WHERE UniqueID = ?", due)))
         Assert.Contains("BAD SETUP", modWorkFunctions.GenErrors)
     End Sub
 

@@ -69,4 +69,10 @@ Public Class PrintTests
         Assert.Contains(CStr(Scalar(WorkConn, "SELECT TaskID FROM WorkOrders WHERE UniqueID = ?", newID)), text)
     End Sub
 
+    <Fact>
+    Public Sub DetailsReport_ShowsTheQtyUsedOfACompletedOrder()
+        Dim text = PreviewText(Sub() PrintWO.modPrintWO.rptWODetails(7))
+        Assert.Contains("2 | 2 | [BRG-6205]  Bearing 6205-2RS", text)
+    End Sub
+
 End Class

@@ -138,4 +138,26 @@ Public Class ScreenTests
         Assert.Contains("Summit Elevator Services", report)
     End Sub
 
+    <Fact>
+    Public Sub Wizard_StaysOpenWhenTheInstructionsAreNotSaved()
+        Dim uc = Scheduler.Main()
+        Opened(Sub() uc.rbShowAll.PerformClick())
+        uc.bsWorkOrders.Position = uc.bsWorkOrders.Find("UniqueID", 13)
+        Dim result As DialogResult
+        Using Watch(Function(f)
+                        Dim wizard = TryCast(f, frmWOWizard)
+                        If wizard Is Nothing Then Return False
+                        CType(wizard.bsWOInstructions(0), DataRowView)("Title") = "Changed here"
+                        Scalar(WorkConn, "DELETE FROM WOInstructions WHERE WorkID = 13")
+                        wizard.btnAccept.PerformClick()
+                        result = wizard.DialogResult
+                        Return result = DialogResult.OK
+                    End Function)
+            uc.rbOpenWizard.PerformClick()
+            Pump()
+        End Using
+        Assert.NotEqual(DialogResult.OK, result)
+        Assert.Equal({"Work Order Wizard", "Save Instructions"}, Seen)
+    End Sub
+
 End Class

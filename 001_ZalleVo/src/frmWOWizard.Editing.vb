@@ -214,7 +214,7 @@ Partial Public Class frmWOWizard
             txtSafetyIns.Text = ""
         End If
 
-        TaskTypeOptions(xDRV("WOType"))
+        TaskTypeOptions(cboTaskType.SelectedIndex)
 
         'populate the controls for the employee info
         If Not IsDBNull(xDRV("Assign1")) Then
@@ -307,7 +307,7 @@ Partial Public Class frmWOWizard
         xDRV("RecurranceInfo") = cboFrequency.Text
         ' New orders with a type below 5 get status 7. This is the same cutoff TaskTypeOptions
         ' uses to enable recurrence.
-        If IsAdd And xDRV("WOType") < 5 Then xDRV("Status") = 7
+        If IsAdd AndAlso xDRV("WOType") < 5 Then xDRV("Status") = 7
 
         Try
             ' The work order is saved first so TaskUID is set before assets and instructions are
@@ -316,6 +316,8 @@ Partial Public Class frmWOWizard
             bsWOAssets.EndEdit()
             taWOAssets.Update(SyraTia.WOAssets)
             SaveInstructions()
+            ' SaveInstructions shows its own error; instructions left unsaved keep the wizard open.
+            If Me.SyraTia.WOInstructions.GetChanges() IsNot Nothing Then Exit Sub
 
             ' The caller reads the saved work order's UniqueID from Tag after the dialog closes.
             Me.Tag = TaskUID

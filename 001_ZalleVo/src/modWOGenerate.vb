@@ -973,7 +973,7 @@ L0:
                                 tMsg = "The regeneration of task " & WorkDR("TaskID") &
                                 " could possibly create a duplicate work order. This would be a  "
                                 tMsg &= "work order with the same subject, same primary asset and same start date. Therefore the operation was canceled."
-                                Dim DoNotRegen As Boolean = UpdateOriginalTask2(WorkDR("UniqueID"), newID, WorkDR("TaskID"))
+                                Dim DoNotRegen As Boolean = UpdateOriginalTask2(WorkDR("UniqueID"), ErrReturn, WorkDR("TaskID"))
                                 If DoNotRegen Then tMsg &= vbCrLf & "IMPORTANT: This work order was set not to regenerated in the future."
                                 If typeIdx = 1 And InterationCnt = 1 Then
                                     GenErrors = GenErrors & vbCrLf & vbCrLf & "POSSIBLE DUPLICATE" & vbCrLf & tMsg
@@ -1004,13 +1004,14 @@ L0:
                                 ' The source is marked Generated before the copy exists. If
                                 ' marking fails, no copy is made and the source is tried again
                                 ' next run. If the copy fails afterwards, the source stays marked
-                                ' and is not retried. ChildID receives newID as it stands before
-                                ' this copy, which is -2 for the first task of the run.
-                                If UpdateOriginalTask2(WorkDR("UniqueID"), newID, WorkDR("TaskId")) Then
+                                ' and is not retried. ChildID is -2 until the copy exists, and is
+                                ' then set to the copy's UniqueID.
+                                If UpdateOriginalTask2(WorkDR("UniqueID"), ErrReturn, WorkDR("TaskId")) Then
                                     ' NewEndDate holds the computed start and NewStartDate the
                                     ' computed end (start plus DeltaDays). WONewCopy takes the
                                     ' start first, then the end.
                                     newID = WONewCopy(True, NewEndDate, NewStartDate, WorkDR("UniqueID"))
+                                    If newID <> ErrReturn Then UpdateOriginalTask2(WorkDR("UniqueID"), newID, WorkDR("TaskId"))
                                 Else
                                     tMsg = "Could not regenrate tasK " & WorkDR("TaskID") & ". As the regenerate flag could not be set!"
                                     GenErrors = GenErrors & vbCrLf & tMsg

@@ -22,9 +22,9 @@ Module modPrintWO
     Private Const pntSteps As Short = 9
 
     ''' <summary>
-    ''' Set only by PrintWO and read by the section builders. rptWODetails and rptWOEstimatedCosts
-    ''' never set them, so the sections they share (such as WorkOrderMaterials reading IsDone) see
-    ''' the values from the last PrintWO call, or False if there was none.
+    ''' Set by PrintWO, IsDone also by rptWODetails, and read by the section builders.
+    ''' rptWOEstimatedCosts never sets them, so the sections it shares see the values from the last
+    ''' call, or False if there was none.
     ''' </summary>
     Private IsPM, IsDone As Boolean
 
@@ -1264,7 +1264,8 @@ Module modPrintWO
             WorkOrderScheduling(doc, rdr)
             WorkOrderCompletion(doc, rdr)
             WorkOrderLabor(doc, TaskGuid, True)
-            ' Qty Used shows only if IsDone was left True by a previous PrintWO call.
+            ' Qty Used shows only for a completed order, as in PrintWO.
+            IsDone = (WOStatus(CInt(rdr.Item("Status"))) = "Completed")
             WorkOrderMaterials(doc, TaskGuid, True)
             WorkOrderCosts(doc, rdr)
             CompletionandDelays(doc, rdr)
